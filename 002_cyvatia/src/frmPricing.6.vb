@@ -1,0 +1,641 @@
+Partial Public Class frmPricing
+    Inherits System.Windows.Forms.Form
+
+    Private Sub prtPremQuote_PrintPage(ByVal sender As Object, ByVal e As System.Drawing.Printing.PrintPageEventArgs) Handles prtPremQuote.PrintPage
+        Dim blnLetterHead As Boolean
+        Dim blnLetterImage As Boolean
+        Dim strVatNum As String = ""
+        Dim strVatNum2 As String = ""
+        Dim sngVat As Single
+
+        Dim pagheight As Decimal
+        Dim paghead, saghead As Integer
+
+        Dim strCompany, strAddress, strContact, strAdd, strAdd1, strAdd2, strInvdate, strFooter As String
+        Dim strJobNum, strDate, strMolID, strXmm, strYmm, strMount, strGlass, strSundry, strPrice As String
+        Dim prnmol, prnmt As Font
+        Dim prnneed, prnopt, prnhead, prnsub, prnstat As Font
+        Dim prnprint As Font
+        Dim strFont As String
+        Dim tday As String
+
+        strCompany = ""
+        strAddress = ""
+        strContact = ""
+        strAdd = ""
+        strAdd1 = ""
+        strAdd2 = ""
+        strDate = ""
+        strInvdate = ""
+        strJobNum = ""
+        strMolID = ""
+        strXmm = ""
+        strYmm = ""
+        strMount = ""
+        strGlass = ""
+        strSundry = ""
+        strFooter = ""
+        strPrice = ""
+        tday = ""
+
+        ' All page positions scale by this factor. For example, paghead = 60 × 0.72 = 43.2, stored
+        ' as 43, and saghead = 320 × 0.72 = 230.4, stored as 230.
+        pagheight = 0.72D
+        paghead = pagheight * 60
+        saghead = pagheight * 320 'space before start after margin
+
+        strFont = xSetting.GetSetting("User", "Options", "InvFont", "Arial")
+        prnprint = New Font(strFont, 18, FontStyle.Bold)
+        prnneed = New Font("Arial", 18, FontStyle.Bold)
+
+        prnopt = New Font("Arial", 10, FontStyle.Bold)
+        prnhead = New Font("Arial", 14, FontStyle.Bold)
+        prnmol = New Font("Arial", 10, FontStyle.Regular)
+        prnmt = New Font("Arial", 12, FontStyle.Bold)
+        prnsub = New Font(strFont, 12, FontStyle.Bold)
+        prnstat = New Font("Arial", 8, FontStyle.Regular)
+
+        'Reads Yes/No from Reg
+        blnLetterHead = xSetting.GetSetting("User", "Options", "Letterhead", "false")
+        blnLetterImage = xSetting.GetSetting("User", "Print", "LetterHeadImg", "false")
+
+        Dim xxx As Integer
+        Dim col2, col3 As Integer
+        Dim strpage As String
+
+        strpage = xSetting.GetSetting("User", "Options", "QuoteTitle", "Quotation")
+
+
+        'LINE UP COLLUMNS
+        xxx = paghead + 180 * pagheight
+        col2 = paghead + 280 * pagheight
+        col3 = paghead + 490 * pagheight
+        Dim x As Integer
+        x = paghead + 640 * pagheight
+        tday = "Date - " & Today.ToShortDateString
+
+        'set point up to make units the same for printing or screen
+        e.Graphics.PageUnit = GraphicsUnit.Point
+
+        'Get Company name and Address
+        GetAddress(strCompany, strAddress, strContact, strAdd, strAdd1, strAdd2)
+        ' A contact line that is only the "Tel. " prefix means no number is set, so nothing is
+        ' printed.
+        If strAdd2 = "Tel. " Then strAdd2 = ""
+
+        QuoteDetails(strJobNum, strMolID, strMount, strGlass, strSundry, strPrice, strXmm, strDate)
+
+        strVatNum = xSetting.GetSetting("User", "Options", "VATNum", "")
+        If strVatNum <> "" Then
+            strVatNum = "VAT num. " & strVatNum
+            sngVat = Val(xSetting.GetSetting("User", "Percent", "Vat", "0"))
+        End If
+        strVatNum = xSetting.GetSetting("User", "Options", "VATNum", "")
+        If strVatNum <> "" Then
+            ' This label, and the rate read below, are what the printout uses.
+            strVatNum = Tax() & " num. " & strVatNum
+            'calculate percentage Price inc. vat for actual amount
+            sngVat = Val(xSetting.GetSetting("User", "Percent", "Vat", "0"))
+            ' This turns the rate into the tax share of a tax-inclusive price. At 20%, 0.2 / 1.2 ≈
+            ' 0.1667, so a 120.00 price holds 20.00 of tax.
+            sngVat = sngVat / 100 / (1 + sngVat / 100)
+
+            strVatNum2 = "(" & Tax() & " - " & _
+           FormatCurrency(sngVat * CSng(strPrice), , TriState.True, TriState.False) & ")"
+
+        End If
+
+
+        strFooter = xSetting.GetSetting("User", "Options", "Footer", "Default")
+        ' The stored word "Default" means no footer text.
+        If strFooter = "Default" Then strFooter = ""
+
+        'Printing Starts
+        'Create Brush as used to read Letterhead Color from Registry
+        Dim cp As Long
+        Dim brushHead As Drawing.Brush
+
+        ' The drawn heading is used only when neither a letterhead nor a letterhead image is set.
+        ' Otherwise the tax number and date move lower on the page to clear the letterhead.
+        If blnLetterHead = False And blnLetterImage = False Then
+            ' The colour is stored as an ARGB integer, and blue is used when none is saved.
+            cp = xSetting.GetSetting("User", "Options", "HeaderCol", Color.Blue.ToArgb)     'color
+            'Set Color for Letterhead
+            brushHead = New SolidBrush(Color.FromArgb(cp))
+            'Print Header details
+            With e.Graphics
+
+                'Draw company heading on Page
+                .DrawString(strCompany, prnprint, brushHead, paghead, 60 * pagheight)
+                .DrawString(strAddress, prnsub, brushHead, paghead, 90 * pagheight)
+                .DrawString(strAdd, prnsub, brushHead, paghead, 110 * pagheight)
+                .DrawString(strAdd1, prnsub, brushHead, paghead, 130 * pagheight)
+
+                .DrawString(strAdd2, prnsub, brushHead, 630 * pagheight, 65 * pagheight)
+
+                'Tax number from Vat registry setting
+                .DrawString(strVatNum, prnmt, Brushes.Black, 590 * pagheight, 150 * pagheight)
+                'Date is at a line under
+                .DrawString(tday, prnmt, Brushes.Black, 630 * pagheight, 200 * pagheight)
+
+                .DrawLine(Pens.Black, paghead, 180 * pagheight, 780 * pagheight, 180 * pagheight)
+                .DrawLine(Pens.Black, paghead, 970 * pagheight, 780 * pagheight, 970 * pagheight)
+
+                'Destination
+                .DrawString(strInvdate, prnmt, Brushes.Black, 280 * pagheight, 250 * pagheight)
+            End With
+        Else
+            With e.Graphics
+                If blnLetterImage = True Then
+                    'Print letterhead bitmap
+                    Dim my_Filepath As String = App_Path() & "letterhead.bmp"
+                    ' When the image file is missing, the quote still prints, just without the
+                    ' image.
+                    If System.IO.File.Exists(my_Filepath) = False Then
+                        MsgBox("Unable to find Letterhead image." & vbCrLf & "Invoice will be printed without Heading Image.", MsgBoxStyle.Exclamation, "Check file path")
+                    Else
+                        'File is OK so now create my_image 
+                        Dim MyImage As Image = Bitmap.FromFile(my_Filepath)
+                        .DrawImage(MyImage, paghead, 60 * pagheight)
+                    End If
+                End If
+
+                .DrawString(strVatNum, prnmt, Brushes.Black, 590 * pagheight, 210 * pagheight)
+                .DrawString(tday, prnmt, Brushes.Black, 630 * pagheight, 230 * pagheight)
+                .DrawString(strInvdate, prnmt, Brushes.Black, 280 * pagheight, 250 * pagheight)
+                .DrawLine(Pens.Black, paghead, 970 * pagheight, 780 * pagheight, 970 * pagheight)
+            End With
+        End If
+
+        'Print details
+        With e.Graphics
+            'Quote HEADER in Bold print... header Blue
+            .DrawString(prtPremQuote.DocumentName, prnhead, Brushes.Blue, paghead, saghead)
+
+            'Print sub paragraph of details
+            saghead += CInt(60 * pagheight)
+            .DrawString(strJobNum, prnmt, Brushes.Black, xxx, saghead)
+            saghead += CInt(30 * pagheight)
+            .DrawString(strMolID, prnmt, Brushes.Black, xxx, saghead)
+            saghead += CInt(30 * pagheight)
+            .DrawString(strMount, prnmt, Brushes.Black, xxx, saghead)
+            saghead += CInt(30 * pagheight)
+            .DrawString(strGlass, prnmt, Brushes.Black, xxx, saghead)
+            saghead += CInt(30 * pagheight)
+            .DrawString(strSundry, prnmt, Brushes.Black, xxx, saghead)
+            saghead += CInt(30 * pagheight)
+            .DrawString(strXmm, prnmt, Brushes.Black, xxx, saghead)
+            saghead += CInt(30 * pagheight)
+            .DrawString(strDate, prnmt, Brushes.Black, xxx, saghead)
+            saghead += CInt(30 * pagheight)
+            .DrawString("Total Price - " & strPrice, prnneed, Brushes.Black, xxx, saghead)
+            saghead += CInt(28 * pagheight)
+            ' The tax line exists only when a tax number is set. The row space is kept even when
+            ' it is empty.
+            If strVatNum2 <> "" Then .DrawString(strVatNum2, prnmol, Brushes.Black, xxx, saghead)
+            saghead += CInt(60 * pagheight)
+
+            .DrawString("Notes -", prnhead, Brushes.Blue, paghead, saghead)
+            ' The footer sits at a fixed position below the rule at 970, however many detail rows
+            ' were printed.
+            .DrawString(strFooter, prnmol, Brushes.Blue, paghead, 1000 * pagheight)
+            .DrawString("(Printed " & tday & ")", prnstat, Brushes.Gray, paghead, 1020 * pagheight)
+        End With
+
+        ' A quote is always a single page.
+        e.HasMorePages = False
+        Cursor = Cursors.Default
+
+    End Sub
+
+    Private Sub txtX_TextChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles txtX.TextChanged
+        blnChanged = True
+    End Sub
+
+    Private Sub txtY_TextChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles txtY.TextChanged
+        blnChanged = True
+    End Sub
+
+    Private Sub txtMoulding_MouseEnter(ByVal sender As Object, ByVal e As EventArgs) Handles txtMoulding.MouseEnter
+        ' Removing earlier tips first stops an old caption from staying on screen.
+        ttMol.RemoveAll()
+        ttMol.Show(strCaption, txtMoulding)
+    End Sub
+
+    Private Sub txtMoulding_TextChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles txtMoulding.TextChanged
+        ' Codes longer than six characters get a smaller font so they fit the box.
+        If Len(txtMoulding.Text) > 6 Then
+            txtMoulding.Font = New Font("Microsoft Sans Serif", 10, FontStyle.Bold)
+        Else
+            txtMoulding.Font = New Font("Microsoft Sans Serif", 12, FontStyle.Bold)
+        End If
+
+        ' A second moulding is never left on its own. If the first is cleared, the second moves
+        ' up, and clearing the second box also resets cRimIn through its own handler.
+        If txtMoulding.Text = "" And txtMoulding2.Text <> "" Then
+            txtMoulding.Text = txtMoulding2.Text
+            txtMoulding2.Text = ""
+        End If
+        ' The caption is cleared with the reset so the tooltip does not show details of the
+        ' previous moulding.
+        If cRimOut IsNot Nothing Then
+            cRimOut.Reset()
+            strCaption = ""
+            blnChanged = True
+        End If
+    End Sub
+
+    Private Sub txtMoulding2_MouseEnter(ByVal sender As Object, ByVal e As EventArgs) Handles txtMoulding2.MouseEnter
+        ttMol.RemoveAll()
+        ttMol.Show(strCaption2, txtMoulding2)
+    End Sub
+
+    Private Sub txtMoulding2_TextChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles txtMoulding2.TextChanged
+        If Len(txtMoulding2.Text) > 6 Then
+            txtMoulding2.Font = New Font("Microsoft Sans Serif", 10, FontStyle.Bold)
+        Else
+            txtMoulding2.Font = New Font("Microsoft Sans Serif", 12, FontStyle.Bold)
+        End If
+        If cRimIn IsNot Nothing Then
+            cRimIn.Reset()
+            strCaption2 = ""
+            blnChanged = True
+        End If
+    End Sub
+
+    Private Sub cboMount_SelectedIndexChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles cboMount.SelectedIndexChanged
+        ' A margin only applies with a mount, so "None" zeroes and locks it.
+        If cboMount.SelectedItem.ToString <> "None" Then
+            nudMargin.Enabled = True
+            nudMargin.ForeColor = Color.DarkRed
+        Else
+            nudMargin.Value = 0
+            nudMargin.ForeColor = Color.Black
+            nudMargin.Enabled = False
+        End If
+        blnChanged = True
+    End Sub
+
+    Private Sub cboGlass_SelectedIndexChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles cboGlass.SelectedIndexChanged
+        blnChanged = True
+    End Sub
+
+    Private Sub lstSundries_SelectedIndexChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles lstSundries.SelectedIndexChanged
+        blnChanged = True
+    End Sub
+
+    Private Sub numFrame_ValueChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles numFrame.ValueChanged
+        blnChanged = True
+    End Sub
+
+    Private Sub nudDisc_ValueChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles nudDisc.ValueChanged
+        blnChanged = True
+    End Sub
+
+    Private Sub mtsMts_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles mtsMts.Click
+        Dim mts As New frmList
+        strSql = "SELECT * FROM MountBd ORDER BY Supplier,MountBd"
+        strView = "Mounts"
+        Try
+            mts.StartPosition = FormStartPosition.CenterParent
+            mts.ShowDialog()
+        Catch ex As Exception
+            MsgBox("There was a problem loading the Mounts list -" & _
+                    vbCrLf & "Try closing the program and restarting it." & vbCrLf & ex.Message, MsgBoxStyle.Information)
+        End Try
+    End Sub
+
+    Private Sub txtPrice_KeyPress(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyPressEventArgs) Handles txtPrice.KeyPress
+        Dim intMaxLength As Integer
+
+        ' Keys are discarded while the price is locked. A double-click unlocks it.
+        If txtPrice.ReadOnly Then
+            e.Handled = True
+            Exit Sub
+        End If
+        'Only digits and backspace are accepted
+        If (e.KeyChar < Chr(48) Or e.KeyChar > Chr(57)) AndAlso (e.KeyChar <> Chr(8)) Then
+            Beep()
+            e.Handled = True
+            Exit Sub
+        End If
+        'Data input
+        'Pounds and pence handier.
+        If (e.KeyChar = Chr(8)) Then
+            'Backspace
+            If strCurrencyText.Length > 0 Then
+                ' Each key press rebuilds the text from this digit string. The decimal point is
+                ' never typed; the last two digits are always pence.
+                strCurrencyText = strCurrencyText.Substring(0, strCurrencyText.Length - 1)
+            End If
+        Else
+            strCurrencyText = strCurrencyText & e.KeyChar
+        End If
+        intMaxLength = strCurrencyText.Length
+        ' Worked examples: "5" shows 0.05, "50" shows 0.50, "1234" shows 12.34, and no digits
+        ' shows an empty box.
+        If intMaxLength = 0 Then
+            txtPrice.Text = ""
+        ElseIf intMaxLength = 1 Then
+            txtPrice.Text = "0.0" & strCurrencyText
+        ElseIf intMaxLength = 2 Then
+            txtPrice.Text = "0." & strCurrencyText
+        ElseIf intMaxLength > 2 Then
+            txtPrice.Text = strCurrencyText.Substring(0, strCurrencyText.Length - 2) & _
+                "." & strCurrencyText.Substring(strCurrencyText.Length - 2)
+        End If
+        txtPrice.Select(txtPrice.Text.Length, 0)
+        ' The key is always consumed, so the box only ever holds the rebuilt text.
+        e.Handled = True
+    End Sub
+
+    Private Sub txtPrice_MouseDoubleClick(ByVal sender As Object, ByVal e As System.Windows.Forms.MouseEventArgs) Handles txtPrice.MouseDoubleClick
+        'Unlock the price box
+        If txtPrice.ReadOnly Then
+            txtPrice.ReadOnly = False
+            ' Green marks a price that is being keyed in by hand.
+            txtPrice.ForeColor = Color.Green
+        End If
+    End Sub
+
+    Private Sub PrintQuoteToolStripMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles PrintQuoteToolStripMenuItem.Click
+        'Print same details as invoice
+        If blnChanged Then
+            MsgBox("Details have changed since 'Total Price' was clicked." & vbCrLf & "Note new price.", MsgBoxStyle.Exclamation, "Oops.")
+            gbtPrice.PerformClick()
+            Exit Sub
+        End If
+        'Send to printer
+        Dim strDoc As String = xSetting.GetSetting("User", "Options", "QuoteTitle", "Quotation")
+        Dim intCopies As Integer = xSetting.GetSetting("User", "Options", "PrintCopies", "1")
+        ' A copies setting of zero or less prints nothing and shows no message.
+        If intCopies <= 0 Then Exit Sub
+        Try
+            ' Assigning a new document to the WithEvents field reconnects the PrintPage handler to
+            ' it.
+            prtPremQuote = New Printing.PrintDocument
+            With prtPremQuote
+                .DocumentName = strDoc
+                .PrinterSettings.Copies = intCopies
+                .Print()
+            End With
+        Catch ex As Exception
+            MsgBox("There is a problem printing the Quote." & vbCrLf & _
+                   ex.Message & vbCrLf & ex.Source, MsgBoxStyle.Information)
+        End Try
+    End Sub
+
+    Private Sub EMailQuoteToolStripMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles EMailQuoteToolStripMenuItem.Click
+        'Send quote by EMail
+        If blnChanged Then
+            MsgBox("Details have changed since 'Total Price' was clicked." & vbCrLf & "Note new price.", MsgBoxStyle.Exclamation, "Oops.")
+            gbtPrice.PerformClick()
+            Exit Sub
+        End If
+
+        Dim frmMail As frmEMail
+        Dim strJobNum As String = ""
+        Dim strFooter As String = ""
+        Dim strAdd As String = ""
+        Dim strDate As String = ""
+        Dim strTo, strMain As String
+        frmMail = New frmEMail
+        Dim xReg As New xmlReg(True)
+        strTo = xReg.GetSetting("User", "Address", "EMail", "info@framing-shop.example")
+        strMain = ""
+
+        ' QuoteDetails fills these in the same positions as in the print handler. strFooter
+        ' receives the slot that is strGlass there, and strAdd the slot that is strXmm.
+        QuoteDetails(strJobNum, strMol, strMt, strFooter, strSund, strPrice, strAdd, strDate)
+
+        strMain = "QUOTATION - Issued " & Today & ", " & Environment.NewLine
+        strMain = strMain & strJobNum & ", " & Environment.NewLine
+        strMain = strMain & strMol & ", " & Environment.NewLine
+        strMain = strMain & strMt & ", " & Environment.NewLine
+        strMain = strMain & strFooter & ", " & Environment.NewLine
+        strMain = strMain & strSund & ", " & Environment.NewLine
+        strMain = strMain & strAdd & " " & Environment.NewLine
+        strMain = strMain & "Total Price - " & strPrice
+
+        Dim email As New GetEMail
+        email.ShowDialog()
+        ' No mail is sent when no address was entered in the dialog.
+        If strEMailAddress = "" Then Exit Sub
+        SendMail(strEMailAddress, "Quote for framing", strMain)
+    End Sub
+
+    Private Sub mtsMolTable_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles mtsMolTable.Click
+        With New Update
+            .StartPosition = FormStartPosition.CenterParent
+            .ShowDialog()
+        End With
+    End Sub
+
+    Private Sub mtsCsvFile_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles mtsCsvFile.Click
+        AppFile() 'just used to import
+    End Sub
+
+    Private Sub PreviewToolStripMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles PreviewToolStripMenuItem.Click
+        Preview()
+    End Sub
+
+    Private Sub lstJobs_MouseMove(ByVal sender As Object, ByVal e As System.Windows.Forms.MouseEventArgs) Handles lstJobs.MouseMove
+        Dim pt As Point = lstJobs.PointToClient(MousePosition)
+        Dim i As Integer = lstJobs.IndexFromPoint(pt)
+        Dim s As String
+        Dim g As Graphics
+
+        If i > -1 Then
+            s = lstJobs.Items.Item(i).ToString
+            g = lstJobs.CreateGraphics()
+            ' A tooltip is only set when the entry is wider than the list and so cannot be read in
+            ' full.
+            If g.MeasureString(s, lstJobs.Font).Width > _
+                lstJobs.ClientRectangle.Width Then
+
+                ttInvDesc.SetToolTip(lstJobs, s)
+            Else
+                ttInvDesc.SetToolTip(lstJobs, "")
+            End If
+
+            g.Dispose()
+        End If
+
+    End Sub
+
+    Private Sub lstJobs_SelectedIndexChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles lstJobs.SelectedIndexChanged
+        Dim bln As Boolean
+        Dim arSund As Array
+        Dim valsi As Array
+        Dim si As Integer
+        Dim i As Integer
+        Dim sngex As Double
+        Dim strEdit As String
+        Dim strSi As String
+        Dim Sel As Integer
+        Dim Selsub As Integer
+        Dim selfir As Integer
+        Dim selsur As String
+        Dim selnum As String
+        Dim strResult As String
+        Dim clr As Color
+
+        clr = Color.PaleGoldenrod
+
+        'Edit or delete the selected job
+        If lstJobs.SelectedItem Is Nothing Then Exit Sub
+
+        ' The button text doubles as the mode flag. While it reads "Update Invoice", picking
+        ' another job is ignored until the current one is finished.
+        If gbtAdd.Text <> "Add to Invoice" Then Exit Sub
+
+        Dim clOldJob As New clJob
+        ' arJobs and lstJobs share indexes, so every removal must happen in both lists.
+        clOldJob = arJobs(lstJobs.SelectedIndex)
+        strEdit = lstJobs.SelectedItem.ToString
+        Dim job As EditDelete = New EditDelete
+        job.lblJobNum.Text = "Job " & strEdit
+        job.ShowDialog()
+        strResult = job.Result
+        Select Case strResult
+            Case "Edit"
+                bln = True
+                lstJobs.Enabled = False
+                Clear()
+                gbtClear.Enabled = False
+                ColBoxes(clr)
+                gbtAdd.Enabled = True
+                gbtAdd.Text = "Update Invoice"
+                txtDimen.Text = "Mm"
+                txtX.Text = clOldJob.Xmm
+                txtY.Text = clOldJob.Ymm
+                ' A job with the zero moulding ID has no moulding, so the box is left empty.
+                If GetZeroID() = clOldJob.MolID Then
+                    txtMoulding.Text = ""
+                Else
+                    txtMoulding.Text = clOldJob.MolID
+                End If
+                If clOldJob.Mol2Id <> "" Then
+                    txtMoulding2.Enabled = True
+                    txtMoulding2.BackColor = clr
+                    txtMoulding2.Text = clOldJob.Mol2Id
+                End If
+                cboMount.BackColor = clr
+                txtPrice.Text = FormatCurrency(clOldJob.Price, , TriState.True, TriState.False, TriState.UseDefault)
+                ' The job's price comes off the invoice total while it is being edited.
+                lblInvTotal.Text = FormatCurrency(Val(GetNumberFromString(lblInvTotal.Text)) - Val(clOldJob.Price), 2, TriState.True, TriState.UseDefault, TriState.UseDefault)
+                cboMount.Text = clOldJob.Mount
+                cboGlass.Text = clOldJob.Glass
+                If clOldJob.Sundries <> vbNullString Then
+                    ' Sundries are kept on the job as one ", "-joined string and split back into
+                    ' list items here.
+                    arSund = Split(clOldJob.Sundries, ", ")
+                    lstSundries.Items.AddRange(arSund)
+                    valsi = xSetting.GetAllSettings("User", "Sundries")  'only convert once
+                    For si = 0 To lstSundries.Items.Count - 1
+                        strSi = lstSundries.Items.Item(si).ToString
+                        ' Sundries whose text matches a setting name in the Sundries section are
+                        ' standard items. Any that do not match are extras, and the number in
+                        ' their text is added to sngExCost.
+                        If IsArray(valsi) Then
+                            For i = LBound(valsi) To UBound(valsi)
+                                selsur = valsi.GetValue(i, 0).ToString  'first column holds the setting names
+                                If selsur = strSi Then  'If matching just continue with next item
+                                    bln = True
+                                    Exit For
+                                Else
+                                    bln = False
+                                End If
+                            Next i
+
+                            If bln = False Then
+                                sngex = GetNumberFromString(strSi)
+                                sngExCost = sngExCost + CSng(sngex)
+                            End If
+                        End If
+                    Next
+                End If
+                ' An empty discount means none was given, so the discount control is hidden.
+                If clOldJob.Discount <> "" Then
+                    nudDisc.Visible = True
+                    nudDisc.Value = CDec(clOldJob.Discount)
+                Else
+                    nudDisc.Visible = False
+                End If
+                nudMargin.Value = CInt(clOldJob.Margin)
+                numFrame.Value = clOldJob.Number
+                TabControl1.SelectedTab = tabMain
+                ' Filling the boxes above fires their change handlers, which set blnChanged.
+                ' Resetting it last keeps the loaded job from counting as edited.
+                blnChanged = False
+            Case "Delete"
+                ' The deleted job's price is taken off the total before the job leaves both lists.
+                lblInvTotal.Text = FormatCurrency(Val(GetNumberFromString(lblInvTotal.Text)) - Val(clOldJob.Price), 2, TriState.True, TriState.UseDefault, TriState.UseDefault)
+                arJobs.Remove(clOldJob)
+                lstJobs.Items.Remove(lstJobs.SelectedItem)
+
+                'Update list for Deletion
+                For Sel = 0 To lstJobs.Items.Count - 1
+                    selnum = lstJobs.Items.Item(Sel).ToString
+                    selfir = Len(CStr(Val(selnum)))
+                    Selsub = Len(selnum) - selfir
+                    strSi = Sel + 1
+                    lstJobs.Items.Item(Sel) = strSi & Mid(selnum, selfir + 1, Selsub)
+                Next
+                MsgBox("Job " & strEdit & " has been removed from list.", MsgBoxStyle.Information)
+                JobTabText()
+            Case "Cancel"
+                lstJobs.ClearSelected()
+        End Select
+        My.Forms.EditDelete = Nothing
+    End Sub
+
+    Private Sub lblInvTotal_TextChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles lblInvTotal.TextChanged
+        If lblInvTotal.Text <> "" Then
+            ' The deposit is worked out again whenever the invoice total changes.
+            Deposit(lblInvTotal.Text, txtDeposit.Text)
+        End If
+    End Sub
+
+    Private Sub TabControl1_SelectedIndexChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles TabControl1.SelectedIndexChanged
+        'default the screen focus to x txt
+        'not allowed to switch to the jobs tab while a job is being updated
+        If TabControl1.SelectedTab Is tabMain Then
+            txtX.Focus()
+        End If
+        ' Leaving the main tab during an update would allow another job to be picked, so the tab
+        ' switches straight back.
+        If TabControl1.SelectedTab Is tabJobs And gbtAdd.Text = "Update Invoice" Then
+            TabControl1.SelectedTab = tabMain
+            MsgBox("Finish updating Job first!", MsgBoxStyle.Information)
+        End If
+    End Sub
+
+    Private Sub btnFrontTab_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnFrontTab.Click
+        TabControl1.SelectedTab = tbpMain
+        blnChanged = False
+    End Sub
+
+    Private Sub grpInvTotal_MouseEnter(ByVal sender As Object, ByVal e As System.EventArgs) Handles grpInvTotal.MouseEnter
+        Dim strTax As Single
+        Dim s1 As String
+        ttMol.RemoveAll()
+        ' The breakdown only appears once there is a total and the shop is tax registered.
+        If Not (lblInvTotal.Text = "") AndAlso TaxReg() Then
+            Dim sngChange As Single
+            s1 = ""
+            'Calculations from Pricing to find formatted amount
+            Dim s2 As String
+            s2 = lblInvTotal.Text
+            TaxPercent(strTax)
+            ConvertCurr(s2)
+            'now s2 is a number
+            sngChange = s2
+            'FORMAT: the price with tax exclusive
+            sngChange = sngChange * (100 / (strTax + 100))
+            s1 = "Total ex. " & Tax() & " (" & strTax & "%)  " & vbCrLf & FormatCurrency(sngChange, , TriState.True, TriState.False)
+            ttMol.SetToolTip(grpInvTotal, s1)
+        End If
+    End Sub
+
+End Class
