@@ -106,7 +106,7 @@ Partial Class Update
         '
         Me.btnFrinton.BackColor = System.Drawing.Color.Khaki
         Me.btnFrinton.Font = New System.Drawing.Font("Microsoft Sans Serif", 8.25!, System.Drawing.FontStyle.Bold, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
-        Me.btnFrinton.Image = My.Resources.Resources.Frintonlogo2
+        Me.btnFrinton.Image = My.Resources.Resources.Fentelorlogo2
         Me.btnFrinton.Location = New System.Drawing.Point(33, 89)
         Me.btnFrinton.Name = "btnFrinton"
         Me.btnFrinton.Size = New System.Drawing.Size(46, 49)

@@ -1,5 +1,5 @@
-Imports System.IO
-Imports Excel
+﻿Imports System.IO
+Imports ExcelDataReader
 Imports System.Data.OleDb
 Imports System.ComponentModel
 
@@ -691,9 +691,23 @@ Public Class Update
         Try
             ' The first sheet row supplies the column names used later: Reference, Width,
             ' Price/mtr and Description.
-            reader.IsFirstRowAsColumnNames = True
-
-            Dim resultDs As DataSet = reader.AsDataSet()
+            Dim resultDs As New DataSet
+            Do
+                Dim dt As DataTable = resultDs.Tables.Add(reader.Name)
+                Dim blnFirst As Boolean = True
+                While reader.Read()
+                    Dim vals(reader.FieldCount - 1) As Object
+                    reader.GetValues(vals)
+                    If blnFirst Then
+                        For Each v As Object In vals
+                            dt.Columns.Add(If(v Is Nothing, "", v.ToString()))
+                        Next
+                    Else
+                        dt.Rows.Add(vals)
+                    End If
+                    blnFirst = False
+                End While
+            Loop While reader.NextResult()
             reader.Close()
             Return resultDs
 

@@ -56,7 +56,7 @@ Public Class frmExCost
             Exit Sub
         End If
 
-        Dim sngCost As Single = CSng(txtExCost.Text) * Convert.ToSingle(nudTimes.Value)
+        Dim sngCost As Single = CSng(txtExCost.Text) * System.Convert.ToSingle(nudTimes.Value)
         Dim sngVatPercent As Single
 
         If chkTax.Checked Then

@@ -79,13 +79,13 @@ Public Class frmJobDescriptions
 
             ' The length is Quantity / 100 to 2 places, times the frame count. For example,
             ' Quantity 250 with 3 frames gives 2.5 × 3 = 7.5 mts.
-            txtJobNotes.Text += " Guest(" & FormatTo2Places(cRimOut.Quantity / 100, 2) * Convert.ToSingle(Pricing.numFrame.Value) & " mts)"
+            txtJobNotes.Text += " Guest(" & FormatTo2Places(cRimOut.Quantity / 100, 2) * System.Convert.ToSingle(Pricing.numFrame.Value) & " mts)"
 
         End If
 
         If Pricing.txtMoulding2.Text = "GUEST" Then
 
-            txtJobNotes.Text += " Guest inner(" & FormatTo2Places(cRimIn.Quantity / 100, 2) * Convert.ToSingle(Pricing.numFrame.Value) & " mts)"
+            txtJobNotes.Text += " Guest inner(" & FormatTo2Places(cRimIn.Quantity / 100, 2) * System.Convert.ToSingle(Pricing.numFrame.Value) & " mts)"
 
         End If
 

@@ -961,7 +961,7 @@ Public Class frmOptions
         ' Load's own Value assignment from running CollectionDate a second time.
         If Me.tabOptions.SelectedTab Is TabPage6 Then
             Cursor.Current = Cursors.WaitCursor
-            SetDateLabels(Convert.ToInt32(nudTurnround.Value))
+            SetDateLabels(System.Convert.ToInt32(nudTurnround.Value))
             Application.DoEvents()
             Cursor.Current = Cursors.Default
         End If

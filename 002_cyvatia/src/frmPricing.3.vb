@@ -49,7 +49,7 @@ Partial Public Class frmPricing
             Dim strWidth As String
             Dim strLength As String
 
-            If Not IO.File.Exists(strPath) Then
+            If Not System.IO.File.Exists(strPath) Then
                 Beep()
                 MsgBox("Unable to find the data from 'Pre-View'." & ControlChars.CrLf &
                        "- Search for file 'EstData.vis'.", MsgBoxStyle.Information)

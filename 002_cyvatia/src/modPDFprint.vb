@@ -259,7 +259,7 @@ Module modPDFprint
         If Not blnLetterhead And Not blnLetterhead2 Then
             ' The heading colour is stored as an ARGB integer and defaults to blue.
             lngReg1 = Common.xSetting.GetSetting("User", "Options", "HeaderCol", Color.Blue.ToArgb)
-            xBrush = New XSolidBrush(Color.FromArgb(lngReg1))
+            xBrush = New XSolidBrush(XColor.FromArgb(CInt(lngReg1)))
             ' ********* Inv heading ********
             With gfxP
                 .DrawString(strName, fntAddLarge, xBrush, x, 65 * mmCorrection)
@@ -332,9 +332,9 @@ Module modPDFprint
                 ' When a ticket has no moulding, mount or glass, the sundries text goes where the
                 ' mount would be.
                 If strMol = "No Moulding" And strMount2 = "No Mount" And strGlass = "No Glass" Then
-                    .DrawString(strMol, fntBody, Brushes.Black, xDesc - 15 * mmCorrection, yDetail)
-                    .DrawString(strPDFSund, fntBody, Brushes.Black, xMount + 10 * mmCorrection, yDetail)
-                    .DrawString(strCost, fntBody, Brushes.Black, xCost, yDetail)
+                    .DrawString(strMol, fntBody, XBrushes.Black, xDesc - 15 * mmCorrection, yDetail)
+                    .DrawString(strPDFSund, fntBody, XBrushes.Black, xMount + 10 * mmCorrection, yDetail)
+                    .DrawString(strCost, fntBody, XBrushes.Black, xCost, yDetail)
                 Else
                     .DrawString(strMol, fntBody, XBrushes.Black, xDesc - 15 * mmCorrection, yDetail)
                     If strMol2 <> "" Then .DrawString(strMol2, fntBody, XBrushes.Black, xDesc - 15 * mmCorrection, yDetail + 15)
@@ -360,7 +360,7 @@ Module modPDFprint
             strOwed = FormatCurrency(sngNewPayment, 2, TriState.True, TriState.False, TriState.UseDefault)
             strDep2 = FormatCurrency(sngDep1, -1, TriState.True, TriState.False, TriState.UseDefault)
 
-            gfxP.DrawString("Deposit paid " & strDep2 & " (to pay - " & strOwed & ").", fntBldBody, Brushes.Red, x, 925 * mmCorrection)
+            gfxP.DrawString("Deposit paid " & strDep2 & " (to pay - " & strOwed & ").", fntBldBody, XBrushes.Red, x, 925 * mmCorrection)
         End If
 
         ' Only the page whose loop ended on the last ticket shows the invoice total, tax and
@@ -368,7 +368,7 @@ Module modPDFprint
         If intTotalJobs = i Then
             gfxP.DrawString("Total - " & FormatCurrency(sngInvTot, -1, TriState.True, TriState.False, TriState.UseDefault), fntTot, XBrushes.Black, 590 * mmCorrection, 950 * mmCorrection)
             If strVATNum <> "" Then gfxP.DrawString("(" & Tax() & " amount - " & FormatCurrency(sngInvTot * sngVATfact, -1, TriState.True, TriState.False, TriState.UseDefault) & ")", fntBldBody, XBrushes.Black, x, 950 * mmCorrection)
-            If sngTotalDisc <> 0 Then gfxP.DrawString("Inc. total discount of " & FormatCurrency(sngTotalDisc, -1, TriState.True, TriState.False, TriState.UseDefault), fntBody, Brushes.Blue, 565 * mmCorrection, 869 * mmCorrection)
+            If sngTotalDisc <> 0 Then gfxP.DrawString("Inc. total discount of " & FormatCurrency(sngTotalDisc, -1, TriState.True, TriState.False, TriState.UseDefault), fntBody, XBrushes.Blue, 565 * mmCorrection, 869 * mmCorrection)
         Else
             gfxP.DrawString("Sub total - " & FormatCurrency(sngTotal, -1, TriState.True, TriState.False, TriState.UseDefault), fntBody, XBrushes.Black, 590 * mmCorrection, 950 * mmCorrection)
             gfxP.DrawString("(This page)", fntBody, XBrushes.Black, 590 * mmCorrection, 920 * mmCorrection)
