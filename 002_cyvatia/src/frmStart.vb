@@ -174,7 +174,7 @@ Public Class frmStart
             Application.Exit()
         End If
     End Sub
-    Private Sub cmdEnable_MouseDown(ByVal sender As Object, ByVal e As System.Windows.Forms.MouseEventArgs)
+    Private Sub cmdEnable_MouseDown(ByVal sender As Object, ByVal e As System.Windows.Forms.MouseEventArgs) Handles gbtEnable.MouseDown
         'to allow reset of 30 day trial(s) only show if enable button right clicked
         If e.Button = Windows.Forms.MouseButtons.Right Then
             If txtAdmin.Visible = False Then
