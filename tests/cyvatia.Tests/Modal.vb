@@ -1,0 +1,53 @@
+''' <summary>
+''' Answers the modal dialogs the program shows while it lives (Using ... End Using). Each message
+''' box is answered with the next of the given answers (OK once they run out) and its text kept in
+''' Texts; a dialog of a type given to OnForm is handed to that action once.
+''' </summary>
+Public Class Modal
+    Implements IDisposable
+
+    Public ReadOnly Texts As New List(Of String)
+    Private ReadOnly answers As Queue(Of DialogResult)
+    Private ReadOnly actions As New List(Of KeyValuePair(Of Type, Action(Of Form)))
+    Private ReadOnly seen As New HashSet(Of Form)
+    Private WithEvents tmr As New Timer With {.Interval = 50}
+
+    Public Sub New(ParamArray answers() As DialogResult)
+        Me.answers = New Queue(Of DialogResult)(answers)
+        tmr.Start()
+    End Sub
+
+    Public Sub OnForm(Of T As Form)(ByVal action As Action(Of T))
+        actions.Add(New KeyValuePair(Of Type, Action(Of Form))(GetType(T), Sub(f) action(CType(f, T))))
+    End Sub
+
+    Private Sub tmr_Tick(ByVal sender As Object, ByVal e As EventArgs) Handles tmr.Tick
+        For Each f As Form In Application.OpenForms.Cast(Of Form)().ToList()
+            If Not f.Visible OrElse seen.Contains(f) Then Continue For
+            If f.GetType().FullName = "System.Windows.Forms.MessageBox+MessageBoxForm" Then
+                seen.Add(f)
+                Texts.Add(CStr(f.GetType().GetField("msgbox_text", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).GetValue(f)))
+                f.DialogResult = If(answers.Count > 0, answers.Dequeue(), DialogResult.OK)
+                Exit For
+            End If
+            Dim i As Integer = actions.FindIndex(Function(a) a.Key Is f.GetType())
+            If i >= 0 Then
+                seen.Add(f)
+                Dim act As Action(Of Form) = actions(i).Value
+                actions.RemoveAt(i)
+                ' Run after this tick, so that boxes the action brings up are answered too.
+                f.BeginInvoke(act, f)
+                Exit For
+            End If
+        Next
+    End Sub
+
+    ''' <summary>Disposes the dialogs it answered too: left to the finalizer, a form fails there.</summary>
+    Public Sub Dispose() Implements IDisposable.Dispose
+        tmr.Dispose()
+        For Each f As Form In seen
+            f.Dispose()
+        Next
+    End Sub
+
+End Class

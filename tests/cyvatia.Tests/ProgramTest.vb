@@ -1,0 +1,38 @@
+' Tests share forms and one data folder, so they run one at a time.
+<Assembly: CollectionBehavior(DisableTestParallelization:=True)>
+
+''' <summary>The tests' exe does nothing when run; it is run once to become the entry assembly.</summary>
+Module Program
+    Sub Main()
+    End Sub
+End Module
+
+''' <summary>
+''' Base class of tests that run the program's code. Each test starts on a clean data folder,
+''' App_Path() = /usr/share/cyvatia/cyvatia/, holding a copy of what the program ships beside
+''' its exe (V4.xml, User.xml, NewV3/V3.mdb) where the build made them.
+''' </summary>
+Public MustInherit Class ProgramTest
+    Implements IDisposable
+
+    Protected Sub New()
+        ' The runner loads the tests in an AppDomain without an entry assembly; running this exe
+        ' there makes it one, and its company and product name the program's data folder.
+        If Reflection.Assembly.GetEntryAssembly() Is Nothing Then AppDomain.CurrentDomain.ExecuteAssembly(GetType(ProgramTest).Assembly.Location)
+        Dim data As String = cyvatia.App_Path().TrimEnd("\"c)
+        If Directory.Exists(data) Then Directory.Delete(data, True)
+        Directory.CreateDirectory(data)
+        For Each f As String In {"V4.xml", "User.xml", "NewV3/V3.mdb"}
+            Dim shipped As String = Path.Combine(cyvatia.AppExe_Path(), f)
+            If File.Exists(shipped) Then File.Copy(shipped, Path.Combine(data, Path.GetFileName(f)))
+        Next
+    End Sub
+
+    ''' <summary>Forms a test leaves open are disposed here: left to the finalizer, a form fails there.</summary>
+    Public Overridable Sub Dispose() Implements IDisposable.Dispose
+        For Each f As Form In Application.OpenForms.Cast(Of Form)().ToList()
+            f.Dispose()
+        Next
+    End Sub
+
+End Class
