@@ -96,6 +96,37 @@ Namespace Global.System.Data.OleDb
             Return Date.Parse(text, CultureInfo.InvariantCulture)
         End Function
 
+        ' The type of the column each ? of sql is written to or compared with (Nothing where the
+        ' statement names none), so that text is stored as that column's type, as Jet does.
+        Friend Function ParameterTypes(db As SqliteConnection, sql As String) As List(Of Type)
+            Dim result As New List(Of Type)
+            Dim cols As New Dictionary(Of String, Type)(StringComparer.OrdinalIgnoreCase)
+            Dim table As Match = Regex.Match(sql, "\b(?:UPDATE|FROM|INTO)\s+\[?(\w+)", RegexOptions.IgnoreCase)
+            If Not table.Success Then Return result
+            Using cmd As SqliteCommand = db.CreateCommand()
+                cmd.CommandText = "PRAGMA table_info([" & table.Groups(1).Value & "])"
+                Using r As SqliteDataReader = cmd.ExecuteReader()
+                    While r.Read()
+                        cols(r.GetString(1)) = JetType(r.GetString(2))
+                    End While
+                End Using
+            End Using
+            Dim column As Func(Of String, Type) = Function(name) If(cols.ContainsKey(name.Trim().Trim("["c, "]"c)), cols(name.Trim().Trim("["c, "]"c)), Nothing)
+            Dim ins As Match = Regex.Match(sql, "^\s*INSERT\s+INTO\s+[^(]+\(([^)]*)\)\s*VALUES\s*\(([^)]*)\)", RegexOptions.IgnoreCase)
+            If ins.Success Then
+                Dim names() As String = ins.Groups(1).Value.Split(","c), values() As String = ins.Groups(2).Value.Split(","c)
+                For i As Integer = 0 To Math.Min(names.Length, values.Length) - 1
+                    If values(i).Trim() = "?" Then result.Add(column(names(i)))
+                Next
+            Else
+                For Each q As Match In Regex.Matches(sql, "\?")
+                    Dim m As Match = Regex.Match(sql.Substring(0, q.Index), "(\[[^\]]+\]|\w+)\s*(=|<>|<=|>=|<|>|\bLIKE)\s*$", RegexOptions.IgnoreCase)
+                    result.Add(If(m.Success, column(m.Groups(1).Value), Nothing))
+                Next
+            End If
+            Return result
+        End Function
+
         ' Jet's ALTER TABLE t ALTER COLUMN c type, which SQLite lacks: the table is made anew with
         ' the column's new type and its rows copied over. False when sql is no such statement.
         Friend Function AlterColumn(db As SqliteConnection, sql As String) As Boolean

@@ -74,8 +74,10 @@ Namespace Global.System.Data.OleDb
             Dim cmd As SqliteCommand = Connection.Sqlite.CreateCommand()
             cmd.CommandText = JetSql.Translate(CommandText)
             cmd.CommandTimeout = CommandTimeout
+            Dim targets As New List(Of Type)
+            If pars.Cast(Of OleDbParameter).Any(Function(p) TypeOf p.Value Is String) Then targets = JetSql.ParameterTypes(Connection.Sqlite, CommandText)
             For i As Integer = 0 To pars.Count - 1
-                cmd.Parameters.AddWithValue("@p" & i, pars.Item(i).StoredValue())
+                cmd.Parameters.AddWithValue("@p" & i, pars.Item(i).StoredValue(If(i < targets.Count, targets(i), Nothing)))
             Next
             Return cmd
         End Function
@@ -121,8 +123,9 @@ Namespace Global.System.Data.OleDb
         End Sub
 
         ' The value as SQLite keeps it: converted to the parameter's OleDbType when one was given,
-        ' then True/False as -1/0, dates as sortable text, Currency and Single as numbers.
-        Friend Function StoredValue() As Object
+        ' text to the type of the column it goes to, then True/False as -1/0, dates as sortable
+        ' text, Currency and Single as numbers.
+        Friend Function StoredValue(column As Type) As Object
             Dim v As Object = Value
             If v Is Nothing OrElse Convert.IsDBNull(v) Then Return DBNull.Value
             Select Case OleDbType
@@ -133,6 +136,15 @@ Namespace Global.System.Data.OleDb
                 Case OleDbType.Date : v = CDate(v)
                 Case OleDbType.Boolean : v = CBool(v)
             End Select
+            If TypeOf v Is String AndAlso column IsNot Nothing AndAlso column IsNot GetType(String) Then
+                If column Is GetType(Date) Then
+                    v = CDate(v)
+                ElseIf column Is GetType(Boolean) Then
+                    v = CBool(v)
+                Else
+                    v = Convert.ChangeType(v, column, Globalization.CultureInfo.CurrentCulture)
+                End If
+            End If
             If TypeOf v Is Boolean Then Return If(CBool(v), -1, 0)
             If TypeOf v Is Date Then Return JetSql.DateText(CDate(v))
             If TypeOf v Is Decimal OrElse TypeOf v Is Single Then Return CDbl(CDec(v))
