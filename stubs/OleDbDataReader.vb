@@ -23,9 +23,11 @@ Namespace Global.System.Data.OleDb
             ReDim names(rdr.FieldCount - 1), types(rdr.FieldCount - 1)
             For i As Integer = 0 To names.Length - 1
                 names(i) = rdr.GetName(i)
-                types(i) = If(JetSql.JetType(rdr.GetDataTypeName(i)), rdr.GetFieldType(i))
-                ' Jet's whole numbers, COUNT's too, are at most Long (Integer here).
-                If types(i) Is GetType(Long) Then types(i) = GetType(Integer)
+                types(i) = JetSql.JetType(rdr.GetDataTypeName(i))
+                ' An expression's type is that of its first value: a sum of Currency may start whole
+                ' and go on with pence, so its numbers are all read as Decimal.
+                If types(i) Is Nothing Then types(i) = rdr.GetFieldType(i)
+                If types(i) Is GetType(Long) OrElse types(i) Is GetType(Double) Then types(i) = GetType(Decimal)
             Next
             Dim twice = names.GroupBy(Function(n) n, StringComparer.OrdinalIgnoreCase).Where(Function(g) g.Count() > 1).Select(Function(g) g.Key).ToList()
             If twice.Count > 0 Then

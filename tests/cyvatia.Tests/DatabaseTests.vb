@@ -118,6 +118,22 @@ Public Class DatabaseTests
     End Sub
 
     <Fact>
+    Public Sub CustomersByValueKeepThePence()
+        db.sqlInsert({"Name"}, {"Able"}, "Customers")
+        db.sqlInsert({"Name"}, {"Baker"}, "Customers")
+        db.sqlInsert({"InvNum", "CustID", "Cost"}, {"1", "1", "30"}, "WorkTickets")
+        db.sqlInsert({"InvNum", "CustID", "Cost"}, {"2", "2", "45.50"}, "WorkTickets")
+        db.sqlInsert({"InvNum", "CustID", "Cost"}, {"3", "2", "0.25"}, "WorkTickets")
+        ' frmList's customers by value: the first sum is whole, the next has pence.
+        Dim dt As DataTable = db.sqlSelect("SELECT COUNT(WorkTickets.WorkTicketID)AS [NumJobs], SUM(WorkTickets.Cost) AS [TotalSpend], " &
+                "Customers.CustID, Customers.Name, Customers.PhoneNumber FROM Customers INNER JOIN WorkTickets " &
+                "ON Customers.CustID = WorkTickets.CustID " &
+                "GROUP BY  Customers.Name, Customers.CustID, Customers.PhoneNumber")
+        Assert.Equal({30D, 45.75D}, dt.Rows.Cast(Of DataRow).Select(Function(r) CDec(r("TotalSpend"))))
+        Assert.Equal({1, 2}, dt.Rows.Cast(Of DataRow).Select(Function(r) CInt(r("NumJobs"))))
+    End Sub
+
+    <Fact>
     Public Sub MouldingLookupsIgnoreCase()
         db.sqlUpdate({"Notes"}, {"old stock - discontinued"}, "Mouldings", "WHERE MolID = 'GUEST'")
         Assert.True(cyvatia.CheckID("zero"))
