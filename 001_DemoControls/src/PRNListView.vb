@@ -18,6 +18,16 @@ Public Class PRNListView
         'This call is required by the Component Designer.
         InitializeComponent()
 
+        ' Mono's preview has a ToolBar whose Print button prints nothing, and leaves the document
+        ' on its preview controller: print it from there to the printer.
+        For Each tb As ToolBar In PPView.Controls.OfType(Of ToolBar)()
+            AddHandler tb.ButtonClick, Sub(s, ev)
+                                           If ev.Button.ToolTipText <> "Print" Then Return
+                                           PD.PrintController = New StandardPrintController
+                                           PD.Print()
+                                       End Sub
+        Next
+
     End Sub
 
     '************************************************************************************
