@@ -153,7 +153,8 @@ Namespace Global.System.Data.OleDb
                         Dim def As String = "[" & name & "] " & type
                         If Convert.ToInt64(r(5)) > 0 Then def &= " PRIMARY KEY" & If(auto, " AUTOINCREMENT", "")
                         If JetType(type) Is GetType(String) Then def &= " COLLATE NOCASE"
-                        If Convert.ToInt64(r(3)) <> 0 Then def &= " NOT NULL"
+                        ' A Yes/No field stores its default for a Null, as in V3.sql.
+                        If Convert.ToInt64(r(3)) <> 0 Then def &= " NOT NULL ON CONFLICT REPLACE"
                         If Not r.IsDBNull(4) Then def &= " DEFAULT " & Convert.ToString(r(4), CultureInfo.InvariantCulture)
                         defs.Add(def)
                     End While

@@ -1,7 +1,8 @@
 -- The program's database, V3.mdb: the plainest schema its code implies, with Jet's type names,
 -- read through the OleDb stand-in (stubs/OleDbConnection.vb). The build makes NewV3/V3.mdb from
 -- this file alone and FirstValues/V3.mdb from this file and Sample.sql. Column order matters: the
--- code writes WorkTickets and Customers rows by position. Text compares without case, as in Jet.
+-- code writes WorkTickets and Customers rows by position. Text compares without case and a Yes/No
+-- field is never Null (Null stores its default, No), as in Jet.
 
 CREATE TABLE Customers (
     CustID INTEGER PRIMARY KEY AUTOINCREMENT,
@@ -31,8 +32,8 @@ CREATE TABLE WorkTickets (
     Description TEXT(50) COLLATE NOCASE,
     DateCollected DATETIME,
     DateReceived DATETIME,
-    Collected YESNO DEFAULT 0,
-    Completed YESNO DEFAULT 0,
+    Collected YESNO NOT NULL ON CONFLICT REPLACE DEFAULT 0,
+    Completed YESNO NOT NULL ON CONFLICT REPLACE DEFAULT 0,
     Quantity INTEGER,
     Mol2ID TEXT(10) COLLATE NOCASE,
     MountCol SINGLE,
@@ -52,7 +53,7 @@ CREATE TABLE Mouldings (
     Waste INTEGER DEFAULT 0,
     Used INTEGER DEFAULT 0,
     Stock INTEGER DEFAULT 0,
-    [Current] YESNO DEFAULT 0,
+    [Current] YESNO NOT NULL ON CONFLICT REPLACE DEFAULT 0,
     MolMarkup SINGLE,
     MolBase INTEGER
 );
