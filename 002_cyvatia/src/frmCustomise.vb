@@ -208,8 +208,8 @@ Public Class frmCustomise
         If Not IsNothing(Pricing) Then
             ' The pricing screen is refreshed through its own buttons, so it runs the same
             ' handlers as a user click. Reset runs before Clear.
-            frmPricing.gbtReset.PerformClick()
-            frmPricing.gbtClear.PerformClick()
+            Pricing.gbtReset.PerformClick()
+            Pricing.gbtClear.PerformClick()
         End If
     End Sub
 
@@ -263,7 +263,7 @@ Public Class frmCustomise
         ' Me.Close below raises FormClosing, which calls SaveAddress and clicks gbtReset again. A
         ' click here therefore saves twice.
         SaveAddress()
-        frmPricing.gbtReset.PerformClick()
+        If Not IsNothing(Pricing) Then Pricing.gbtReset.PerformClick()
         Me.Close()
     End Sub
 

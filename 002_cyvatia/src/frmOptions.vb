@@ -704,7 +704,7 @@ Public Class frmOptions
     Private Sub txtZero_KeyPress(ByVal sender As System.Object, ByVal e As System.Windows.Forms.KeyPressEventArgs)
         NumbersNoPoint(e)
     End Sub
-    Private Sub txtWaste_KeyPress(ByVal sender As System.Object, ByVal e As System.Windows.Forms.KeyPressEventArgs)
+    Private Sub txtWaste_KeyPress(ByVal sender As System.Object, ByVal e As System.Windows.Forms.KeyPressEventArgs) Handles txtWaste.KeyPress
         NumbersNoPoint(e)
     End Sub
     ''' <summary>

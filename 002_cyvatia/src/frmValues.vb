@@ -208,7 +208,7 @@ Public Class frmValues
 
         'clear values imported, so that prices
         'on the Jobs tab page will revert to default.
-        frmPricing.gbtReset.PerformClick()
+        If Not IsNothing(Pricing) Then Pricing.gbtReset.PerformClick()
 
         Me.Close()
     End Sub
@@ -1045,7 +1045,7 @@ Public Class frmValues
     End Sub
 
     Private Sub chkNotVat_CheckedChanged(ByVal sender As System.Object, _
-                                         ByVal e As System.EventArgs)
+                                         ByVal e As System.EventArgs) Handles chkNotVat.CheckedChanged
 
         'Clear the textbox containing the VAT number
         If chkNotVat.Checked = True Then
