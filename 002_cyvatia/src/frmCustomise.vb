@@ -207,9 +207,10 @@ Public Class frmCustomise
         ' If module is updated then redo prices list (only if Pricing form present).
         If Not IsNothing(Pricing) Then
             ' The pricing screen is refreshed through its own buttons, so it runs the same
-            ' handlers as a user click. Reset runs before Clear.
+            ' handlers as a user click. Reset runs before Clear. Clear is invoked directly, as
+            ' PerformClick does nothing on a screen disabled by this modal dialog (as on Mono).
             Pricing.gbtReset.PerformClick()
-            Pricing.gbtClear.PerformClick()
+            InvokeOnClick(Pricing.gbtClear, EventArgs.Empty)
         End If
     End Sub
 
@@ -263,7 +264,7 @@ Public Class frmCustomise
         ' Me.Close below raises FormClosing, which calls SaveAddress and clicks gbtReset again. A
         ' click here therefore saves twice.
         SaveAddress()
-        If Not IsNothing(Pricing) Then Pricing.gbtReset.PerformClick()
+        Pricing.gbtReset.PerformClick()
         Me.Close()
     End Sub
 

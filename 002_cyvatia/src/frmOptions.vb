@@ -899,7 +899,7 @@ Public Class frmOptions
                     Dim imgPath As String = OpenFileDialog1.FileName
                     Dim bmp As Image = ResizeLetterHead(imgPath)
 
-                    Dim xP As String = App_Path() & "letterhead.bmp"
+                    Dim xP As String = IO.Path.GetFullPath(App_Path() & "letterhead.bmp")
                     bmp.Save(xP)
                     MsgBox("Image for letterhead successfully processed." & vbCrLf & "Click 'Save' to use.", MsgBoxStyle.Information)
                 Catch ex As Exception

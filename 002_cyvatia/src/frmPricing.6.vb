@@ -155,7 +155,7 @@ Partial Public Class frmPricing
                         MsgBox("Unable to find Letterhead image." & vbCrLf & "Invoice will be printed without Heading Image.", MsgBoxStyle.Exclamation, "Check file path")
                     Else
                         'File is OK so now create my_image 
-                        Dim MyImage As Image = Bitmap.FromFile(my_Filepath)
+                        Dim MyImage As Image = Bitmap.FromFile(IO.Path.GetFullPath(my_Filepath))
                         .DrawImage(MyImage, paghead, 60 * pagheight)
                     End If
                 End If

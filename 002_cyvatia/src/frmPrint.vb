@@ -389,7 +389,7 @@ Public Class frmPrint
                     Else
                         'set as image
                         Dim ppcBG As Image
-                        ppcBG = Bitmap.FromFile(strDetailImg)
+                        ppcBG = Bitmap.FromFile(IO.Path.GetFullPath(strDetailImg))
                         .DrawImage(ppcBG, intC, System.Convert.ToInt32(60 * decFactor))
                     End If
                 End If
