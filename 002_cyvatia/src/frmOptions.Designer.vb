@@ -1033,7 +1033,6 @@ Partial Class frmOptions
         '
         'gbtCancel
         '
-        Me.gbtCancel.DialogResult = System.Windows.Forms.DialogResult.Cancel
         Me.gbtCancel.Font = New System.Drawing.Font("Arial", 9.0!, System.Drawing.FontStyle.Bold, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
         Me.gbtCancel.ForeColor = System.Drawing.Color.MediumBlue
         Me.gbtCancel.Location = New System.Drawing.Point(471, 181)
@@ -1045,7 +1044,6 @@ Partial Class frmOptions
         '
         'gbtFooter
         '
-        Me.gbtFooter.DialogResult = System.Windows.Forms.DialogResult.Cancel
         Me.gbtFooter.Font = New System.Drawing.Font("Arial", 7.8!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
         Me.gbtFooter.ForeColor = System.Drawing.Color.MediumBlue
         Me.gbtFooter.Location = New System.Drawing.Point(36, 22)

@@ -371,9 +371,8 @@ Public Class frmOptions
     End Sub
 
     ''' <summary>
-    ''' gbtCancel and gbtFooter both carry DialogResult.Cancel, so on this modal form either click
-    ''' closes it after its Click handler returns. A strClose of "noClose" cancels that one close
-    ''' and is then cleared, so the next close goes through.
+    ''' A strClose of "noClose" cancels one close and is then cleared, so the next close goes
+    ''' through. gbtCancel and gbtFooter carry no DialogResult: their handlers decide whether to close.
     ''' </summary>
     Private Sub frmOptions_FormClosing(ByVal sender As Object, ByVal e As System.Windows.Forms.FormClosingEventArgs) Handles Me.FormClosing
         If strClose = "noClose" Then
@@ -680,9 +679,7 @@ Public Class frmOptions
     Private Sub gbtCancel_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles gbtCancel.Click
         Dim msg = MsgBox("  Close Options form? (changed values not saved)    ", MsgBoxStyle.Question + MsgBoxStyle.YesNo + MsgBoxStyle.DefaultButton2)
         If msg = MsgBoxResult.No Then
-            ' The button's DialogResult still closes the form after this handler. The "noClose"
-            ' flag makes FormClosing cancel that close, so answering No keeps the form open.
-            strClose = "noClose"
+            ' Answering No keeps the form open.
         Else
             strClose = "okClose"
             Me.Close()
@@ -999,9 +996,6 @@ Public Class frmOptions
             MsgBox("Problem loaded Invoice footer options form." & vbCrLf & ex.Message, MsgBoxStyle.Information)
             Exit Sub
         End Try
-        ' gbtFooter has DialogResult.Cancel, which would close the Options form once the footer
-        ' dialog returns. Setting "noClose" makes FormClosing cancel that close.
-        strClose = "noClose"
     End Sub
 
 
