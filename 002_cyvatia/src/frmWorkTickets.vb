@@ -297,7 +297,7 @@ Public Class frmWorkTickets
                     nudQuantity.Value = CInt(.Rows(currentRow).Item("Quantity"))
                 End If
 
-                Me.txtCost.Text = FormatNumber(.Rows(currentRow).Item("Cost"), -1, TriState.UseDefault, TriState.UseDefault)
+                Me.txtCost.Text = FormatNumber(.Rows(currentRow).Item("Cost"), -1, TriState.UseDefault, TriState.UseDefault, TriState.False)
 
                 If IsDBNull(.Rows(currentRow).Item("Location")) Then
                     lblLocation.Text = "Location"
