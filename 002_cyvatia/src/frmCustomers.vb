@@ -599,6 +599,7 @@ Public Class frmCustomers
                 dtb.Rows.Add(rowAdd)
                 dadCustomers.Update(dst, "Customers")
                 MsgBox("New Record (" & txtName.Text & ") added.", MsgBoxStyle.Information)
+                tabCustRecord.Text = "Cust. ID - " & New cDatabase().sqlSelect("SELECT MAX(CustID) FROM Customers").Rows(0).Item(0).ToString()
 
             Catch ex1 As Exception
                 MsgBox("Unable to save to DataBase." & vbCrLf _
