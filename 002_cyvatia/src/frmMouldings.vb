@@ -118,7 +118,7 @@ Public Class frmMouldings
             ' A waste of 0 or blank is shown as the "Waste" setting (10 if unset). This changes
             ' only the box; the row is not touched.
             If txtWaste.Text = "0" Or txtWaste.Text = "" Then
-                txtWaste.Text = Common.xSetting.GetSetting("V3net", "Options", "Waste", "10")
+                txtWaste.Text = Common.xSetting.GetSetting("User", "Options", "Waste", "10")
             End If
             txtUsed.Text = .Rows(currentRow).Item("Used").ToString
             txtStock.Text = .Rows(currentRow).Item("Stock").ToString
@@ -474,12 +474,12 @@ Public Class frmMouldings
                 Label4.Text = "Cost(" & strCurr & "0.00)"
             End If
             GetData(strSql)
-            ' Outside Basic mode an empty table clears frmList.tstMol and leaves before the
-            ' mode-specific layout below is applied. Basic mode carries on.
+            ' Outside Basic mode an empty table clears the opening list's tstMol and leaves before
+            ' the mode-specific layout below is applied. Basic mode carries on.
             If tlbMouldings Is Nothing Then
                 MsgBox("No records in Mouldings datatable.", MsgBoxStyle.Information)
                 If Not strProgMode = "Basic" Then
-                    frmList.tstMol.Text = ""
+                    If TypeOf ActiveForm Is frmList Then CType(ActiveForm, frmList).tstMol.Text = ""
                     Exit Sub
                 End If
             End If
