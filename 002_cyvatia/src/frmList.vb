@@ -117,7 +117,7 @@ Public Class frmList
                 CustWTvalues(strSql, " Work Tickets - Customers by value", strValue)
                 PrnListView1.Focus()
 
-            Case "Mouldings", "LowMouldingStock", "MolSupplier", "AllMouldings", "MouldingsNeeded"
+            Case "Mouldings", "LowMouldingStock", "MolSupplier", "AllMouldings", "MouldingsNeeded", "MolUsed"
                 mtsWTViews.Visible = False
                 XLReportToolStripMenuItem1.Visible = False
                 tstMol.Visible = True
@@ -136,6 +136,10 @@ Public Class frmList
                         ' RefreshList runs on every activation, so returning to this view reruns
                         ' the whole moulding calculation through the menu item.
                         NeededToolStripMenuItem.PerformClick()
+                        Exit Sub
+
+                    Case "MolUsed"
+                        mtsUsed.PerformClick()
                         Exit Sub
 
                     Case "MolSupplier"
@@ -738,7 +742,7 @@ Public Class frmList
                 LoadWTForm(sql)
                 RefreshList()
 
-            Case "Mouldings", "LowMouldingStock", "MolSupplier", "AllMouldings"             '2/08/09
+            Case "Mouldings", "LowMouldingStock", "MolSupplier", "AllMouldings", "MolUsed"             '2/08/09
                 sql = "SELECT * FROM Mouldings WHERE MolID ='" & Replace(recToChange, "'", "''") & "'"
                 LoadMouldingForm(sql)
                 RefreshList()
@@ -836,7 +840,7 @@ Public Class frmList
                 Catch exc As Exception
                     MsgBox("Unable to load the 'Find WorkTicket' form." & vbNewLine & exc.Message, vbInformation)
                 End Try
-            Case "Mouldings", "LowMouldingStock", "MolSupplier", "AllMouldings", "MouldingsNeeded"
+            Case "Mouldings", "LowMouldingStock", "MolSupplier", "AllMouldings", "MouldingsNeeded", "MolUsed"
                 Dim sql As String = ""
                 Dim criteria As String = ""
                 If tstMol.Text = "" Then
@@ -899,7 +903,7 @@ Public Class frmList
 
     Private Sub mtsNewRecord_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles mtsNewRecord.Click
         Select Case strView
-            Case "Mouldings", "LowMouldingStock", "MolSupplier", "AllMouldings", "MouldingsNeeded"
+            Case "Mouldings", "LowMouldingStock", "MolSupplier", "AllMouldings", "MouldingsNeeded", "MolUsed"
                 strSql = "SELECT * FROM Mouldings ORDER BY Supplier, MolID"
                 Dim frm1 As New frmMouldings
                 Try
@@ -947,6 +951,7 @@ Public Class frmList
     End Sub
 
     Private Sub mtsUsed_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles mtsUsed.Click
+        strView = "MolUsed"
         strSQLView = "SELECT MolID,Supplier, [Supplier No], Price, Used FROM Mouldings" & _
             " WHERE [Current] = " & -1 & " ORDER BY Used DESC"
         PrnListView1.Clear()
