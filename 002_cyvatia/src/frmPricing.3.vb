@@ -199,7 +199,7 @@ Partial Public Class frmPricing
         txtPrice.Clear()
         lstSundries.Items.Clear()
         RenewLabels()
-        numFrame.Text = "1"
+        numFrame.Value = 1
         gbtAdd.Enabled = False
         txtMoulding2.Enabled = False
         mtsQuantity.Enabled = False

@@ -42,6 +42,7 @@ Module modPDFprint
         ' Only the heading fonts follow the InvFont setting; body and total fonts are always
         ' Arial.
         Dim strFont As String = xmlSetting.GetSetting("User", "Options", "InvFont", "Arial")
+        If Fonts.GlobalFontSettings.FontResolver Is Nothing Then Fonts.GlobalFontSettings.FontResolver = New SystemFontResolver
 
         fntAddLarge = New XFont(strFont, 16, XFontStyle.Bold)
         fntTitle = New XFont(strFont, 14, XFontStyle.Bold)
