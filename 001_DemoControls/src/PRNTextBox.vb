@@ -79,6 +79,13 @@ Public Class PRNTextBox
         '            if not; then check remaining height
         '-----------------------------------------------------------------------------------------
 
+        ' Mono's printer places text as if the page unit were points, whatever it is (lines and
+        ' boxes follow the unit): there, draw in points scaled to hundredths of an inch.
+        If Type.GetType("Mono.Runtime") IsNot Nothing AndAlso Not TypeOf PD.PrintController Is PreviewPrintController Then
+            e.Graphics.PageUnit = GraphicsUnit.Point
+            e.Graphics.ScaleTransform(0.72F, 0.72F)
+        End If
+
         '               VARIABLES kept between pages
         Static iChars As Integer        ' position in the text, when WordWrap is set
         'Used for multi-page document printing to track our position 
