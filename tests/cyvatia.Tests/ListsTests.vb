@@ -1,0 +1,126 @@
+''' <summary>
+''' J16-J23: frmList's views and the record forms it opens (work tickets, mouldings, mounts,
+''' customers), on the sample database with tickets added to it.
+''' </summary>
+Public Class ListsTests
+    Inherits ProgramTest
+
+    Private ReadOnly db As New cyvatia.cDatabase
+
+    Public Sub New()
+        File.Copy(Path.Combine(cyvatia.AppExe_Path(), "FirstValues/V3.mdb"), cyvatia.App_Path() & "V3.mdb", True)
+        For Each t As String In {"1, 1, 1234.5, 'A101', 1, 'A1'", "1, 1, 45, 'B210', 1, 'B2'", "2, 2, 30, 'A101', 2, 'B2'"}
+            db.SaveToDatabase("INSERT INTO WorkTickets (InvNum, CustID, Cost, MolID, Quantity, Location, Mol2ID, Rebate, Description, DateCollected, DateReceived, Completed, Collected) " &
+                              "VALUES (" & t & ", '', '20 X 16Mm', 'Frame', #" & Format(Today.AddDays(5), "yyyy,MM,dd") & "#, #" & Format(Today, "yyyy,MM,dd") & "#, False, False)")
+        Next
+    End Sub
+
+    Private Function Column(ByVal lst As cyvatia.frmList, ByVal col As Integer) As String()
+        Return lst.PrnListView1.Items.Cast(Of ListViewItem).Select(Function(i) If(i.SubItems.Count > col, i.SubItems(col).Text, "")).ToArray()
+    End Function
+
+    <Fact>
+    Public Sub WorkTicketViewsListAndCountTheTickets()
+        Dim lst As New cyvatia.frmList
+        lst.mtsCurrWork.PerformClick()
+        Assert.Equal("Work Ticket list (3 jobs/4 items.)", lst.grpList.Text)
+        Assert.Equal({"", "1", "2", "3", "", "Total"}, Column(lst, 0))
+        Assert.Equal(FormatCurrency(1309.5, -1, TriState.True, TriState.False), Column(lst, 1)(5))
+
+        cyvatia.strView = "WorkItemsLocation"
+        Using modal As New Modal()
+            modal.OnForm(Of cyvatia.frmLocation)(Sub(f)
+                                                   f.cboLocation.Text = "B2"
+                                                   f.gbtOk.PerformClick()
+                                               End Sub)
+            lst.LocationToolStripMenuItem.PerformClick()
+        End Using
+        Assert.Equal({"", "2", "3", "", "Total"}, Column(lst, 0))
+    End Sub
+
+    <Fact>
+    Public Sub MostUsedViewIsRebuiltOnReactivation()
+        db.sqlUpdate({"Used"}, {"9"}, "Mouldings", "WHERE MolID = 'B215'")
+        Dim lst As New cyvatia.frmList
+        cyvatia.strView = "Mouldings"
+        lst.mtsUsed.PerformClick()
+        ' What frmList_Activated runs after any dialog closes.
+        lst.GetType().GetMethod("RefreshList", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).Invoke(lst, Nothing)
+        Assert.Equal("Used (mt)", lst.PrnListView1.Columns(4).Text)
+        Assert.Equal("B215", Column(lst, 0)(1))
+    End Sub
+
+    <Fact>
+    Public Sub EditedTicketKeepsACostOverAThousand()
+        cyvatia.strSql = "SELECT WorkTickets.*, Customers.* FROM Customers INNER JOIN WorkTickets ON Customers.CustID = WorkTickets.CustID WHERE WorkTicketID = 1"
+        Dim wt As New cyvatia.frmWorkTickets
+        wt.Show()
+        wt.gbtEdit.PerformClick()
+        wt.txtGlass.Text = "Float glass"
+        Using modal As New Modal()
+            wt.gbtSave.PerformClick()
+            Assert.Equal({"Record has been updated."}, modal.Texts)
+        End Using
+        Dim row As DataRow = db.sqlSelect("SELECT Cost, Glass, DateCollected FROM WorkTickets WHERE WorkTicketID = 1").Rows(0)
+        Assert.Equal(1234.5D, row("Cost"))
+        Assert.Equal("Float glass", row("Glass"))
+        Assert.Equal(Today.AddDays(5), row("DateCollected"))
+    End Sub
+
+    <Fact>
+    Public Sub AddedCustomerCanBeEditedAtOnce()
+        Dim cust As New cyvatia.frmCustomers
+        cust.Show()
+        cust.gbtAdd.PerformClick()
+        cust.txtName.Text = "Patel"
+        cust.txtStreet.Text = "5 High Street"
+        cust.txtTown.Text = "York"
+        Using modal As New Modal()
+            cust.gbtSave.PerformClick()
+            cust.gbtEdit.PerformClick()
+            cust.txtTown.Text = "York City"
+            cust.gbtSave.PerformClick()
+            Assert.Equal({"New Record (Patel) added.", "Record has been updated."}, modal.Texts)
+        End Using
+        Assert.Equal("York City", db.sqlSelect("SELECT City FROM Customers WHERE Name = 'Patel'").Rows(0)(0))
+    End Sub
+
+    <Fact>
+    Public Sub MouldingShowsTheUsersWasteForNone()
+        cyvatia.xSetting.SaveSetting("User", "Options", "Waste", "15")
+        db.sqlUpdate({"Waste"}, {"0"}, "Mouldings", "WHERE MolID = 'B215'")
+        cyvatia.strSql = "SELECT * FROM Mouldings WHERE MolID ='B215'"
+        Dim mol As New cyvatia.frmMouldings
+        mol.Show()
+        Assert.Equal("15", mol.txtWaste.Text)
+    End Sub
+
+    <Fact>
+    Public Sub MountIsAddedEditedAndDeletedAndAnEmptyFieldIsRefused()
+        cyvatia.strSql = "SELECT * FROM MountBd ORDER BY Supplier,MountBd"
+        Dim mnt As New cyvatia.frmMounts
+        mnt.Show()
+        Using modal As New Modal()
+            mnt.gbtAdd.PerformClick()
+            mnt.txtId.Text = "SAGE"
+            mnt.gbtSave.PerformClick()
+            mnt.txtSupp.Text = "Carrow Supplies"
+            mnt.txtSuppNum.Text = "M-120"
+            mnt.txtType.Text = "Standard"
+            mnt.pbMountCol.BackColor = Color.FromArgb(255, 120, 140, 100)
+            mnt.gbtSave.PerformClick()
+            mnt.gbtEdit.PerformClick()
+            mnt.txtType.Text = "Conservation"
+            mnt.gbtSave.PerformClick()
+            Assert.Equal({"There is a missing value." & vbCrLf & "Please fully complete the record.", "New record SAGE has been added.", "Record has been updated."}, modal.Texts)
+        End Using
+        Dim row As DataRow = db.sqlSelect("SELECT Type, Colour FROM MountBd WHERE MountBd = 'SAGE'").Rows(0)
+        Assert.Equal("Conservation", row("Type"))
+        Assert.Equal(Color.FromArgb(255, 120, 140, 100).ToArgb(), row("Colour"))
+        Using modal As New Modal(DialogResult.Yes)
+            mnt.gbtDelete.PerformClick()
+        End Using
+        Assert.Null(db.sqlSelect("SELECT * FROM MountBd WHERE MountBd = 'SAGE'"))
+    End Sub
+
+End Class
