@@ -190,7 +190,7 @@ Public Class Update
             Exit Sub
         Else
             'Check correct file selected (with supplier name)    
-            strOKStatement = LCase(OpenFileDialog1.FileName.ToString)
+            strOKStatement = OpenFileDialog1.FileName.ToString
             If IsFileInUse(strOKStatement) Then
                 MsgBox("Update file is already open." & vbNewLine & _
                        "Please close the file and try again.", MsgBoxStyle.Information, "Oops!")
@@ -198,7 +198,7 @@ Public Class Update
                 Cursor.Current = Cursors.Default
                 Exit Sub
             End If
-            If InStr(1, strOKStatement, strWord) = 0 Then
+            If InStr(1, LCase(strOKStatement), strWord) = 0 Then
                 MsgBox("          Incorrect file!" & vbNewLine & _
                 "Please select a '" & file & "' file.", MsgBoxStyle.Information, Nothing)
                 strFile = ""
