@@ -10,6 +10,7 @@ Public Class frmArchive
     ''' final message show the same date.
     ''' </summary>
     Private datDelete As Date
+    Private blnDropped As Boolean
 
 #Region "Form & Control Events"
 
@@ -59,11 +60,18 @@ Public Class frmArchive
         Exit Sub
     End Sub
 
+    Private Sub DateTimePicker1_DropDown(ByVal sender As Object, ByVal e As System.EventArgs) Handles DateTimePicker1.DropDown
+        blnDropped = True
+    End Sub
+
     ''' <summary>
     ''' CloseUp fires once, when the calendar drop-down closes. Reacting to every value change would
-    ''' ask for confirmation on each click.
+    ''' ask for confirmation on each click. Mono's DateTimePicker raises no CloseUp: there the
+    ''' drop-down closing shows as GotFocus after DropDown.
     ''' </summary>
-    Private Sub DateTimePicker1_CloseUp(ByVal sender As Object, ByVal e As System.EventArgs) Handles DateTimePicker1.CloseUp
+    Private Sub DateTimePicker1_CloseUp(ByVal sender As Object, ByVal e As System.EventArgs) Handles DateTimePicker1.CloseUp, DateTimePicker1.GotFocus
+        If Not blnDropped Then Exit Sub
+        blnDropped = False
         datDelete = CDate(DateTimePicker1.Text)
         Me.DateTimePicker1.Enabled = False
         Dim intOK As Integer
