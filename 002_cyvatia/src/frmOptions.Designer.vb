@@ -1033,6 +1033,7 @@ Partial Class frmOptions
         '
         'gbtCancel
         '
+        Me.gbtCancel.DialogResult = System.Windows.Forms.DialogResult.Cancel
         Me.gbtCancel.Font = New System.Drawing.Font("Arial", 9.0!, System.Drawing.FontStyle.Bold, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
         Me.gbtCancel.ForeColor = System.Drawing.Color.MediumBlue
         Me.gbtCancel.Location = New System.Drawing.Point(471, 181)

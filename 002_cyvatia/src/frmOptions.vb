@@ -395,6 +395,8 @@ Public Class frmOptions
         ' Stays True until Shown, so restoring rdoImage below does not trigger the image prompt in
         ' rdoImage_CheckedChanged.
         blnLoading = True
+        ' CancelButton gives gbtCancel DialogResult.Cancel; its handler decides the close instead.
+        gbtCancel.DialogResult = DialogResult.None
         TabPage1.BackColor = beigeColor
         TabPage2.BackColor = beigeColor
         TabPage3.BackColor = beigeColor
