@@ -921,9 +921,9 @@ Public Class frmValues
             'Copy to temp first, to see if that fixes the copying problem.
             With My.Computer.FileSystem
                 .CopyFile(strFile2Copy, _
-                    .SpecialDirectories.Temp & "\User.xml", True)
+                    .SpecialDirectories.Temp & "User.xml", True)
                 Application.DoEvents()
-                .CopyFile(.SpecialDirectories.Temp & "\User.xml", strNewFile)
+                .CopyFile(.SpecialDirectories.Temp & "User.xml", strNewFile)
             End With
 
             MsgBox("Values successfully exported to -  " & vbCrLf & strNewFile, MsgBoxStyle.Information)
