@@ -9,14 +9,14 @@ Public Class frmBasicOptions
     Private xOpt As New xmlReg(True)
 
     ''' <summary>
-    ''' gbtCancel is the CancelButton and carries DialogResult.Cancel, so the form starts closing
-    ''' even after answering No; the "noClose" flag is what keeps it open.
+    ''' gbtCancel is the CancelButton but carries no DialogResult (see Load): this handler decides
+    ''' whether to close.
     ''' </summary>
     Private Sub gbtCancel_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles gbtCancel.Click
         If MsgBox("  Exit? (changed values not saved)    ", _
             vbYesNo + MsgBoxStyle.DefaultButton2 + MsgBoxStyle.Question, _
             Nothing) = MsgBoxResult.No Then
-            strClose = "noClose"
+            ' Answering No keeps the form open.
         Else
             strClose = "okClose" : Me.Close()
         End If
@@ -94,6 +94,8 @@ Public Class frmBasicOptions
     Private Sub frmBasicOptions_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MyBase.Load
         Dim strGeneral As String = ""
 
+        ' CancelButton gives gbtCancel DialogResult.Cancel, which closes the form on Mono whatever the answer.
+        gbtCancel.DialogResult = DialogResult.None
         TabPage1.BackColor = System.Drawing.ColorTranslator.FromOle(&HF8E4D8)
         TabPage2.BackColor = System.Drawing.ColorTranslator.FromOle(&HF8E4D8)
         TabPage3.BackColor = System.Drawing.ColorTranslator.FromOle(&HF8E4D8)
