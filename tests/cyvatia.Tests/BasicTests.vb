@@ -1,0 +1,150 @@
+''' <summary>
+''' J31, J32: the Basic screen. It opens only with a Basic code, so the tests begin at the form,
+''' shown as on a first start that loads the sample database.
+''' </summary>
+Public Class BasicTests
+    Inherits ProgramTest
+
+    Private ReadOnly xReg As New cyvatia.xmlReg(True)
+    Private ReadOnly culture As Globalization.CultureInfo = Threading.Thread.CurrentThread.CurrentCulture
+
+    ''' <summary>A UK shop: pounds and dd/MM/yyyy.</summary>
+    Public Sub New()
+        Threading.Thread.CurrentThread.CurrentCulture = New Globalization.CultureInfo("en-GB")
+    End Sub
+
+    Public Overrides Sub Dispose()
+        MyBase.Dispose()
+        Threading.Thread.CurrentThread.CurrentCulture = culture
+    End Sub
+
+    Private Function BasicScreen() As cyvatia.Basic
+        Dim b As New cyvatia.Basic
+        Using modal As New Modal(DialogResult.Yes)
+            b.Show()
+            Application.DoEvents()
+        End Using
+        Return b
+    End Function
+
+    ''' <summary>The text of the PDF printer's (CUPS-PDF's, in ~/PDF of the user) first page holding marker.</summary>
+    Private Shared Function PrintedText(ByVal marker As String) As String
+        Dim dir As String = Path.Combine(File.ReadAllLines("/etc/passwd").First(Function(l) l.StartsWith(Environment.UserName & ":")).Split(":"c)(5), "PDF")
+        For i As Integer = 1 To 120
+            For Each pdf As String In If(Directory.Exists(dir), Directory.GetFiles(dir, "*.pdf"), {})
+                Shell("pdftotext """ & pdf & """ """ & pdf & ".txt""", AppWinStyle.Hide, True)
+                Dim text As String = If(File.Exists(pdf & ".txt"), File.ReadAllText(pdf & ".txt"), "")
+                File.Delete(pdf & ".txt")
+                If text.Contains(marker) Then Return text
+            Next
+            Threading.Thread.Sleep(500)
+        Next
+        Return ""
+    End Function
+
+    <Fact>
+    Public Sub BasicPricesAFrameShowsItsBreakdownAndPrintsTheQuote()
+        Dim marker As String = "Basic quote " & Guid.NewGuid().ToString("N")
+        Dim b As cyvatia.Basic = BasicScreen()
+        xReg.SaveSetting("User", "Options", "Footer", marker)
+        b.txtX.Text = "12" : b.txtY.Text = "16"
+        b.txtMoulding.Text = "A101"
+        b.cboMount.SelectedItem = "Single mount"
+        b.nudMargin.Value = 2
+        b.cboGlass.SelectedItem = "Float glass"
+        b.gbtPrice.PerformClick()
+        Assert.Equal("£97.10", b.txtPrice.Text)
+        Dim breakdown As String = ""
+        Using modal As New Modal()
+            modal.OnForm(Of cyvatia.Breakdown)(Sub(f)
+                                                  breakdown = f.lblBreakdown.Text & f.lblQuantity.Text
+                                                  f.Close()
+                                              End Sub)
+            b.mnuQuantity.PerformClick()
+            b.mnuQuote.PerformClick()
+            Assert.Empty(modal.Texts)
+        End Using
+        Assert.Contains("Frame -  £34.63", breakdown)
+        Assert.Contains("At least 2.19 metres of moulding", breakdown)
+        Assert.Equal("2", xReg.GetSetting("V4", "Quotes", "Num"))
+        Dim quote As String = PrintedText(marker)
+        Assert.Contains("Quotation - 1", quote)
+        Assert.Contains("Rebate size - 16 x 20 Inches", quote)
+        Assert.Contains("Price - £97.10", quote)
+    End Sub
+
+    <Fact>
+    Public Sub BasicMenusOpenMouldingLengthsAboutHelpAndVideos()
+        Dim b As cyvatia.Basic = BasicScreen()
+        Dim total As String = "", about As String = ""
+        Using modal As New Modal()
+            modal.OnForm(Of cyvatia.frmMolLengths)(Sub(f)
+                                                      f.txtMolLength.Text = "A101"
+                                                      f.txtQuan.Text = "3"
+                                                      f.gbtCost.PerformClick()
+                                                      total = f.txtTotal.Text
+                                                      f.gbtClose.PerformClick()
+                                                  End Sub)
+            b.mnuMolLengths.PerformClick()
+            modal.OnForm(Of cyvatia.frmMessage)(Sub(f)
+                                                   about = f.lblMessage.Text
+                                                   f.gbtOk.PerformClick()
+                                               End Sub)
+            b.mnuAbout.PerformClick()
+            b.mnuHelp.PerformClick()
+            b.mnuGivePrices.PerformClick()
+            Assert.Empty(modal.Texts)
+        End Using
+        ' The sample's lengths markup (50) times £3.50 a metre, three metres, with 20% VAT.
+        Assert.Equal("£630.00", total)
+        Assert.Contains("Basic", about)
+        Dim log As String = Environment.GetEnvironmentVariable("CYVATIA_OPENED_LOG")
+        For i As Integer = 1 To 50
+            If File.Exists(log) AndAlso File.ReadAllLines(log).Length >= 2 Then Exit For
+            Threading.Thread.Sleep(100)
+        Next
+        Dim opened() As String = File.ReadAllLines(log)
+        Assert.Contains(opened, Function(l) l.Replace("\", "/").EndsWith("/HelpFiles/OBVITEC4basicHelp.pdf"))
+        Assert.Contains(opened, Function(l) l.Replace("\", "/").EndsWith("/HowTo/OBVITEC4BasicPricing.mp4"))
+    End Sub
+
+    <Fact>
+    Public Sub BasicExitGivesTheSessionSummaryAndBacksUpToTheChosenFolder()
+        Dim b As cyvatia.Basic = BasicScreen()
+        Dim backup As String = Path.Combine(My.Computer.FileSystem.SpecialDirectories.MyDocuments, "Backup")
+        Directory.CreateDirectory(backup)
+        xReg.SaveSetting("V4", "Options", "Backup", backup)
+        b.txtX.Text = "10" : b.txtY.Text = "8" : b.txtMoulding.Text = "A102"
+        b.gbtPrice.PerformClick()
+        Using modal As New Modal(DialogResult.Yes)
+            b.mnuExit.PerformClick()
+            Assert.StartsWith("One price was issued during this session (1 in total).", modal.Texts.Single())
+        End Using
+        Assert.False(b.Visible)
+        Assert.True(File.Exists(Path.Combine(backup, "V3.mdb")))
+        Assert.Equal(File.ReadAllText(cyvatia.App_Path() & "User.xml"), File.ReadAllText(Path.Combine(backup, "User.xml")))
+        Assert.Equal("1", xReg.GetSetting("V4", "Prog", "Stat"))
+    End Sub
+
+    <Fact>
+    Public Sub BasicOptionsCancelAnsweredNoKeepsTheFormOpen()
+        Dim b As cyvatia.Basic = BasicScreen()
+        Dim openAfterNo As Boolean
+        Using modal As New Modal(DialogResult.No)
+            modal.OnForm(Of cyvatia.frmBasicOptions)(Sub(f)
+                                                        f.gbtCancel.PerformClick()
+                                                        Dim t As New Timer With {.Interval = 300}
+                                                        AddHandler t.Tick, Sub()
+                                                                               t.Dispose()
+                                                                               openAfterNo = f.Visible
+                                                                               f.Close()
+                                                                           End Sub
+                                                        t.Start()
+                                                    End Sub)
+            b.mnuOptions.PerformClick()
+            Assert.Equal({"  Exit? (changed values not saved)    "}, modal.Texts)
+        End Using
+        Assert.True(openAfterNo)
+    End Sub
+
+End Class
