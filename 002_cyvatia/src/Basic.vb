@@ -539,6 +539,11 @@ PastDbCheck:
             ' The amount is taken off the running extra cost, so sngExCost stays in step with the
             ' Extra Cost lines left in the list.
             sngExCost = sngExCost - CSng(str)
+        ElseIf RemoveExCost(cboSundries, lstSundries.SelectedItem.ToString) Then
+            ' An extra cost with a description ("Fillet £5.00") has its amount after the last "£".
+            str = Mid(lstSundries.SelectedItem.ToString, InStrRev(lstSundries.SelectedItem.ToString, "£"))
+            ConvertCurr(str)
+            sngExCost = sngExCost - CSng(str)
         End If
         lstSundries.Items.Remove(lstSundries.SelectedItem)
         blnBasicChanged = True
@@ -550,6 +555,10 @@ PastDbCheck:
             If lstSundries.SelectedItem Is Nothing Then Exit Sub
             If Strings.Left(lstSundries.SelectedItem.ToString, 15) = "Extra cost of £" Then
                 str = Mid(lstSundries.SelectedItem.ToString, 15)
+                ConvertCurr(str)
+                sngExCost = sngExCost - CSng(str)
+            ElseIf RemoveExCost(cboSundries, lstSundries.SelectedItem.ToString) Then
+                str = Mid(lstSundries.SelectedItem.ToString, InStrRev(lstSundries.SelectedItem.ToString, "£"))
                 ConvertCurr(str)
                 sngExCost = sngExCost - CSng(str)
             End If

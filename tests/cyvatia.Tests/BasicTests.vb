@@ -127,6 +127,29 @@ Public Class BasicTests
     End Sub
 
     <Fact>
+    Public Sub BasicRemovingADescribedExtraCostTakesItOffThePrice()
+        Dim b As cyvatia.Basic = BasicScreen()
+        b.txtX.Text = "12" : b.txtY.Text = "16" : b.txtMoulding.Text = "A101"
+        b.gbtPrice.PerformClick()
+        Dim before As String = b.txtPrice.Text
+        Using modal As New Modal()
+            modal.OnForm(Of cyvatia.frmExCost)(Sub(f)
+                                                  f.txtExCost.Text = "5"
+                                                  f.txtReason.Text = "Fillet"
+                                                  f.gbtOk.PerformClick()
+                                              End Sub)
+            b.cboSundries.SelectedItem = "Extra Cost"
+            cyvatia.SundriesList(b.cboSundries, b.lstSundries)
+        End Using
+        b.gbtPrice.PerformClick()
+        Assert.NotEqual(before, b.txtPrice.Text)
+        b.lstSundries.SelectedIndex = 0
+        GetType(cyvatia.Basic).GetMethod("lstSundries_MouseDoubleClick", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).Invoke(b, {b.lstSundries, New MouseEventArgs(MouseButtons.Left, 2, 0, 0, 0)})
+        b.gbtPrice.PerformClick()
+        Assert.Equal(before, b.txtPrice.Text)
+    End Sub
+
+    <Fact>
     Public Sub BasicOptionsCancelAnsweredNoKeepsTheFormOpen()
         Dim b As cyvatia.Basic = BasicScreen()
         Dim openAfterNo As Boolean
