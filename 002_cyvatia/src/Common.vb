@@ -388,7 +388,7 @@ Module Common
                 Else
                     If frm.txtExCost.Text = "" Then
                     Else
-                        sngExtra = CSng(frm.txtExCost.Text)
+                        sngExtra = CSng(frm.txtExCost.Text) * frm.nudTimes.Value
                         If frm.chkTax.Checked = True Then
                             TaxPercent(sngTax)
                             ' Strips tax from a tax-inclusive amount: 24.00 at 20% becomes 20.00.

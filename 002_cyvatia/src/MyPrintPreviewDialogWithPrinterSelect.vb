@@ -41,6 +41,7 @@ Public Class MyPrintPreviewDialogWithPrinterSelect
 
         'Add a printer Selection Button to the toolbar and initialise
         tb = MyBase.Controls("ToolStrip1") 'Standard Print Preview Dialog does not post reference to toolbar item so we must extract the reference ourselves.
+        If tb Is Nothing Then tb = New ToolStrip : MyBase.Controls.Add(tb) 'Mono's dialog has a ToolBar, so the printer button gets a strip of its own
         ' Looked up by name; no item with that name gives Nothing.
         btPrint = tb.Items("PrintToolStripButton") 'Get reference to Print Button
         ' Items are appended, so the separator and the new button follow the existing buttons.
