@@ -20,9 +20,9 @@ Public Class frmSettings
         cReg.SaveSetting("Pricer", "Settings", "Markup", txtMarkup.Text)
         cReg.SaveSetting("Pricer", "Settings", "Trade", txtTrade.Text)
 
-        ' Hiding keeps this instance alive. Load runs only the first time it is shown, so a
-        ' reopened form shows the values last typed here.
-        Me.Hide()
+        ' Closed, not hidden: on Mono a hidden dialog leaves the calculator and the pricing screen
+        ' disabled. The calculator opens a new one each time.
+        Me.Close()
 
     End Sub
 
