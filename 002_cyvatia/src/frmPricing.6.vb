@@ -509,7 +509,6 @@ Partial Public Class frmPricing
                 gbtAdd.Enabled = True
                 gbtAdd.Text = "Update Invoice"
                 txtDimen.Text = "Mm"
-                MeasurementSystem()
                 txtX.Text = clOldJob.Xmm
                 txtY.Text = clOldJob.Ymm
                 ' A job with the zero moulding ID has no moulding, so the box is left empty.

@@ -166,6 +166,8 @@ Partial Public Class frmPricing
         ' strSizeMode must be set before the margin reset so any caption built from it uses the
         ' new unit.
         strSizeMode = txtDimen.Text
+        ' The margin's range follows the unit however it was set (a click, an edited job, Pre-View).
+        MeasurementSystem()
         ' Zeroing the margin restores the default captions through nudMargin_ValueChanged.
         nudMargin.Value = 0
         blnChanged = True
