@@ -41,7 +41,10 @@ Public Class MyPrintPreviewDialogWithPrinterSelect
 
         'Add a printer Selection Button to the toolbar and initialise
         tb = MyBase.Controls("ToolStrip1") 'Standard Print Preview Dialog does not post reference to toolbar item so we must extract the reference ourselves.
-        If tb Is Nothing Then tb = New ToolStrip : MyBase.Controls.Add(tb) 'Mono's dialog has a ToolBar, so the printer button gets a strip of its own
+        If tb Is Nothing Then 'Mono's dialog has a ToolBar, so the printer button gets a strip of its own
+            tb = New ToolStrip : MyBase.Controls.Add(tb)
+            AddHandler MyBase.Controls.OfType(Of ToolBar)().First().ButtonClick, AddressOf MonoPrint
+        End If
         ' Looked up by name; no item with that name gives Nothing.
         btPrint = tb.Items("PrintToolStripButton") 'Get reference to Print Button
         ' Items are appended, so the separator and the new button follow the existing buttons.
@@ -80,6 +83,13 @@ Public Class MyPrintPreviewDialogWithPrinterSelect
             End If
         End If
 
+    End Sub
+
+    'Mono's own Print button prints nothing: print the previewed document on the chosen printer
+    Private Sub MonoPrint(ByVal sender As Object, ByVal e As ToolBarButtonClickEventArgs)
+        If e.Button.ToolTipText <> "Print" Then Exit Sub
+        PrintPreviewControl.Document.PrintController = New StandardPrintController 'the preview left its own
+        PrintPreviewControl.Document.Print()
     End Sub
 
     Private Sub MyPrintPreviewDialogWithPrinterSelect_FormClosed(ByVal sender As Object, ByVal e As System.Windows.Forms.FormClosedEventArgs) Handles Me.FormClosed
