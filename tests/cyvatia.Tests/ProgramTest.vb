@@ -26,6 +26,9 @@ Public MustInherit Class ProgramTest
             Dim shipped As String = Path.Combine(cyvatia.AppExe_Path(), f)
             If File.Exists(shipped) Then File.Copy(shipped, Path.Combine(data, Path.GetFileName(f)))
         Next
+        ' The opener's log starts empty too, so a test reads only what it opened.
+        Dim log As String = Environment.GetEnvironmentVariable("CYVATIA_OPENED_LOG")
+        If File.Exists(log) Then File.Delete(log)
     End Sub
 
     ''' <summary>Forms a test leaves open are disposed here: left to the finalizer, a form fails there.</summary>
