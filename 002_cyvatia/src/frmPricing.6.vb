@@ -220,8 +220,8 @@ Partial Public Class frmPricing
         ' Removing earlier tips first stops an old caption from staying on screen.
         ttMol.RemoveAll()
         ' Shown below the box after the tip's own enter handler has run: on Mono that handler hides
-        ' a tip shown before it, and a tip over the cursor ends the hover.
-        BeginInvoke(New MethodInvoker(Sub() ttMol.Show(strCaption, txtMoulding, 0, txtMoulding.Height)))
+        ' a tip shown before it, a tip over the cursor ends the hover, and an empty one is a box.
+        If strCaption <> "" Then BeginInvoke(New MethodInvoker(Sub() ttMol.Show(strCaption, txtMoulding, 0, txtMoulding.Height)))
     End Sub
 
     Private Sub txtMoulding_TextChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles txtMoulding.TextChanged
@@ -249,7 +249,7 @@ Partial Public Class frmPricing
 
     Private Sub txtMoulding2_MouseEnter(ByVal sender As Object, ByVal e As EventArgs) Handles txtMoulding2.MouseEnter
         ttMol.RemoveAll()
-        BeginInvoke(New MethodInvoker(Sub() ttMol.Show(strCaption2, txtMoulding2, 0, txtMoulding2.Height)))
+        If strCaption2 <> "" Then BeginInvoke(New MethodInvoker(Sub() ttMol.Show(strCaption2, txtMoulding2, 0, txtMoulding2.Height)))
     End Sub
 
     Private Sub txtMoulding2_TextChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles txtMoulding2.TextChanged
