@@ -155,8 +155,8 @@ Public Class PricingTests
         f.txtMolLength.Text = "A102"
         f.txtQuan.Text = "3"
         f.gbtCost.PerformClick()
-        ' 5.20 a metre, the sample's lengths markup of 50, VAT at 20%.
-        Assert.Equal(FormatCurrency(936, -1, TriState.True, TriState.False), f.txtTotal.Text)
+        ' 5.20 a metre, the sample's lengths markup of 2.5 (a multiplier), VAT at 20%.
+        Assert.Equal(FormatCurrency(46.8, -1, TriState.True, TriState.False), f.txtTotal.Text)
     End Sub
 
     <Fact>
