@@ -95,8 +95,8 @@ Public Class BasicTests
             b.mnuGivePrices.PerformClick()
             Assert.Empty(modal.Texts)
         End Using
-        ' The sample's lengths markup (50) times £3.50 a metre, three metres, with 20% VAT.
-        Assert.Equal("£630.00", total)
+        ' The sample's lengths markup (2.5) times £3.50 a metre, three metres, with 20% VAT.
+        Assert.Equal("£31.50", total)
         Assert.Contains("Basic", about)
         Dim log As String = Environment.GetEnvironmentVariable("CYVATIA_OPENED_LOG")
         For i As Integer = 1 To 50
