@@ -740,13 +740,7 @@ PastDbCheck:
         strDocName = xSetting.GetSetting("User", "Options", "QuoteTitle", _
                                                            "Quotation")
         'set graphics to 'points'
-        e.Graphics.PageUnit = GraphicsUnit.Point
-        ' Mono's preview places text in hundredths of an inch whatever the page unit (lines follow
-        ' the unit): there, draw in hundredths scaled to points.
-        If Type.GetType("Mono.Runtime") IsNot Nothing AndAlso prtQuote.PrintController.IsPreview Then
-            e.Graphics.PageUnit = GraphicsUnit.Display
-            e.Graphics.ScaleTransform(100 / 72, 100 / 72)
-        End If
+        PointUnits(e.Graphics, prtQuote)
         'Set up column position for columns 1, 3, 4 and 5
         col1 = leftmargin + inch * 180
         col3 = leftmargin + inch * 280

@@ -8,6 +8,19 @@ Imports Microsoft.Win32
 ''' through AreaPerimeter, so each price routine depends on Convert or SizeWarning having run first.
 ''' </summary>
 Module Common
+
+    ''' <summary>
+    ''' Sets a printed page's unit to points. Mono's preview places text in hundredths of an inch
+    ''' whatever the page unit (lines follow the unit): there, it draws in hundredths scaled to
+    ''' points.
+    ''' </summary>
+    Public Sub PointUnits(ByVal g As Graphics, ByVal doc As Printing.PrintDocument)
+        g.PageUnit = GraphicsUnit.Point
+        If Type.GetType("Mono.Runtime") IsNot Nothing AndAlso TypeOf doc.PrintController Is Printing.PreviewPrintController Then
+            g.PageUnit = GraphicsUnit.Display
+            g.ScaleTransform(100 / 72, 100 / 72)
+        End If
+    End Sub
     Friend arMountLabels As Array
     Friend arGlassLabels As Array
     Friend arSundLabels As Array

@@ -75,7 +75,7 @@ Partial Public Class frmPricing
         tday = "Date - " & Today.ToShortDateString
 
         'set point up to make units the same for printing or screen
-        e.Graphics.PageUnit = GraphicsUnit.Point
+        PointUnits(e.Graphics, prtPremQuote)
 
         'Get Company name and Address
         GetAddress(strCompany, strAddress, strContact, strAdd, strAdd1, strAdd2)

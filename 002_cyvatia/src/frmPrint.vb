@@ -322,7 +322,7 @@ Public Class frmPrint
         blnLh = CType(xSetting.GetSetting("User", "Options", "Letterhead", "false"), Boolean)
         blnLhImg = CType(xSetting.GetSetting("User", "Print", "LetterHeadImg", "false"), Boolean)
 
-        e.Graphics.PageUnit = GraphicsUnit.Point
+        PointUnits(e.Graphics, prtInv)
         'Get fonts from user settings
         GetFonts()
         sngTotal = 0
@@ -537,7 +537,7 @@ ErrPrint:
         stradb = ""
         Dim blnLh As Boolean = CType(xSetting.GetSetting("User", "Options", "Letterhead", "false"), Boolean)
 
-        e.Graphics.PageUnit = GraphicsUnit.Point
+        PointUnits(e.Graphics, prtWT)
         'Get fonts from user settings
 
         GetFonts()
