@@ -16,7 +16,7 @@ Module Common
     ''' </summary>
     Public Sub PointUnits(ByVal g As Graphics, ByVal doc As Printing.PrintDocument)
         g.PageUnit = GraphicsUnit.Point
-        If Type.GetType("Mono.Runtime") IsNot Nothing AndAlso TypeOf doc.PrintController Is Printing.PreviewPrintController Then
+        If Type.GetType("Mono.Runtime") IsNot Nothing AndAlso doc.PrintController.IsPreview Then
             g.PageUnit = GraphicsUnit.Display
             g.ScaleTransform(100 / 72, 100 / 72)
         End If

@@ -43,7 +43,7 @@ Public Class BasicTests
     End Function
 
     <Fact>
-    Public Sub BasicPricesAFrameShowsItsBreakdownAndPrintsTheQuote()
+    Public Sub BasicPricesAFrameShowsItsBreakdownPrintsAndPreviewsTheQuote()
         Dim marker As String = "Basic quote " & Guid.NewGuid().ToString("N")
         Dim b As cyvatia.Basic = BasicScreen()
         xReg.SaveSetting("User", "Options", "Footer", marker)
@@ -62,11 +62,28 @@ Public Class BasicTests
                                               End Sub)
             b.mnuQuantity.PerformClick()
             b.mnuQuote.PerformClick()
+            Dim printer As String = ""
+            Dim page As Bitmap = Nothing
+            modal.OnForm(Of cyvatia.MyPrintPreviewDialogWithPrinterSelect)(Sub(f)
+                                                                              printer = f.Controls.OfType(Of ToolStrip)().SelectMany(Function(t) t.Items.Cast(Of ToolStripItem)()).Single(Function(i) i.Name = "btPrinter").Text
+                                                                              ' As Mono's preview renders its pages.
+                                                                              Dim preview As New Printing.PreviewPrintController
+                                                                              f.Document.PrintController = New PrintControllerWithStatusDialog(preview)
+                                                                              f.Document.Print()
+                                                                              page = CType(preview.GetPreviewPageInfo()(0).Image, Bitmap)
+                                                                              f.Close()
+                                                                          End Sub)
+            b.Button1.PerformClick()
+            Assert.Equal("Choose Printer", printer)
             Assert.Empty(modal.Texts)
+            ' The notes (blue, at the left) lie below the footer line (the lowest dark row across the middle), as on paper.
+            Dim lineY As Integer = Enumerable.Range(0, page.Height).Last(Function(y) page.GetPixel(page.Width \ 2, y).GetBrightness() < 0.3)
+            Dim notesY As Integer = Enumerable.Range(0, page.Height).Last(Function(y) Enumerable.Range(0, page.Width \ 4).Any(Function(x) page.GetPixel(x, y).B > 150 AndAlso page.GetPixel(x, y).R < 100))
+            Assert.InRange(notesY, lineY, lineY + page.Height \ 20)
         End Using
         Assert.Contains("Frame -  £34.63", breakdown)
         Assert.Contains("At least 2.19 metres of moulding", breakdown)
-        Assert.Equal("2", xReg.GetSetting("V4", "Quotes", "Num"))
+        Assert.Equal("3", xReg.GetSetting("V4", "Quotes", "Num"))
         Dim quote As String = PrintedText(marker)
         Assert.Contains("Quotation - 1", quote)
         Assert.Contains("Rebate size - 16 x 20 Inches", quote)
