@@ -236,7 +236,7 @@ Public Class PRNListView
 
         ' Mono's printer places text as if the page unit were points, whatever it is (lines and
         ' boxes follow the unit): there, draw in points scaled to hundredths of an inch.
-        If Type.GetType("Mono.Runtime") IsNot Nothing AndAlso Not TypeOf PD.PrintController Is PreviewPrintController Then
+        If Type.GetType("Mono.Runtime") IsNot Nothing AndAlso Not PD.PrintController.IsPreview Then
             e.Graphics.PageUnit = GraphicsUnit.Point
             e.Graphics.ScaleTransform(0.72F, 0.72F)
         End If
