@@ -234,12 +234,7 @@ Public Class PRNListView
         ' last page, so the next document starts at the first row.
         Static startrow As Integer  '+++++++++ row number of start row of next printed page
 
-        ' Mono's printer places text as if the page unit were points, whatever it is (lines and
-        ' boxes follow the unit): there, draw in points scaled to hundredths of an inch.
-        If Type.GetType("Mono.Runtime") IsNot Nothing AndAlso Not PD.PrintController.IsPreview Then
-            e.Graphics.PageUnit = GraphicsUnit.Point
-            e.Graphics.ScaleTransform(0.72F, 0.72F)
-        End If
+        HundredthsOnMonoPrinter(e.Graphics, PD)
 
         ' Print sets PageNo to 0, so the first page is numbered 1.
         PageNo += 1                                            '++++++++ page number

@@ -79,12 +79,7 @@ Public Class PRNTextBox
         '            if not; then check remaining height
         '-----------------------------------------------------------------------------------------
 
-        ' Mono's printer places text as if the page unit were points, whatever it is (lines and
-        ' boxes follow the unit): there, draw in points scaled to hundredths of an inch.
-        If Type.GetType("Mono.Runtime") IsNot Nothing AndAlso Not PD.PrintController.IsPreview Then
-            e.Graphics.PageUnit = GraphicsUnit.Point
-            e.Graphics.ScaleTransform(0.72F, 0.72F)
-        End If
+        HundredthsOnMonoPrinter(e.Graphics, PD)
 
         '               VARIABLES kept between pages
         Static iChars As Integer        ' position in the text, when WordWrap is set
