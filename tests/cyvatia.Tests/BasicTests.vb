@@ -27,21 +27,6 @@ Public Class BasicTests
         Return b
     End Function
 
-    ''' <summary>The text of the PDF printer's (CUPS-PDF's, in ~/PDF of the user) first page holding marker.</summary>
-    Private Shared Function PrintedText(ByVal marker As String) As String
-        Dim dir As String = Path.Combine(File.ReadAllLines("/etc/passwd").First(Function(l) l.StartsWith(Environment.UserName & ":")).Split(":"c)(5), "PDF")
-        For i As Integer = 1 To 120
-            For Each pdf As String In If(Directory.Exists(dir), Directory.GetFiles(dir, "*.pdf"), {})
-                Shell("pdftotext """ & pdf & """ """ & pdf & ".txt""", AppWinStyle.Hide, True)
-                Dim text As String = If(File.Exists(pdf & ".txt"), File.ReadAllText(pdf & ".txt"), "")
-                File.Delete(pdf & ".txt")
-                If text.Contains(marker) Then Return text
-            Next
-            Threading.Thread.Sleep(500)
-        Next
-        Return ""
-    End Function
-
     <Fact>
     Public Sub BasicPricesAFrameShowsItsBreakdownPrintsAndPreviewsTheQuote()
         Dim marker As String = "Basic quote " & Guid.NewGuid().ToString("N")

@@ -39,6 +39,21 @@ Public Class ListsTests
     End Sub
 
     <Fact>
+    Public Sub PrintedListHoldsTheViewsTitleAndRows()
+        Dim marker As String = "Z" & Guid.NewGuid().ToString("N").Substring(0, 6)
+        db.SaveToDatabase("UPDATE Customers SET Name = '" & marker & "' WHERE CustID = 2")
+        Dim lst As New cyvatia.frmList
+        lst.mtsCurrWork.PerformClick()
+        Using modal As New Modal()
+            PrintFromPreview(modal)
+            lst.PrintToolStripMenuItem.PerformClick()
+        End Using
+        Dim printed As String = PrintedText(marker)
+        Assert.Contains("Current Work Tickets.", printed)
+        Assert.Contains(Column(lst, 1)(5), printed)
+    End Sub
+
+    <Fact>
     Public Sub MostUsedViewIsRebuiltOnReactivation()
         db.sqlUpdate({"Used"}, {"9"}, "Mouldings", "WHERE MolID = 'B215'")
         Dim lst As New cyvatia.frmList

@@ -8,7 +8,7 @@ Public Class Modal
 
     Public ReadOnly Texts As New List(Of String)
     Private ReadOnly answers As Queue(Of DialogResult)
-    Private ReadOnly actions As New List(Of KeyValuePair(Of Type, Action(Of Form)))
+    Private ReadOnly actions As New List(Of KeyValuePair(Of String, Action(Of Form)))
     Private ReadOnly seen As New HashSet(Of Form)
     Private WithEvents tmr As New Timer With {.Interval = 50}
 
@@ -18,7 +18,12 @@ Public Class Modal
     End Sub
 
     Public Sub OnForm(Of T As Form)(ByVal action As Action(Of T))
-        actions.Add(New KeyValuePair(Of Type, Action(Of Form))(GetType(T), Sub(f) action(CType(f, T))))
+        OnForm(GetType(T).FullName, Sub(f) action(CType(f, T)))
+    End Sub
+
+    ''' <summary>For a dialog whose type the tests can't name (a common dialog's form).</summary>
+    Public Sub OnForm(ByVal typeName As String, ByVal action As Action(Of Form))
+        actions.Add(New KeyValuePair(Of String, Action(Of Form))(typeName, action))
     End Sub
 
     Private Sub tmr_Tick(ByVal sender As Object, ByVal e As EventArgs) Handles tmr.Tick
@@ -30,7 +35,7 @@ Public Class Modal
                 f.DialogResult = If(answers.Count > 0, answers.Dequeue(), DialogResult.OK)
                 Exit For
             End If
-            Dim i As Integer = actions.FindIndex(Function(a) a.Key Is f.GetType())
+            Dim i As Integer = actions.FindIndex(Function(a) a.Key = f.GetType().FullName)
             If i >= 0 Then
                 seen.Add(f)
                 Dim act As Action(Of Form) = actions(i).Value

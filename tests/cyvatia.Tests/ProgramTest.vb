@@ -38,4 +38,30 @@ Public MustInherit Class ProgramTest
         Next
     End Sub
 
+    ''' <summary>The text of the PDF printer's (CUPS-PDF's, in ~/PDF of the user) first page holding marker.</summary>
+    Protected Shared Function PrintedText(ByVal marker As String) As String
+        Dim dir As String = Path.Combine(File.ReadAllLines("/etc/passwd").First(Function(l) l.StartsWith(Environment.UserName & ":")).Split(":"c)(5), "PDF")
+        For i As Integer = 1 To 120
+            For Each pdf As String In If(Directory.Exists(dir), Directory.GetFiles(dir, "*.pdf"), {})
+                Shell("pdftotext """ & pdf & """ """ & pdf & ".txt""", AppWinStyle.Hide, True)
+                Dim text As String = If(File.Exists(pdf & ".txt"), File.ReadAllText(pdf & ".txt"), "")
+                File.Delete(pdf & ".txt")
+                If text.Contains(marker) Then Return text
+            Next
+            Threading.Thread.Sleep(500)
+        Next
+        Return ""
+    End Function
+
+    ''' <summary>Accepts page setup, then prints from the preview's own Print button, as a user does.</summary>
+    Protected Shared Sub PrintFromPreview(ByVal modal As Modal)
+        modal.OnForm("System.Windows.Forms.CommonDialog+DialogForm", Sub(f) f.DialogResult = DialogResult.OK)
+        modal.OnForm(Of PrintPreviewDialog)(Sub(f)
+                                                 Dim bar As ToolBar = f.Controls.OfType(Of ToolBar)().First()
+                                                 Dim print As ToolBarButton = bar.Buttons.Cast(Of ToolBarButton)().First(Function(b) b.ToolTipText = "Print")
+                                                 GetType(ToolBar).GetMethod("OnButtonClick", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).Invoke(bar, {New ToolBarButtonClickEventArgs(print)})
+                                                 f.Close()
+                                             End Sub)
+    End Sub
+
 End Class
