@@ -93,7 +93,7 @@ Public Class MyPrintPreviewDialogWithPrinterSelect
     End Sub
 
     Private Sub MyPrintPreviewDialogWithPrinterSelect_FormClosed(ByVal sender As Object, ByVal e As System.Windows.Forms.FormClosedEventArgs) Handles Me.FormClosed
-
+        PrintPreviewControl.Document.PrintController = New StandardPrintController 'so its next Print prints
     End Sub
 
     'manuip0late the size and position of the form as required

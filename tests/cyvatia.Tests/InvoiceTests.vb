@@ -71,4 +71,25 @@ Public Class InvoiceTests
         Assert.Contains(pdf, File.ReadAllLines(log))
     End Sub
 
+    <Fact>
+    Public Sub TicketsPreviewedThenPrintedReachThePrinter()
+        Dim marker As String = "PV" & Now.Ticks Mod 1000000
+        db.SaveToDatabase("INSERT INTO WorkTickets (InvNum, CustID, Cost, MolID, Mount, Glass, Rebate, Description, DateCollected, DateReceived, Collected, Completed, Quantity, Mol2ID, Deposit) " &
+                          "VALUES (7, 2, 40, 'A102', 'None, ', 'None', '300 X 200Mm', '" & marker & "', #2026,12,24#, #2026,12,17#, False, False, 1, '', 0)")
+        cyvatia.intInvPrint = 7
+        Dim f As New cyvatia.frmPrint
+        Using modal As New Modal()
+            modal.OnForm(Of cyvatia.MyPrintPreviewDialogWithPrinterSelect)(Sub(p)
+                                                                               p.PrintPreviewControl.Refresh()
+                                                                               p.Close()
+                                                                           End Sub)
+            f.Show()
+            f.nudPrint.Text = "0"
+            f.gbtPrevWt.PerformClick()
+            f.gbtPrint.PerformClick()
+            Assert.Empty(modal.Texts)
+        End Using
+        Assert.Contains(marker, PrintedText(marker))
+    End Sub
+
 End Class
