@@ -398,7 +398,7 @@ Partial Public Class frmPricing
 
         Call Backup(blnBackupOk)
         ' A failed backup keeps the form open.
-        If Not blnBackupOk Then e.Cancel = True
+        If Not blnBackupOk Then e.Cancel = True : Exit Sub
 
         CloseConnection(cnnV3)
         KillFiles()

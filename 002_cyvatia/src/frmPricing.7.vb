@@ -111,8 +111,7 @@ Partial Public Class frmPricing
         If MyHeight < 550 Then MyHeight = 550
         If MyWidth < 350 Then MyWidth = 350
 
-        Me.Height = MyHeight
-        Me.Width = MyWidth
+        Me.Size = New Size(MyWidth, MyHeight)
 
         Application.DoEvents()
 

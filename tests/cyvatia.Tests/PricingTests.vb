@@ -288,7 +288,11 @@ Public Class PricingTests
         Directory.CreateDirectory(folder)
         Dim reg As New cyvatia.xmlReg(True)
         reg.SaveSetting("V4", "Options", "Backup", folder)
+        reg.SaveSetting("V4", "Prog", "MeHeight", "847")
+        reg.SaveSetting("V4", "Prog", "MeWidth", "600")
         Dim frm As cyvatia.frmPricing = Premier()
+        Application.DoEvents()
+        Assert.Equal(New Size(600, 847), frm.Size)
         frm.txtX.Text = "10"
         frm.txtY.Text = "8"
         frm.gbtPrice.PerformClick()
@@ -302,6 +306,24 @@ Public Class PricingTests
         Assert.Equal({"User.xml", "V3.mdb"}, Directory.GetFiles(folder).Select(Function(p) Path.GetFileName(p)).OrderBy(Function(n) n, StringComparer.Ordinal))
         Assert.Equal({frm.Location.X.ToString(), frm.Location.Y.ToString(), frm.Height.ToString()}, {reg.GetSetting("V4", "Prog", "LocationX", ""), reg.GetSetting("V4", "Prog", "LocationY", ""), reg.GetSetting("V4", "Prog", "MeHeight", "")})
         Directory.Delete(folder, True)
+    End Sub
+
+    <Fact>
+    Public Sub ExitRefusedForAMissingBackupSavesNothing()
+        Dim reg As New cyvatia.xmlReg(True)
+        reg.SaveSetting("V4", "Options", "Backup", Path.Combine(Path.GetTempPath(), "cyvatia-no-such-folder"))
+        Dim frm As cyvatia.frmPricing = Premier()
+        frm.txtX.Text = "10"
+        frm.txtY.Text = "8"
+        frm.gbtPrice.PerformClick()
+        Dim e As New FormClosingEventArgs(CloseReason.UserClosing, False)
+        ' Yes to exit, No to closing without the backup and without its copy.
+        Using modal As New Modal(DialogResult.Yes, DialogResult.No, DialogResult.No)
+            GetType(cyvatia.frmPricing).GetMethod("frmPricing_FormClosing", BindingFlags.NonPublic Or BindingFlags.Instance).Invoke(frm, {frm, e})
+            Assert.StartsWith("Unable to find Backup location", modal.Texts(1))
+        End Using
+        Assert.True(e.Cancel)
+        Assert.Equal("", reg.GetSetting("V4", "Prog", "Stat", ""))
     End Sub
 
     <Fact>
