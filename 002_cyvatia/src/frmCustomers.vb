@@ -64,6 +64,7 @@ Public Class frmCustomers
         lblDateRes.Text = ""
         lblJobsRes.Text = ""
         lblTotRes.Text = ""
+        lblEarlRes.Text = ""
 
     End Sub
 
@@ -451,6 +452,7 @@ Public Class frmCustomers
 
         'adds a new record.
 
+        blEn = New Boolean() {gbtFirst.Enabled, gbtBack.Enabled, gbtNext.Enabled, gbtLast.Enabled}
         LockButtons()
         EmptyBoxes()
         EmptyStats()
@@ -667,8 +669,7 @@ Public Class frmCustomers
 
         UnLockButtons()
         WhiteBoxes()
-        ' After an Add these are the states saved by the last Edit, or all False if there was
-        ' none.
+        ' The states saved by Edit or Add.
         gbtFirst.Enabled = blEn(0)
         gbtBack.Enabled = blEn(1)
         gbtNext.Enabled = blEn(2)

@@ -101,6 +101,25 @@ Public Class ListsTests
     End Sub
 
     <Fact>
+    Public Sub CustomerWithoutJobsShowsNoDatesAndBrowsingGoesOnAfterAnAdd()
+        Dim cust As New cyvatia.frmCustomers
+        cust.Show()
+        Assert.Equal(Today.ToString("dd/MM/yyyy"), cust.lblEarlRes.Text)
+        cust.gbtNext.PerformClick()
+        Assert.Equal({"Lindqvist", "", ""}, {cust.txtName.Text, cust.lblDateRes.Text, cust.lblEarlRes.Text})
+        cust.gbtAdd.PerformClick()
+        cust.txtName.Text = "Patel"
+        cust.txtStreet.Text = "5 High Street"
+        cust.txtTown.Text = "York"
+        Using modal As New Modal()
+            cust.gbtSave.PerformClick()
+            Assert.Equal({"New Record (Patel) added."}, modal.Texts)
+        End Using
+        cust.gbtNext.PerformClick()
+        Assert.Equal("Lindqvist", cust.txtName.Text)
+    End Sub
+
+    <Fact>
     Public Sub MouldingShowsTheUsersWasteForNone()
         cyvatia.xSetting.SaveSetting("User", "Options", "Waste", "15")
         db.sqlUpdate({"Waste"}, {"0"}, "Mouldings", "WHERE MolID = 'B215'")
