@@ -415,7 +415,7 @@ Partial Class frmList
         '
         'tstMol
         '
-        Me.tstMol.AutoSize = False
+        Me.tstMol.TextBox.MinimumSize = New System.Drawing.Size(132, 0)
         Me.tstMol.BackColor = System.Drawing.Color.Yellow
         Me.tstMol.CharacterCasing = System.Windows.Forms.CharacterCasing.Upper
         Me.tstMol.Font = New System.Drawing.Font("Tahoma", 9.0!, System.Drawing.FontStyle.Bold)

@@ -908,10 +908,10 @@ Public Class frmList
                 Dim frm1 As New frmMouldings
                 Try
                     frm1.StartPosition = FormStartPosition.CenterScreen
-                    ' Shown modeless, so this list stays usable and is rebuilt each time it is
-                    ' reactivated.
-                    frm1.Show()
-                    frm1.gbtAdd.PerformClick()          'activate the add btn
+                    ' Shown as a dialog of this list, which is rebuilt when it is reactivated.
+                    AddHandler frm1.Shown, Sub() frm1.gbtAdd.PerformClick()          'activate the add btn
+                    frm1.ShowDialog()
+                    frm1.Dispose()
                 Catch exc As Exception
                     MsgBox("There was a problem loading the Mouldings form -" & vbNewLine & "Try closing the program and restarting it." & vbNewLine & exc.Message, vbInformation)
                 End Try
@@ -920,8 +920,9 @@ Public Class frmList
                 Dim frm1 As New frmCustomers
                 Try
                     frm1.StartPosition = FormStartPosition.CenterScreen
-                    frm1.Show()
-                    frm1.gbtAdd.PerformClick()          'activate the add btn
+                    AddHandler frm1.Shown, Sub() frm1.gbtAdd.PerformClick()          'activate the add btn
+                    frm1.ShowDialog()
+                    frm1.Dispose()
                 Catch exc As Exception
                     MsgBox("There was a problem loading the Customers form -" & vbNewLine & "Try closing the program and restarting it." & vbNewLine & exc.Message, vbInformation)
                 End Try
@@ -931,8 +932,9 @@ Public Class frmList
                 Dim frm1 As New frmMounts
                 Try
                     frm1.StartPosition = FormStartPosition.CenterScreen
-                    frm1.Show()
-                    frm1.gbtAdd.PerformClick()          'activate the add btn
+                    AddHandler frm1.Shown, Sub() frm1.gbtAdd.PerformClick()          'activate the add btn
+                    frm1.ShowDialog()
+                    frm1.Dispose()
                 Catch exc As Exception
                     MsgBox("There was a problem loading the Mount form -" & vbNewLine & "Try closing the program and restarting it." & vbNewLine & exc.Message, vbInformation)
                 End Try

@@ -66,6 +66,66 @@ Public Class ListsTests
     End Sub
 
     <Fact>
+    Public Sub MouldingFindBoxTakesAClickAndOpensTheCodeOnEnter()
+        cyvatia.strView = "Mouldings"
+        Dim lst As New cyvatia.frmList
+        lst.Show()
+        ' A click in the middle of the yellow band lands in the box.
+        Assert.InRange(lst.tstMol.TextBox.Width, lst.tstMol.Width \ 2, lst.tstMol.Width)
+        Dim shown As String = ""
+        Using modal As New Modal()
+            modal.OnForm(Of cyvatia.frmMouldings)(Sub(f)
+                                                      shown = f.txtMolId.Text
+                                                      f.Close()
+                                                  End Sub)
+            lst.tstMol.Text = "B210"
+            lst.tstMol.TextBox.GetType().GetMethod("OnKeyPress", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).Invoke(lst.tstMol.TextBox, {New KeyPressEventArgs(ChrW(Keys.Return))})
+        End Using
+        Assert.Equal("B210", shown)
+    End Sub
+
+    <Fact>
+    Public Sub NewRecordFromEachListOpensAFormThatAddsIt()
+        Dim lst As New cyvatia.frmList
+        lst.Show()
+        Using modal As New Modal()
+            cyvatia.strView = "Mouldings"
+            modal.OnForm(Of cyvatia.frmMouldings)(Sub(f)
+                                                      f.txtMolId.Text = "D400"
+                                                      f.cboSupplier.Text = "Carrow Supplies"
+                                                      f.txtSupplierNum.Text = "SN-1"
+                                                      f.txtWidth.Text = "25"
+                                                      f.txtPrice.Text = "3.2"
+                                                      f.gbtSave.PerformClick()
+                                                      f.Close()
+                                                  End Sub)
+            lst.mtsNewRecord.PerformClick()
+            cyvatia.strView = "Mounts"
+            modal.OnForm(Of cyvatia.frmMounts)(Sub(f)
+                                                   f.txtId.Text = "SAGE"
+                                                   f.txtSupp.Text = "Carrow Supplies"
+                                                   f.txtSuppNum.Text = "M-120"
+                                                   f.txtType.Text = "Standard"
+                                                   f.gbtSave.PerformClick()
+                                                   f.Close()
+                                               End Sub)
+            lst.mtsNewRecord.PerformClick()
+            cyvatia.strView = "Customers"
+            modal.OnForm(Of cyvatia.frmCustomers)(Sub(f)
+                                                      f.txtName.Text = "Patel"
+                                                      f.txtStreet.Text = "5 High Street"
+                                                      f.txtTown.Text = "York"
+                                                      f.gbtSave.PerformClick()
+                                                      f.Close()
+                                                  End Sub)
+            lst.mtsNewRecord.PerformClick()
+        End Using
+        Assert.NotNull(db.sqlSelect("SELECT * FROM Mouldings WHERE MolID = 'D400'"))
+        Assert.NotNull(db.sqlSelect("SELECT * FROM MountBd WHERE MountBd = 'SAGE'"))
+        Assert.NotNull(db.sqlSelect("SELECT * FROM Customers WHERE Name = 'Patel'"))
+    End Sub
+
+    <Fact>
     Public Sub EditedTicketKeepsACostOverAThousand()
         cyvatia.strSql = "SELECT WorkTickets.*, Customers.* FROM Customers INNER JOIN WorkTickets ON Customers.CustID = WorkTickets.CustID WHERE WorkTicketID = 1"
         Dim wt As New cyvatia.frmWorkTickets
