@@ -414,6 +414,7 @@ PastDbCheck:
         Try
             f.StartPosition = FormStartPosition.CenterParent
             f.ShowDialog()
+            f.Dispose()
         Catch ex As Exception
             MsgBox("There was a problem loading the Customise Labels form -" & vbCrLf & _
                         "Try closing the program and restarting it." & vbCrLf & ex.Message, _
@@ -425,6 +426,7 @@ PastDbCheck:
         Try
             f.StartPosition = FormStartPosition.CenterParent
             f.ShowDialog()
+            f.Dispose()
         Catch ex As Exception
             MsgBox("There was a problem loading the Values form -" & vbCrLf & _
                         "Try closing the program and restarting it." & vbCrLf & ex.Message, _
@@ -441,6 +443,7 @@ PastDbCheck:
             With f
                 .StartPosition = FormStartPosition.CenterParent
                 .ShowDialog()
+                .Dispose()
             End With
         Catch ex As Exception
             MsgBox("There was a problem loading the Moulding Lengths form -" & vbCrLf & _
@@ -580,6 +583,7 @@ PastDbCheck:
         With f
             .StartPosition = FormStartPosition.CenterParent
             .ShowDialog()
+            .Dispose()
         End With
     End Sub
     Private Sub mnuHelp_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles mnuHelp.Click
@@ -1056,6 +1060,7 @@ PastDbCheck:
         With f
             .StartPosition = FormStartPosition.CenterParent
             .ShowDialog()
+            .Dispose()
         End With
     End Sub
 

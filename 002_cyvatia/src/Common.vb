@@ -396,6 +396,7 @@ Module Common
                 ' A zero sngExCost after the dialog is taken as nothing entered, and no line is
                 ' added.
                 If sngExCost = 0 Then
+                    frm.Dispose()
                     frm = Nothing
                     Exit Sub
                 Else
@@ -415,6 +416,7 @@ Module Common
                         End If
                     End If
                 End If
+                frm.Dispose()
                 frm = Nothing
             Case "None"
                 Exit Sub 'option to remove sundry added by mistake

@@ -311,6 +311,7 @@ Public Class frmArchive
         Dim frmMerge As New frmMergeCust
         ' Shown modally, so this dialog stays blocked until the merge form closes.
         frmMerge.ShowDialog()
+        frmMerge.Dispose()
     End Sub
 
 
@@ -386,6 +387,7 @@ Public Class frmArchive
             frmSupp.ShowDialog()
 
             Dim strNew As String, strOldSupp As String = frmSupp.cboSupplier.SelectedItem
+            frmSupp.Dispose()
             ' The default " " lets the two exits be told apart. Cancel returns "", while OK with
             ' the default untouched returns " ".
             strNew = InputBox("Enter new name for " & strOldSupp & " mouldings.", "Moulding Supplier", " ")

@@ -335,6 +335,7 @@ Public Class frmBasicOptions
         With ExUpdate
             .StartPosition = FormStartPosition.CenterParent
             .ShowDialog()
+            .Dispose()
         End With
     End Sub
 End Class

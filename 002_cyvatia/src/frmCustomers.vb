@@ -705,11 +705,13 @@ Public Class frmCustomers
         ' An empty ID means the search closed without a customer being chosen.
         If SearchForm.strSearchCustId = "" Then
             MsgBox("Customer not selected.")
+            SearchForm.Dispose()
             Exit Sub
         End If
 
         strCustSql = "SELECT * FROM Customers WHERE CustID = " _
                     & CInt(SearchForm.strSearchCustId) & ""
+        SearchForm.Dispose()
 
         GetData(strCustSql)
 

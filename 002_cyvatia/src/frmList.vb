@@ -624,6 +624,7 @@ Public Class frmList
             NewForm.StartPosition = FormStartPosition.CenterParent
             ' Modal, so this form reactivates and rebuilds its list when the dialog closes.
             NewForm.ShowDialog()
+            NewForm.Dispose()
         Catch exc As Exception
             MsgBox("There was a problem loading the WorkTickets form -" & vbNewLine & "Try closing the program and restarting it." & vbNewLine & exc.Message, vbInformation)
         End Try
@@ -636,6 +637,7 @@ Public Class frmList
         Try
             NewForm.StartPosition = FormStartPosition.CenterParent
             NewForm.ShowDialog()
+            NewForm.Dispose()
             tstMol.Focus()
         Catch exc As Exception
             MsgBox("There was a problem loading the Mouldings form -" & vbNewLine & "Try closing the program and restarting it." & vbNewLine & exc.Message, vbInformation)
@@ -649,6 +651,7 @@ Public Class frmList
         Try
             NewForm.StartPosition = FormStartPosition.CenterParent
             NewForm.ShowDialog()
+            NewForm.Dispose()
         Catch exc As Exception
             MsgBox("There was a problem loading the Customers form -" & vbNewLine & "Try closing the program and restarting it." & vbNewLine & exc.Message, vbInformation)
         End Try
@@ -661,6 +664,7 @@ Public Class frmList
         Try
             NewForm.StartPosition = FormStartPosition.CenterParent
             NewForm.ShowDialog()
+            NewForm.Dispose()
         Catch exc As Exception
             MsgBox("There was a problem loading the Mount form -" & vbNewLine & "Try closing the program and restarting it." & vbNewLine & exc.Message, vbInformation)
         End Try
@@ -836,6 +840,7 @@ Public Class frmList
                 Try
                     frm1.StartPosition = FormStartPosition.CenterParent
                     frm1.ShowDialog()
+                    frm1.Dispose()
 
                 Catch exc As Exception
                     MsgBox("Unable to load the 'Find WorkTicket' form." & vbNewLine & exc.Message, vbInformation)
@@ -898,6 +903,7 @@ Public Class frmList
         strSqlMolSupp = "SELECT MolID,Supplier, [Supplier No], Price, Stock" & _
                 " FROM Mouldings  WHERE Supplier = '" & Replace(frm1.cboSupplier.SelectedItem.ToString(), "'", "''") & _
                 "'" & "ORDER BY MolID"
+        frm1.Dispose()
         MolList(strSqlMolSupp, " " & strMolSupp & " mouldings")
     End Sub
 
@@ -1234,6 +1240,7 @@ Public Class frmList
         frm1.ShowDialog()
         ' strItem is a form field; RefreshList reuses it to rebuild this view on reactivation.
         strItem = frm1.cboSupplier.SelectedItem.ToString()
+        frm1.Dispose()
         strSQLView = "SELECT WorkTickets.WorkTicketID, WorkTickets.Cost, WorkTickets.Rebate, WorkTickets.Description, " & _
              "WorkTickets.Quantity, WorkTickets.Other, WorkTickets.DateCollected, WorkTickets.Completed, WorkTickets.Collected, " & _
              "Customers.Name, Customers.PhoneNumber FROM Customers INNER JOIN WorkTickets " & _
@@ -1258,6 +1265,7 @@ Public Class frmList
         frm1.StartPosition = FormStartPosition.CenterParent
         frm1.ShowDialog()
         strItem = frm1.cboSupplier.SelectedItem.ToString()
+        frm1.Dispose()
         strSQLView = "SELECT WorkTickets.WorkTicketID, WorkTickets.Cost, WorkTickets.Rebate, WorkTickets.Description, " & _
              "WorkTickets.Glass, WorkTickets.Quantity, WorkTickets.DateCollected, WorkTickets.Completed, WorkTickets.Collected, Customers.Name, " & _
              "Customers.PhoneNumber FROM Customers INNER JOIN WorkTickets " & _
@@ -1283,6 +1291,7 @@ Public Class frmList
         frm1.StartPosition = FormStartPosition.CenterParent
         frm1.ShowDialog()
         strItem = frm1.cboSupplier.SelectedItem.ToString()
+        frm1.Dispose()
         strSQLView = "SELECT WorkTickets.WorkTicketID, WorkTickets.Cost, WorkTickets.Rebate, WorkTickets.Description, " & _
              "WorkTickets.Mount, WorkTickets.Quantity, WorkTickets.DateCollected, WorkTickets.Completed, WorkTickets.Collected, Customers.Name, " & _
              "Customers.PhoneNumber FROM Customers INNER JOIN WorkTickets " & _
@@ -1311,6 +1320,7 @@ Public Class frmList
         End With
 
         strItem = Trim(frm1.txtMolItem.Text)
+        frm1.Dispose()
         strSQLView = "SELECT WorkTickets.WorkTicketID, WorkTickets.Cost, WorkTickets.Rebate, WorkTickets.Description, " & _
              "WorkTickets.MolID, WorkTickets.Quantity, WorkTickets.DateCollected, WorkTickets.Completed, WorkTickets.Collected, Customers.Name, " & _
              "Customers.PhoneNumber FROM Customers INNER JOIN WorkTickets " & _
@@ -1380,6 +1390,7 @@ Public Class frmList
         frm.StartPosition = FormStartPosition.CenterParent
         frm.ShowDialog()
         strItem = frm.cboLocation.Text
+        frm.Dispose()
         ' An empty location leaves the current list in place.
         If strItem = "" Then Exit Sub
 

@@ -98,6 +98,7 @@ Public Class frmMolLengths
 		Try
 			ofrmForm.StartPosition = FormStartPosition.CenterParent
 			ofrmForm.ShowDialog()
+			ofrmForm.Dispose()
 		Catch ex As Exception
 			MsgBox("There was a problem loading the Supplier Number form -" & vbCrLf & ex.Message, MsgBoxStyle.Information)
 			Exit Sub

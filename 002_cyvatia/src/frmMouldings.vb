@@ -576,6 +576,7 @@ Public Class frmMouldings
         Try
             frm.StartPosition = FormStartPosition.CenterParent
             frm.ShowDialog()
+            frm.Dispose()
         Catch exp As Exception
             MsgBox("There was a problem loading the Supplier Number form -" & vbCrLf _
                    & exp.Message, MsgBoxStyle.Information)

@@ -739,6 +739,7 @@ Public Class frmOptions
         With New Update
             .StartPosition = FormStartPosition.CenterParent
             .ShowDialog()
+            .Dispose()
         End With
     End Sub
     Private Sub gbtUpper_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles gbtUpper.Click
@@ -847,6 +848,7 @@ Public Class frmOptions
         Try
             frmArch.StartPosition = FormStartPosition.CenterParent
             frmArch.ShowDialog()
+            frmArch.Dispose()
         Catch ex As Exception
             MsgBox("There was a problem loading the Archive form," & vbCrLf & ex.Message, MsgBoxStyle.Information)
             Exit Sub
@@ -855,6 +857,7 @@ Public Class frmOptions
     Private Sub gbtSetPW_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles gbtSetPW.Click
         Dim frmPW As New frmSetPW
         frmPW.ShowDialog()
+        frmPW.Dispose()
     End Sub
 
     ''' <summary>

@@ -54,6 +54,7 @@ Partial Public Class frmPricing
 
 			Dim frmPassword As frmPassword = New frmPassword
 			frmPassword.ShowDialog()
+			frmPassword.Dispose()
 
 
 			' blnPWok is read after the password dialog closes. The form opens only when it is
@@ -73,6 +74,7 @@ Partial Public Class frmPricing
 			End If
 
 		End If
+		frmCustomise.Dispose()
 
 	End Sub
 
@@ -97,6 +99,7 @@ Partial Public Class frmPricing
 		Else
 			Dim frmPassword As frmPassword = New frmPassword
 			frmPassword.ShowDialog()
+			frmPassword.Dispose()
 
 			If blnPWok = True Then
 				Try
@@ -112,6 +115,7 @@ Partial Public Class frmPricing
 			End If
 
 		End If
+		frmValues.Dispose()
 	End Sub
 
 	Private Sub cboSundries_SelectedIndexChanged(ByVal sender As Object, _
@@ -224,6 +228,7 @@ Partial Public Class frmPricing
 		Try
 			frmMolLengths.StartPosition = FormStartPosition.CenterParent
 			frmMolLengths.ShowDialog()
+			frmMolLengths.Dispose()
 
 		Catch exc As Exception
 			MsgBox("There was a problem loading the Moulding Lengths form -" + _
@@ -361,6 +366,7 @@ Partial Public Class frmPricing
 		' character.
 		clArTemp.Location = strWS
 
+		frmDescn.Dispose()
 		frmDescn = Nothing
 		''finally add to arrayList
 		If Me.txtPrice.BackColor <> Color.PaleGoldenrod Then
@@ -442,6 +448,7 @@ Partial Public Class frmPricing
 		Try
 			frmList.StartPosition = FormStartPosition.CenterParent
 			frmList.ShowDialog()
+			frmList.Dispose()
 
 		Catch exc As Exception
 			MsgBox("There was a problem loading the Mouldings list -" + _
@@ -460,6 +467,7 @@ Partial Public Class frmPricing
 		Try
 			frmCustomers.StartPosition = FormStartPosition.CenterParent
 			frmCustomers.ShowDialog()
+			frmCustomers.Dispose()
 		Catch exc As Exception
 			MsgBox("There was a problem loading the Customers records -" + _
 			ControlChars.CrLf + _
@@ -485,6 +493,7 @@ Partial Public Class frmPricing
 		Try
 			FrmList.StartPosition = FormStartPosition.CenterParent
 			FrmList.ShowDialog()
+			FrmList.Dispose()
 		Catch exc As Exception
 			MsgBox("There was a problem loading the Work Ticket list -" + _
 			ControlChars.CrLf + _

@@ -38,6 +38,7 @@ Partial Public Class frmPricing
             frm2.StartPosition = FormStartPosition.CenterParent
 
             frm2.ShowDialog()
+            frm2.Dispose()
 
 
             ' An empty string means no details were entered, and Save stays disabled. "Cancelled"
@@ -232,6 +233,7 @@ Partial Public Class frmPricing
             xSetting.SaveSetting("User", "Options", "InvNum", (intInv + 1).ToString)
             frm.StartPosition = FormStartPosition.CenterParent
             frm.ShowDialog()
+            frm.Dispose()
             ' When printing is cancelled, the flag and the saved IDs are cleared for the next
             ' save.
             If blnCancelPrint = True Then blnCancelPrint = False : _
@@ -264,6 +266,7 @@ Partial Public Class frmPricing
         Else
             Dim frm2 As New frmPassword
             frm2.ShowDialog()
+            frm2.Dispose()
             ' blnPWok has to be set true by the password form before Options opens.
             If blnPWok = True Then
                 Try
@@ -275,6 +278,7 @@ Partial Public Class frmPricing
                 End Try
             End If
         End If
+        frm.Dispose()
 
     End Sub
 
@@ -350,6 +354,7 @@ Partial Public Class frmPricing
         Try
             frm.StartPosition = FormStartPosition.CenterParent
             frm.ShowDialog()
+            frm.Dispose()
 
         Catch ex As Exception
             MsgBox("There was a problem loading the Supplier Number form -" & _

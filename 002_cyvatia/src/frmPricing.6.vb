@@ -301,6 +301,7 @@ Partial Public Class frmPricing
         Try
             mts.StartPosition = FormStartPosition.CenterParent
             mts.ShowDialog()
+            mts.Dispose()
         Catch ex As Exception
             MsgBox("There was a problem loading the Mounts list -" & _
                     vbCrLf & "Try closing the program and restarting it." & vbCrLf & ex.Message, MsgBoxStyle.Information)
@@ -421,6 +422,7 @@ Partial Public Class frmPricing
 
         Dim email As New GetEMail
         email.ShowDialog()
+        email.Dispose()
         ' No mail is sent when no address was entered in the dialog.
         If strEMailAddress = "" Then Exit Sub
         SendMail(strEMailAddress, "Quote for framing", strMain)
@@ -430,6 +432,7 @@ Partial Public Class frmPricing
         With New Update
             .StartPosition = FormStartPosition.CenterParent
             .ShowDialog()
+            .Dispose()
         End With
     End Sub
 

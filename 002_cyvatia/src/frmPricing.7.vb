@@ -140,6 +140,7 @@ Partial Public Class frmPricing
         With objMoulder
             .StartPosition = FormStartPosition.CenterParent
             .ShowDialog()
+            .Dispose()
         End With
 
     End Sub

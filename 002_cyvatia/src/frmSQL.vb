@@ -114,6 +114,7 @@ Public Class frmSQL
         Try
             frmJobs.StartPosition = FormStartPosition.CenterParent
             frmJobs.ShowDialog()
+            frmJobs.Dispose()
         Catch ex As Exception
             MsgBox("There was a problem loading the WorkTickets form -" & vbNewLine & "Try closing the program and restarting it." & vbNewLine & _
                     ex.Message, MsgBoxStyle.Information)
@@ -284,6 +285,7 @@ Public Class frmSQL
         Try
             frmSupp.StartPosition = FormStartPosition.CenterParent
             frmSupp.ShowDialog()
+            frmSupp.Dispose()
         Catch ex As Exception
             MsgBox("There was a problem loading the Supplier Number form -" & vbNewLine & ex.Message, MsgBoxStyle.Information)
             Exit Sub

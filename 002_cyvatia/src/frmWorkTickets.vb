@@ -924,6 +924,7 @@ NoMol1:
         Print.lblInvInfo.Text = "Invoice number " & intInvNumber & " and work ticket(s)" & vbNewLine & "from Work Ticket records."
 
         Print.ShowDialog()
+        Print.Dispose()
 
         ' When blnCancelPrint is set, it is reset and strPrintWtInv is kept; otherwise
         ' strPrintWtInv is cleared.
@@ -1146,9 +1147,11 @@ NoMol1:
             ' Cancel keeps the previous location text.
             If objLoc.DialogResult = Windows.Forms.DialogResult.Cancel Then
                 Me.lblLocation.Text = strPrev
+                objLoc.Dispose()
                 Exit Sub
             Else
                 Me.lblLocation.Text = objLoc.cboLocation.Text
+                objLoc.Dispose()
                 Exit Sub
             End If
         End If

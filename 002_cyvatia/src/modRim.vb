@@ -66,6 +66,7 @@ Module modRim
         If rim.CostPerMtr Then form.txtGCost.Text = rim.CostPerMtr
 
         form.ShowDialog()
+        form.Dispose()
 
         ' Stored in upper case, because MolMarkup and MolBase compare "GUEST" exactly.
         rim.MolId = "GUEST"
