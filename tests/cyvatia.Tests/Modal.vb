@@ -47,11 +47,16 @@ Public Class Modal
         Next
     End Sub
 
-    ''' <summary>Disposes the dialogs it answered too: left to the finalizer, a form fails there.</summary>
+    ''' <summary>
+    ''' Disposes the message boxes and common dialogs it answered, but not the program's dialogs nor
+    ''' what they own: those are the program's to dispose. Left to the finalizer, a dialog that owned
+    ''' a box lays itself out there and fails; disposing the box here would hide that.
+    ''' </summary>
     Public Sub Dispose() Implements IDisposable.Dispose
         tmr.Dispose()
+        Dim program As Reflection.Assembly = GetType(cyvatia.frmPricing).Assembly
         For Each f As Form In seen
-            f.Dispose()
+            If f.GetType().Assembly IsNot program AndAlso (f.Owner Is Nothing OrElse f.Owner.GetType().Assembly IsNot program) Then f.Dispose()
         Next
     End Sub
 

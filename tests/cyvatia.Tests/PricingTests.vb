@@ -160,6 +160,26 @@ Public Class PricingTests
     End Sub
 
     <Fact>
+    Public Sub MouldingLengthsBoxForAnUnknownCodeLeavesTheProgramRunning()
+        Dim frm As cyvatia.frmPricing = Premier()
+        ' The finalizer takes a round's dialog, box and fonts in any order; the program fell when a
+        ' font went first, within some ten rounds.
+        For i As Integer = 1 To 20
+            Using modal As New Modal()
+                modal.OnForm(Of cyvatia.frmMolLengths)(Sub(f)
+                                                           f.txtMolLength.Text = "Z999"
+                                                           f.gbtCost.PerformClick()
+                                                           f.gbtClose.PerformClick()
+                                                       End Sub)
+                frm.mtsMolLengths.PerformClick()
+                Assert.Equal({"Unable to find moulding!"}, modal.Texts)
+            End Using
+        Next
+        GC.Collect() : GC.WaitForPendingFinalizers() : GC.Collect()
+        Assert.True(frm.Visible)
+    End Sub
+
+    <Fact>
     Public Sub MouldingCodeComesFromCostAndWidth()
         Dim f As New cyvatia.Moulding_Code
         f.Show()
@@ -349,6 +369,7 @@ Public Class PricingTests
                 End Sub)
             dlg.ShowDialog()
         End Using
+        dlg.Dispose()
         Assert.Equal(1, printed)
         Assert.Contains("Choose Printer", items)
     End Sub

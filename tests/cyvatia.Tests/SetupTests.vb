@@ -79,7 +79,9 @@ Public Class SetupTests
                                                     c(f).PerformClick()
                                                 Next
                                             End Sub)
-        Call New cyvatia.frmOptions().ShowDialog()
+        Using options As New cyvatia.frmOptions()
+            options.ShowDialog()
+        End Using
         Return closedBy
     End Function
 
