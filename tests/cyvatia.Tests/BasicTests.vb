@@ -29,7 +29,7 @@ Public Class BasicTests
 
     <Fact>
     Public Sub BasicPricesAFrameShowsItsBreakdownPrintsAndPreviewsTheQuote()
-        Dim marker As String = "Basic quote " & Guid.NewGuid().ToString("N")
+        Dim marker As String = "Basic quote " & Guid.NewGuid().ToString("N").ToUpper()
         Dim b As cyvatia.Basic = BasicScreen()
         xReg.SaveSetting("User", "Options", "Footer", marker)
         b.txtX.Text = "12" : b.txtY.Text = "16"

@@ -7,7 +7,8 @@ Public Class DemoControlsTests
 
     <Fact>
     Public Sub ListPrintsOverPagesFromItsPreviewAndTextBoxPrintsItsText()
-        Dim marker As String = "List " & Guid.NewGuid().ToString("N")
+        ' Upper-case markers: pdftotext reads the printed ff and fi ligatures as blanks.
+        Dim marker As String = "List " & Guid.NewGuid().ToString("N").ToUpper()
         Dim lvw As New DemoControls.PRNListView With {.View = View.Details, .PrintReportTitle = marker}
         lvw.Columns.Add("Code", 80)
         lvw.Columns.Add("Notes", 200)
@@ -25,7 +26,7 @@ Public Class DemoControlsTests
         Assert.Contains("M1" & vbLf, pages.First())
         Assert.Contains("M120", pages.Last())
 
-        Dim text As String = "Text " & Guid.NewGuid().ToString("N")
+        Dim text As String = "Text " & Guid.NewGuid().ToString("N").ToUpper()
         Dim txt As New DemoControls.PRNTextBox With {.Multiline = True, .Text = text & vbCrLf & "Second line"}
         Using modal As New Modal()
             modal.OnForm("System.Windows.Forms.CommonDialog+DialogForm", Sub(f) f.DialogResult = DialogResult.OK)

@@ -78,11 +78,13 @@ Public Class InvoiceTests
                           "VALUES (7, 2, 40, 'A102', 'None, ', 'None', '300 X 200Mm', '" & marker & "', #2026,12,24#, #2026,12,17#, False, False, 1, '', 0)")
         cyvatia.intInvPrint = 7
         Dim f As New cyvatia.frmPrint
+        ' The preview is closed once it has drawn the ticket.
+        Dim doc As Printing.PrintDocument = CType(GetType(cyvatia.frmPrint).GetProperty("prtWT", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).GetValue(f), Printing.PrintDocument)
+        AddHandler doc.EndPrint, Sub(s, e)
+                                     Dim preview As Form = Application.OpenForms.OfType(Of cyvatia.MyPrintPreviewDialogWithPrinterSelect)().FirstOrDefault()
+                                     If preview IsNot Nothing Then preview.BeginInvoke(New MethodInvoker(AddressOf preview.Close))
+                                 End Sub
         Using modal As New Modal()
-            modal.OnForm(Of cyvatia.MyPrintPreviewDialogWithPrinterSelect)(Sub(p)
-                                                                               p.PrintPreviewControl.Refresh()
-                                                                               p.Close()
-                                                                           End Sub)
             f.Show()
             f.nudPrint.Text = "0"
             f.gbtPrevWt.PerformClick()

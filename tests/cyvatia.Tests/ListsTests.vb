@@ -40,7 +40,7 @@ Public Class ListsTests
 
     <Fact>
     Public Sub PrintedListHoldsTheViewsTitleAndRows()
-        Dim marker As String = "Z" & Guid.NewGuid().ToString("N").Substring(0, 6)
+        Dim marker As String = "Z" & Guid.NewGuid().ToString("N").ToUpper().Substring(0, 6)
         db.SaveToDatabase("UPDATE Customers SET Name = '" & marker & "' WHERE CustID = 2")
         Dim lst As New cyvatia.frmList
         lst.mtsCurrWork.PerformClick()

@@ -311,7 +311,11 @@ Public Class PricingTests
         reg.SaveSetting("V4", "Prog", "MeHeight", "847")
         reg.SaveSetting("V4", "Prog", "MeWidth", "600")
         Dim frm As cyvatia.frmPricing = Premier()
-        Application.DoEvents()
+        ' Shown sizes the window; the window manager's events follow.
+        For i As Integer = 1 To 10
+            Application.DoEvents()
+            Threading.Thread.Sleep(50)
+        Next
         Assert.Equal(New Size(600, 847), frm.Size)
         frm.txtX.Text = "10"
         frm.txtY.Text = "8"
