@@ -236,7 +236,8 @@ Public Class PRNListView
 
         HundredthsOnMonoPrinter(e.Graphics, PD)
 
-        ' Print sets PageNo to 0, so the first page is numbered 1.
+        ' PageNo goes back to 0 on the first page of each run, so the first page is numbered 1.
+        If startrow = 0 Then PageNo = 0
         PageNo += 1                                            '++++++++ page number
 
         '------------------------------------------------
@@ -410,9 +411,9 @@ Public Class PRNListView
 
             Dim RowHt As Integer = 0
 
-            ' Subitem colNo is sized by colWidth(colNo), so an item needs no more subitems than
-            ' there are columns.
-            For colNo As Integer = 0 To Me.Items(RowNo).SubItems.Count - 1
+            ' Subitem colNo is sized by colWidth(colNo), so subitems beyond the last column are
+            ' not printed.
+            For colNo As Integer = 0 To Math.Min(Me.Items(RowNo).SubItems.Count, Me.Columns.Count) - 1
 
                 Liststr = Me.Items(RowNo).SubItems(colNo).Text
 
@@ -471,6 +472,7 @@ Public Class PRNListView
                 ' The text rectangle leaves out the VSpacing added above, so text beyond the
                 ' capped lines is cut with an ellipsis.
                 e.Graphics.DrawString(Liststr, cellFont, SBrush, PR, SFormat)
+                SBrush.Dispose()
 
                 ' Move along the page to appropriate column necessary for next text
                 X = X + cellWidth + _ColumnPadding
@@ -483,10 +485,10 @@ Public Class PRNListView
 
             ' draw a line below the row
             If PD.DefaultPageSettings.Landscape Then
-                e.Graphics.DrawLine(New Pen(_borderColor), PD.DefaultPageSettings.Margins.Left, Y, PD.DefaultPageSettings.Margins.Left + PageWidth, Y)
+                e.Graphics.DrawLine(P, PD.DefaultPageSettings.Margins.Left, Y, PD.DefaultPageSettings.Margins.Left + PageWidth, Y)
 
             Else
-                e.Graphics.DrawLine(New Pen(_borderColor), PD.DefaultPageSettings.Margins.Left, Y, PD.DefaultPageSettings.Margins.Left + PageWidth + 1, Y)
+                e.Graphics.DrawLine(P, PD.DefaultPageSettings.Margins.Left, Y, PD.DefaultPageSettings.Margins.Left + PageWidth + 1, Y)
             End If
             '*****************************************************************
             '                   END OF PAGE
