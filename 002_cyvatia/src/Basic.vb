@@ -151,10 +151,12 @@ Public Class Basic
         End Select
         If Not msgExit(strMessage & vbCrLf & strBackupMessage & vbCrLf & "EXIT, quite sure?   ") Then
             e.Cancel = True
+            Exit Sub
         End If
         Backup(blnBackedup)     'backup Db file if option is set
         If Not blnBackedup Then 'aborted....
             e.Cancel = True
+            Exit Sub
         End If
         Common.KillFiles()
         ' The stored count becomes the old total plus this session's prices.
@@ -477,6 +479,7 @@ PastDbCheck:
         rdoMm.ForeColor = System.Drawing.Color.Gray
         ' A margin in the old unit would be wrong in the new one, so it is reset.
         nudMargin.Value = 0
+        blnBasicChanged = True
         ' Once both sizes are entered, focus moves on to the moulding code.
         If txtMoulding.Text = "" And txtY.Text <> "" And txtX.Text <> "" Then
             txtMoulding.Focus()
@@ -491,6 +494,7 @@ PastDbCheck:
         rdoCm.ForeColor = System.Drawing.Color.Black
         rdoMm.ForeColor = System.Drawing.Color.Gray
         nudMargin.Value = 0
+        blnBasicChanged = True
         If txtMoulding.Text = "" And txtY.Text <> "" And txtX.Text <> "" Then
             txtMoulding.Focus()
         Else
@@ -504,6 +508,7 @@ PastDbCheck:
         rdoCm.ForeColor = System.Drawing.Color.Gray
         rdoMm.ForeColor = System.Drawing.Color.Black
         nudMargin.Value = 0
+        blnBasicChanged = True
         If txtMoulding.Text = "" And txtY.Text <> "" And txtX.Text <> "" Then
             txtMoulding.Focus()
         Else
@@ -829,6 +834,7 @@ PastDbCheck:
             grfHeader.DrawString(strAttn3, fntCourier, strokeBrush, leftmargin, inch * 110)
             grfHeader.DrawString(strCustRef, fntCourier, strokeBrush, leftmargin, inch * 130)
             grfHeader.DrawString(strCustRef1, fntCourier, strokeBrush, inch * 630, inch * 65)
+            strokeBrush.Dispose()
             grfHeader.DrawString(strVatNum, fntTitle, System.Drawing.Brushes.Black, _
                               inch * 590, inch * 150)
             grfHeader.DrawString(strDate, fntTitle, System.Drawing.Brushes.Black, _
@@ -904,6 +910,8 @@ PastDbCheck:
 
         End If
         gr1 = Nothing
+        fntBody.Dispose() : fntBold.Dispose() : fntBigBold.Dispose() : fntTitle.Dispose()
+        fntCourier.Dispose() : fntFooter.Dispose() : fntPartHead.Dispose() : fntHead.Dispose()
         e.HasMorePages = False
         Me.Cursor = System.Windows.Forms.Cursors.Default
     End Sub
@@ -963,6 +971,7 @@ PastDbCheck:
             MsgBox("Details have changed since 'Total Price' was clicked." & vbCrLf & _
                        "Note new price.", MsgBoxStyle.Exclamation, "Oops.")
             gbtPrice.PerformClick()
+            If blnBasicChanged Then Exit Sub
         End If
         Dim strQuoteTitle As String
         Dim intQuoteCopies As Integer
