@@ -22,5 +22,6 @@ Module Calc_Global
             0S, x + 2, y + 2), Sf)
         lgBrush.Dispose()
         myBrush.Dispose()
+        TxtFont.Dispose()
     End Sub
 End Module
