@@ -138,10 +138,10 @@ Module Common
             Case 1 'inches
                 sngX = X * 2.54
                 sngY = Y * 2.54
-            Case 2 'cm
+            Case 2 'mm
                 sngX = X / 10
                 sngY = Y / 10
-            Case 3 'mm
+            Case 3 'cm
                 sngX = X
                 sngY = Y
         End Select
@@ -484,6 +484,7 @@ Module Common
                 ' the copy although the folder was not found.
                 If intBack = 7 Then
                     Ok = False
+                    Exit Sub
                 End If
             End If
             Try
@@ -906,8 +907,8 @@ Module Common
         Dim XMLops As New xmlReg(True)
         blnWhole = XMLops.GetSetting("User", "Options", "WholePounds", "False")
         If blnWhole = "True" Then
-            ' Adding 0.5 before CInt rounds up, so 12.30 becomes 13.
-            total = CInt(total + 0.5) 'gets rid of pence
+            ' Rounds up to the next whole pound, so 12.30 becomes 13.
+            total = Math.Ceiling(total) 'gets rid of pence
         End If
         Return total
     End Function
@@ -1242,7 +1243,7 @@ Module Common
             sfgFile = sfgOutPut.FileName
         End If
         Dim strSQL As String
-        strSQL = "SELECT MolID, Supplier, [Supplier No], Width, Price, Waste FROM Mouldings WHERE NOT UCASE(Notes) LIKE '%DISCONTINUED%'"
+        strSQL = "SELECT MolID, Supplier, [Supplier No], Width, Price, Waste FROM Mouldings WHERE Notes IS NULL OR NOT UCASE(Notes) LIKE '%DISCONTINUED%'"
         Dim dt As DataTable
         Dim cDB As New cDatabase
         dt = cDB.sqlSelect(strSQL)
@@ -1344,6 +1345,8 @@ Module Common
             MsgBox("DataBase upgrade failed (MolMarkup column)." & vbCrLf & ex.Message, _
             MsgBoxStyle.Information, "Oops!")
             Exit Sub
+        Finally
+            connectM2.Close()
         End Try
         'Move over labels into new columns
         'Changed for 3.9 includes new field for base cost where necessary
@@ -1373,6 +1376,8 @@ Module Common
         Catch ex As Exception
             MsgBox("DataBase upgrade failed (MolBase column)." & vbCrLf & ex.Message, _
                 MsgBoxStyle.Information, "Oops!")
+        Finally
+            connectM2b.Close()
         End Try
     End Sub
 
@@ -1401,6 +1406,8 @@ Module Common
             ' A failed step exits here, so the later columns are tried again on the next
             ' DbUpgradeCheck.
             Exit Sub
+        Finally
+            connectM2.Close()
         End Try
         'for v3.1 also add Staff column (53)
         Dim newDB As New cDatabase
@@ -1411,22 +1418,22 @@ Module Common
         If IsNothing(sqlDT2) = True Then
             Exit Sub
         End If
-        If sqlDT2.Columns.Contains("Staff") Then
-            MsgBox("Unable to check database status (no records).", MsgBoxStyle.Information, "Oops!")
-            Exit Sub
+        If sqlDT2.Columns.Contains("Staff") = False Then
+            connectM2b = New OleDbConnection(DBConnection)
+            connectM2b.Open()
+            Dim sqlMSQL2 As String = "ALTER TABLE WorkTickets ADD COLUMN Staff TEXT(20)" 'add required column 
+            Dim sqlCom3M2b As OleDbCommand = New OleDbCommand(sqlMSQL2, connectM2b)
+            Try
+                sqlCom3M2b.ExecuteNonQuery()
+                sqlCom3M2b.Dispose()
+                connectM2b.Close()
+            Catch ex As Exception
+                MsgBox("DataBase upgrade failed (Staff column)." & vbCrLf & ex.Message, MsgBoxStyle.Information, "Oops!")
+                Exit Sub
+            Finally
+                connectM2b.Close()
+            End Try
         End If
-        connectM2b = New OleDbConnection(DBConnection)
-        connectM2b.Open()
-        Dim sqlMSQL2 As String = "ALTER TABLE WorkTickets ADD COLUMN Staff TEXT(20)" 'add required column 
-        Dim sqlCom3M2b As OleDbCommand = New OleDbCommand(sqlMSQL2, connectM2b)
-        Try
-            sqlCom3M2b.ExecuteNonQuery()
-            sqlCom3M2b.Dispose()
-            connectM2b.Close()
-        Catch ex As Exception
-            MsgBox("DataBase upgrade failed (Staff column)." & vbCrLf & ex.Message, MsgBoxStyle.Information, "Oops!")
-            Exit Sub
-        End Try
         'for v3.1 also add Deposit column (54)
         Dim newDB2 As New cDatabase
         Dim sqlDT3 As DataTable
@@ -1449,6 +1456,8 @@ Module Common
         Catch ex As Exception
             MsgBox("DataBase upgrade failed (Deposit column)." & vbCrLf & ex.Message, _
             MsgBoxStyle.Information, "Oops!")
+        Finally
+            connectM2c.Close()
         End Try
     End Sub
 
@@ -1474,6 +1483,8 @@ Module Common
         Catch ex As Exception
             MsgBox("DataBase upgrade failed (Contactcolumn)." & vbCrLf & ex.Message, _
             MsgBoxStyle.Information, "Oops!")
+        Finally
+            connectM2.Close()
         End Try
     End Sub
     Public Sub RemoveCol() 'remove no longer used Conservation column from WorkTickets
@@ -1497,6 +1508,8 @@ Module Common
         Catch ex As Exception
             MsgBox("DataBase upgrade failed (remove Conservation column)." & vbCrLf & ex.Message, _
             MsgBoxStyle.Information, "Oops!")
+        Finally
+            connectM2.Close()
         End Try
     End Sub
     Public Sub RemoveBuyingCol() 'remove no longer used Buying column from Customers
@@ -1520,6 +1533,8 @@ Module Common
         Catch ex As Exception
             MsgBox("DataBase upgrade failed (remove Buying column)." & vbCrLf & ex.Message, _
             MsgBoxStyle.Information, "Oops!")
+        Finally
+            connectM2.Close()
         End Try
     End Sub
 
@@ -1550,6 +1565,8 @@ Module Common
         Catch ex As Exception
             MsgBox("DataBase upgrade failed (increase WorkTickets Notes column size)." & vbCrLf & ex.Message, _
             MsgBoxStyle.Information, "Oops!")
+        Finally
+            connectM2.Close()
         End Try
     End Sub
     Public Sub AlterSundries() 'increase the Other (sundries) field in WorkTickets to 120
@@ -1579,6 +1596,8 @@ Module Common
         Catch ex As Exception
             MsgBox("DataBase upgrade failed (increase WorkTickets Sundries column size)." & vbCrLf & ex.Message, _
             MsgBoxStyle.Information, "Oops!")
+        Finally
+            connectM2.Close()
         End Try
     End Sub
 
@@ -1608,6 +1627,8 @@ Module Common
             MsgBox("DataBase upgrade failed (FirstName column)." & vbCrLf & ex.Message, _
                 MsgBoxStyle.Information, "Oops!")
             Exit Sub
+        Finally
+            connectM5.Close()
         End Try
 
 
@@ -1626,6 +1647,8 @@ Module Common
             MsgBox("DataBase copy failed (FirstName column)." & vbCrLf & ex.Message, _
                 MsgBoxStyle.Information, "Oops!")
             Exit Sub
+        Finally
+            connectM5.Close()
         End Try
     End Sub
 
@@ -1769,7 +1792,11 @@ Module Common
         cmdbM3.QuoteSuffix = "]"
         connectM3.Open()
         dstM = New DataSet
-        dtaM.Fill(dstM, "Mouldings")
+        Try
+            dtaM.Fill(dstM, "Mouldings")
+        Finally
+            connectM3.Close()
+        End Try
 
         ' Every moulding on the old default or on 0 moves to the new value: with old 10 and new
         ' 15, both 10 and 0 become 15.
