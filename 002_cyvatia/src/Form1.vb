@@ -456,8 +456,8 @@ ebarly:
         ' Parameters: eventSender, eventArgs.
         ' Returns: None.
 
-        If txtSize1.Text = "" Then
-            MsgBox("Please fill in the first dimension.", MsgBoxStyle.Information, "Not enough data")
+        If txtSize1.Text = "" Or txtWidth.Text = "" Or txtLength.Text = "" Then
+            MsgBox("Please fill in the length, width and first dimension.", MsgBoxStyle.Information, "Not enough data")
             txtSize1.Focus()
             GoTo ebarly
         End If
@@ -512,6 +512,10 @@ ebarly:
 
         grpWhatIf.Hide()
         grpPrice.Show()
+
+        cboCalc.SelectedIndex = -1
+        cboCalc.Text = "Choose a calculation to perform."
+        Clear()
 
         gbtClear.Visible = True
 
