@@ -152,6 +152,7 @@ Module Globals
                 End If
 
         End Select
+        gr.Dispose()
 
 
     End Sub
