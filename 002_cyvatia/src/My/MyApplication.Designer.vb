@@ -24,8 +24,14 @@ Namespace My
             For Each a As Global.System.Windows.Forms.Form In My.Application.OpenForms
                 a.Cursor = Global.System.Windows.Forms.Cursors.Default
             Next
-            My.Computer.FileSystem.CopyFile(Globals.App_Path() & "V3.mdb", My.Computer.FileSystem.SpecialDirectories.Desktop & "\V3.mdb", True)
-            My.Computer.FileSystem.CopyFile(Globals.App_Path() & "User.xml", My.Computer.FileSystem.SpecialDirectories.Desktop & "\User.xml", True)
+            Try
+                My.Computer.FileSystem.CopyFile(Globals.App_Path() & "V3.mdb", My.Computer.FileSystem.SpecialDirectories.Desktop & "\V3.mdb", True)
+            Catch
+            End Try
+            Try
+                My.Computer.FileSystem.CopyFile(Globals.App_Path() & "User.xml", My.Computer.FileSystem.SpecialDirectories.Desktop & "\User.xml", True)
+            Catch
+            End Try
             MsgBox("An unexpected error has occurred." & vbCrLf & e.Exception.Message, MsgBoxStyle.Exclamation, "Oops!")
             e.ExitApplication = True
         End Sub
