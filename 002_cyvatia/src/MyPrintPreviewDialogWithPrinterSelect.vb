@@ -80,6 +80,7 @@ Public Class MyPrintPreviewDialogWithPrinterSelect
                 MyBase.Document.DefaultPageSettings.Landscape = False
                 btPrinter.Text = MyBase.Document.PrinterSettings.PrinterName
                 strPrinterName = btPrinter.Text
+                tsslPrinter.Text = btPrinter.Text
             End If
         End If
 
