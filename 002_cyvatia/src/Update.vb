@@ -120,8 +120,7 @@ Public Class Update
                 .Fill(dstTransfer, "Mouldings")
             End With
         Catch ex
-            MsgBox("Exception thrown (at GetData)." & vbNewLine & ex.Message & vbNewLine & ex.Source)
-            Exit Sub
+            Throw
         End Try
         With comInsert
 
@@ -289,6 +288,7 @@ Public Class Update
                             If strID = strNoSpace Then
                                 'matched - update db record using info in xls file
                                 bln = True
+                                Try
                                 Width = drV3("Width")
                                 If chkAddVat.Checked Then
                                     ' sngVat is a percentage. With 20, a price of 4.00 becomes
@@ -302,14 +302,14 @@ Public Class Update
                                 Notes = dt.Rows(currentRow)("Notes").ToString
                                 RemoveCharacter(Notes, "'")
                                 RemoveCharacter(Notes, Chr(34))
-                                Try
                                     strSQLUpdate = "UPDATE Mouldings " & _
-                                        "SET Width = ?, Price = ?, Notes = ? WHERE [Supplier No] = ?"
+                                        "SET Width = ?, Price = ?, Notes = ? WHERE [Supplier No] = ? AND Supplier = ?"
                                     comUpdate = New OleDbCommand(strSQLUpdate, cnnV3)
                                     comUpdate.Parameters.AddWithValue("@Width", Width)
                                     comUpdate.Parameters.AddWithValue("@Price", sngPrice)
                                     comUpdate.Parameters.AddWithValue("@Notes", Notes)
                                     comUpdate.Parameters.AddWithValue("@SupplierNo", strSuppNo)
+                                    comUpdate.Parameters.AddWithValue("@Supplier", strWord)
                                     dadTransfer = New OleDbDataAdapter(strSQLUpdate, cnnV3)
                                     dadTransfer.UpdateCommand = comUpdate
                                     dstTransfer.GetChanges(DataRowState.Modified)
@@ -374,10 +374,11 @@ Public Class Update
                                 End If
                                 Try
                                     strSQLUpdate = "UPDATE Mouldings " & _
-                                        "SET Notes = ? WHERE [Supplier No] = ?"
+                                        "SET Notes = ? WHERE [Supplier No] = ? AND Supplier = ?"
                                     comUpdate = New OleDbCommand(strSQLUpdate, cnnV3)
                                     comUpdate.Parameters.AddWithValue("@Notes", notestring)
                                     comUpdate.Parameters.AddWithValue("@SupplierNo", strSuppNo)
+                                    comUpdate.Parameters.AddWithValue("@Supplier", strWord)
                                     dadTransfer = New OleDbDataAdapter(strSQLUpdate, cnnV3)
                                     dadTransfer.UpdateCommand = comUpdate
                                     dstTransfer.GetChanges(DataRowState.Modified)
@@ -414,15 +415,18 @@ Public Class Update
                             ' One step per sheet row, so the bar reaches exactly its maximum.
                             pb1.Maximum = drV4.Rows.Count
                             For Each drV3 In drV4.Rows
-                                ' The lookup uses the reference exactly as it appears in the
-                                ' sheet. The stored Supplier No and MolID below use it with spaces
+                                ' The lookup matches the reference as it appears in the sheet or
+                                ' with spaces and hyphens removed. The stored Supplier No and MolID below use it with spaces
                                 ' and hyphens removed.
                                 strSuppNo = drV3("Reference")
+                                strNoSpace = strSuppNo
+                                RemoveCharacter(strNoSpace, " ")
+                                RemoveCharacter(strNoSpace, "-")
                                 Dim strSQLx As String = "SELECT * FROM Mouldings " & _
-                                "WHERE Supplier = ? AND [Supplier No] = ?"
+                                "WHERE Supplier = ? AND ([Supplier No] = ? OR [Supplier No] = ?)"
                                 ' GetData runs once per sheet row and builds a fresh connection,
                                 ' dataset and insert command each time.
-                                GetData(strSQLx, strWord, strSuppNo)
+                                GetData(strSQLx, strWord, strSuppNo, strNoSpace)
                                 dadTransfer.InsertCommand = comInsert
                                 'Check Supplier No exists -if not - add this record
                                 m3 = dstTransfer.Tables("Mouldings").Rows.Count
@@ -433,7 +437,7 @@ Public Class Update
                                 ' The MolID insert parameter allows 10 characters.
                                 strMolID = Trim(strSuppNo)
 
-                                ' No row for this supplier with this exact reference, so the sheet
+                                ' No row for this supplier with this reference, so the sheet
                                 ' row is new.
                                 If m3 = 0 Then
                                     'no match, add this record
@@ -476,9 +480,9 @@ Public Class Update
                                         InfoFile(strSuppNo & " - This moulding was not added to the database. " & Now() & _
                                                       vbNewLine & "Reason - " & ex.Message)
                                     End Try
-                                    cnnV3.Close()
                                     Application.DoEvents()
                                 End If
+                                cnnV3.Close()
                                 pb1.Value = pb1.Value + 1
                             Next
                         Catch ex
@@ -648,8 +652,9 @@ Public Class Update
         If blnUpdating Then
             MsgBox("Please wait for Update to finish.", MsgBoxStyle.Information)
             e.Cancel = True
+        Else
+            CloseConnection(cnnV3)
         End If
-        CloseConnection(cnnV3)
     End Sub
 
     Private Sub gbtNext_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles gbtNext.Click
@@ -686,9 +691,10 @@ Public Class Update
         Dim fs As FileStream = File.Open(from, FileMode.Open, FileAccess.Read)
         ' CreateBinaryReader reads the binary .xls format, which is why the dialog filters on
         ' *.xls.
-        Dim reader As IExcelDataReader = ExcelReaderFactory.CreateBinaryReader(fs)
+        Dim reader As IExcelDataReader = Nothing
 
         Try
+            reader = ExcelReaderFactory.CreateBinaryReader(fs)
             ' The first sheet row supplies the column names used later: Reference, Width,
             ' Price/mtr and Description.
             Dim resultDs As New DataSet
@@ -712,6 +718,8 @@ Public Class Update
             Return resultDs
 
         Catch ex As Exception
+            If reader IsNot Nothing Then reader.Close()
+            fs.Close()
             MsgBox("Exception thrown (at GetExcelData)." & vbNewLine & ex.Message & vbNewLine & ex.Source)
             Enable()
             Cursor.Current = Cursors.Default
