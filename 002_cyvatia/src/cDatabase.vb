@@ -15,8 +15,12 @@ Public Class cDatabase
         eCmd.CommandText = sQuery
 
         eCmd.Connection = eConnection
-        eCmd.ExecuteNonQuery()
-        CloseConn(eConnection)
+        Try
+            eCmd.ExecuteNonQuery()
+        Finally
+            eCmd.Dispose()
+            CloseConn(eConnection)
+        End Try
     End Sub
 
     Public Sub sqlInsert(ByVal dataNames As Array, ByVal dataValues As Array, ByVal tableName As String)
@@ -73,15 +77,19 @@ Public Class cDatabase
         cn.Open()
 
         Dim cm As New OleDbCommand(sQuery, cn)
-        Dim dr As OleDbDataReader
-        dr = cm.ExecuteReader(CommandBehavior.CloseConnection)
-        If dr.HasRows Then
-            dt.Load(dr)
-        Else
-            dt = Nothing
-        End If
-        dr.Close()
-        CloseConn(cn)
+        Dim dr As OleDbDataReader = Nothing
+        Try
+            dr = cm.ExecuteReader(CommandBehavior.CloseConnection)
+            If dr.HasRows Then
+                dt.Load(dr)
+            Else
+                dt = Nothing
+            End If
+        Finally
+            If dr IsNot Nothing Then dr.Close()
+            cm.Dispose()
+            CloseConn(cn)
+        End Try
         Return dt
     End Function
 
