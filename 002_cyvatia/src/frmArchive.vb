@@ -93,11 +93,11 @@ Public Class frmArchive
             ' "#2013,04,07#".
             strWhere = "WHERE Collected = " & True & " AND [DateReceived] < #" & Format(datDelete, "yyyy,MM,dd") & "#"
             cDB.sqlDelete("WorkTickets", strWhere)
+            MsgBox("All WorkTickets received before " & datDelete.ToShortDateString & " have been deleted.", MsgBoxStyle.Information, "Done.")
         Catch exp As Exception
             MsgBox("Unable to delete WorkTickets." & vbCrLf & exp.Message, MsgBoxStyle.Information, "Oops!")
         End Try
 
-        MsgBox("All WorkTickets received before " & datDelete.ToShortDateString & " have been deleted.", MsgBoxStyle.Information, "Done.")
         Me.lblProgress.Text = ""
 
     End Sub
@@ -186,7 +186,7 @@ Public Class frmArchive
 
                         System.Windows.Forms.Cursor.Current = Cursors.WaitCursor     'change to wait cursor
                         Dim strMsg As String
-                        For intCount = 0 To intPtr      'for each record in the reader
+                        For intCount = 0 To intPtr - 1      'for each record in the reader
                             ' Val reads the leading number and stops at the first space. For
                             ' example, "123 Mr J Smith" gives 123.
                             Dim lngID As Integer = CInt(Val(strCustList(intCount)))
@@ -272,7 +272,7 @@ Public Class frmArchive
                         System.Windows.Forms.Cursor.Current = Cursors.WaitCursor         'change to wait cursor
                         Dim strMsg As String, intLen As Integer, strMolID As String
 
-                        For intCount = 0 To intPtr      'for each record in the reader
+                        For intCount = 0 To intPtr - 1      'for each record in the reader
                             intLen = InStr(strMolList(intCount), "|")        'point to '|'
                             ' Takes the text before the "|". For example, in "M100| Supplier 55",
                             ' InStr returns 5 and Mid returns "M100".
