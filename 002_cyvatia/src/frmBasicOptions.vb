@@ -35,6 +35,11 @@ Public Class frmBasicOptions
             txtWarnY.Focus()
             Exit Sub
         End If
+        If txtWaste.Text.Trim = "" Then
+            MsgBox("Waste % not given!")
+            txtWaste.Focus()
+            Exit Sub
+        End If
 
         mMessage = MsgBox("  Save these settings?   ", MsgBoxStyle.OkCancel + MsgBoxStyle.Question)
         If mMessage = MsgBoxResult.Cancel Then Exit Sub
