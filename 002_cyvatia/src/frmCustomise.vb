@@ -200,6 +200,7 @@ Public Class frmCustomise
         ' Check user wants to quit.
         If Not msgExit(Msg) Then
             e.Cancel = True
+            Exit Sub
         End If
 
         ' Save the settings. 
