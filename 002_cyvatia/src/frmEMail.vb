@@ -65,6 +65,7 @@ Public Class frmEMail
                 If ans = 1 Then
                     strEMailAddress = ""
                     Me.Close()
+                    Exit Sub
                 Else
                     blnExit = False
                     txtEAddress.Focus()
