@@ -87,8 +87,10 @@ Public Class frmInvoiceCustomer
         cboSearch.BackColor = Color.Khaki
 
         ' The names are reloaded each time the form is activated, so a customer added in
-        ' frmCustomers shows up on return. LoadNames clears cboSearch, so any typed text is lost.
+        ' frmCustomers shows up on return. LoadNames clears cboSearch, so its text is kept and put back.
+        Dim strKeep As String = cboSearch.Text
         LoadNames() 'Load Combobox
+        cboSearch.Text = strKeep
 
         Me.cboSearch.Focus()
     End Sub
@@ -142,18 +144,20 @@ Public Class frmInvoiceCustomer
 
     Private Sub lblDateCollect_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles lblDateCollect.Click
         ' The current collection date is bolded so it stands out when the calendar opens.
+        calCollect.RemoveAllBoldedDates()
         calCollect.AddBoldedDate(datCollect)
+        calCollect.UpdateBoldedDates()
         calCollect.BringToFront()
         calCollect.Visible = True
     End Sub
 
     Private Sub calCollect_DateSelected1(ByVal sender As Object, ByVal e As System.Windows.Forms.DateRangeEventArgs) Handles calCollect.DateSelected
 
-        datCollect = calCollect.SelectionStart
-        If datCollect < Today Then
+        If calCollect.SelectionStart < Today Then
             MsgBox("Choose a date in the future!", MsgBoxStyle.Information)
             Exit Sub
         End If
+        datCollect = calCollect.SelectionStart
         ' Setting this text raises lblDateCollect_TextChanged, which recounts the items for the
         ' new date.
         lblDateCollect.Text = "Collect on - " & datCollect
