@@ -56,6 +56,7 @@ Public Class frmMergeCust
             cmd.ExecuteNonQuery()
         Catch ex As Exception
             MsgBox("Unable to merge the two sets of records." & vbCrLf & ex.Message, vbInformation, "Oops!")
+            Exit Sub
         Finally
             If Not cnUpdate Is Nothing Then
                 If cnUpdate.State = ConnectionState.Open Then
@@ -115,7 +116,7 @@ Public Class frmMergeCust
             txtMergeName.Text = ""
             lblInfo.Text = "Now choose 2nd. Customer to merge with."
             txtMergeName.Focus()
-        Else
+        ElseIf lstCustList.SelectedItem.ToString <> lblFirstCust.Text Then
             txtMergeName.Text = lstCustList.SelectedItem.ToString
             txtMergeName.BackColor = Color.White
             lstCustList.Visible = False
