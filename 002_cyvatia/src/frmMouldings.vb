@@ -158,8 +158,8 @@ Public Class frmMouldings
             End If
         End With
         ' Blue shows that a value equals the default setting. Typing in either box turns it black.
-        If Val(txtBase.Text) = Val(st) Then txtBase.ForeColor = Color.Blue
-        If Val(txtMolMarkup.Text) = Val(sm) Then txtMolMarkup.ForeColor = Color.Blue
+        If Val(txtBase.Text) = Val(st) Then txtBase.ForeColor = Color.Blue Else txtBase.ForeColor = Color.Black
+        If Val(txtMolMarkup.Text) = Val(sm) Then txtMolMarkup.ForeColor = Color.Blue Else txtMolMarkup.ForeColor = Color.Black
         If txtUsed.Text = "" Then txtUsed.Text = "0"
     End Sub
     ''' <summary>
@@ -323,6 +323,7 @@ Public Class frmMouldings
                 MsgBox(" Sorry you can't use '" + txtMolId.Text + "' as a Moulding ID.", MsgBoxStyle.Information, "Reserved ID")
                 txtMolId.Clear()
                 txtMolId.Focus()
+                cnn.Close()
                 Exit Sub
             End If
             ' If the ID is a duplicate, the form stays in Add mode with Save and Cancel enabled,
@@ -330,11 +331,12 @@ Public Class frmMouldings
             If CheckID(Trim(txtMolId.Text)) Then
                 MsgBox("Moulding ID already in use.", MsgBoxStyle.Exclamation)
                 txtMolId.Focus()
+                cnn.Close()
                 Exit Sub
             End If
             ' Missing required fields stop the save with a message. Optional gaps are only
             ' collected in strMess and shown with the success message.
-            If Not CheckMouldingRecord() Then Exit Sub
+            If Not CheckMouldingRecord() Then cnn.Close() : Exit Sub
             ad.InsertCommand = cb.GetInsertCommand()
             Dim rowNew As DataRow = tbl.NewRow
             rowNew.Item("MolID") = Trim(txtMolId.Text)
@@ -344,8 +346,8 @@ Public Class frmMouldings
             rowNew.Item("Price") = Val(txtPrice.Text)
             rowNew.Item("MolMarkup") = Val(txtMolMarkup.Text)
             rowNew.Item("MolBase") = Val(txtBase.Text)
-            'write notes text cleaning apostrophes that cause stop errors
-            rowNew.Item("Notes") = Replace(txtNotes.Text, "'", "''")
+            'write notes text
+            rowNew.Item("Notes") = txtNotes.Text
             rowNew.Item("Waste") = Val(txtWaste.Text)
             ' A new moulding always starts with nothing used.
             rowNew.Item("Used") = 0
@@ -390,6 +392,7 @@ Public Class frmMouldings
                 ",Stock = " + CStr(intStock) + ",[Current] = " + CStr(blCurrent) + _
                 ",MolMarkup = " + CStr(sdcMolMarkup) + ",MolBase = " + CStr(intMolBase) + _
                 " WHERE MolID = '" + strOrigMolds + "'"
+            CloseConnection(cnnV3)
             cnnV3 = New OleDbConnection(DBConnection)
             cnnV3.Open()
             Dim cmd As New OleDbCommand(sSQL, cnnV3)
