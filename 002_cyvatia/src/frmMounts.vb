@@ -496,7 +496,7 @@ Public Class frmMounts
 
         End Select
 
-        clgMount.ShowDialog()
+        If clgMount.ShowDialog() <> System.Windows.Forms.DialogResult.OK Then Exit Sub
         bcol = clgMount.Color
 
         pbMountCol.BackColor = bcol
@@ -519,7 +519,8 @@ Public Class frmMounts
             If Not opMode = "" Then
                 ' Only the upper bound is checked here. The Set button still rejects any value
                 ' that FromArgb refuses.
-                If CInt(txtRGB1.Text) > 255 Then
+                Dim intVal As Integer
+                If Not Integer.TryParse(txtRGB1.Text, intVal) OrElse intVal > 255 Then
                     MsgBox("Incorrect value (should be 0 to 255).", MsgBoxStyle.Information)
                     txtRGB1.Focus()
                     txtRGB1.SelectAll()
@@ -535,7 +536,8 @@ Public Class frmMounts
     Private Sub txtRGB2_TextChanged(ByVal sender As Object, ByVal e As System.EventArgs) Handles txtRGB2.TextChanged
         If Len(txtRGB2.Text) > 0 Then
             If Not opMode = "" Then
-                If CInt(txtRGB2.Text) > 255 Then
+                Dim intVal As Integer
+                If Not Integer.TryParse(txtRGB2.Text, intVal) OrElse intVal > 255 Then
                     MsgBox("Incorrect value (should be 0 to 255).", MsgBoxStyle.Information)
                     txtRGB2.Focus()
                     txtRGB2.SelectAll()
@@ -551,7 +553,8 @@ Public Class frmMounts
     Private Sub txtRGB3_TextChanged(ByVal sender As Object, ByVal e As System.EventArgs) Handles txtRGB3.TextChanged
         If Len(txtRGB3.Text) > 0 Then
             If Not opMode = "" Then
-                If CInt(txtRGB3.Text) > 255 Then
+                Dim intVal As Integer
+                If Not Integer.TryParse(txtRGB3.Text, intVal) OrElse intVal > 255 Then
                     MsgBox("Incorrect value (should be 0 to 255).", MsgBoxStyle.Information)
                     txtRGB3.Focus()
                     txtRGB3.SelectAll()
