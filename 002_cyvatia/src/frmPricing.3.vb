@@ -109,6 +109,7 @@ Partial Public Class frmPricing
             ' Imported sizes are always treated as millimetres, whatever unit was selected before.
             txtDimen.Text = "Mm"
         Catch ex As Exception
+            FileClose(1)
             MsgBox("Problem opening Pre-View file." & ControlChars.CrLf _
                    & ex.Message & ControlChars.CrLf _
                    & ex.Source, MsgBoxStyle.Exclamation)
