@@ -133,9 +133,10 @@ Partial Public Class frmPricing
 				End If
 			Next x
 
-			' The joined current list plus the new item's text must not pass 120 characters, the
-			' Sundries limit shown to the user. If it would, nothing is added.
-			If Len(strSundries & Me.cboSundries.SelectedItem.ToString) > 120 Then
+			' The joined current list, the ", " separator when the list has items, and the new
+			' item's text must not pass 120 characters, the Sundries limit shown to the user. If
+			' it would, nothing is added.
+			If Len(strSundries & Me.cboSundries.SelectedItem.ToString) + Math.Min(lstSundries.Items.Count, 1) * 2 > 120 Then
 				MsgBox("Sorry, selecting this item will make Sundries too large for database." + _
 				  ControlChars.CrLf + "(maximum of 120 total characters/spaces.)" & _
 				  ControlChars.CrLf & "Tip- try making list items shorter (in 'Customise Labels')", _
