@@ -19,6 +19,7 @@ Partial Public Class frmPricing
         Dim frm As frmPrint
         Dim strID As String = ""
         Dim x As New xmlReg(True)
+        Dim cnnJob As System.Data.OleDb.OleDbConnection = Nothing
 
         strStaff = cboStaffLabels.Text
 
@@ -66,6 +67,11 @@ Partial Public Class frmPricing
             If txtDeposit.Visible = True Then
                 ' An empty deposit box is saved as a zero deposit.
                 If txtDeposit.Text = "" Then txtDeposit.Text = "0"
+                If Not IsNumeric(txtDeposit.Text) Then
+                    MsgBox("Please enter a number for the deposit.", MsgBoxStyle.Exclamation)
+                    gbtSave.Enabled = True
+                    Exit Sub
+                End If
                 sngDep = txtDeposit.Text
             Else : sngDep = 0
             End If
@@ -81,6 +87,7 @@ Partial Public Class frmPricing
                 Dim strSQL As String = "SELECT * FROM WorkTickets ORDER BY WorkTicketID"
                 '   Open connection
                 Dim cnn As New System.Data.OleDb.OleDbConnection(DBConnection)
+                cnnJob = cnn
                 cnn.Open()
 
                 '   Make data adapter and command
@@ -121,7 +128,7 @@ Partial Public Class frmPricing
                     ' The saved size adds the margin on both sides, so Xmm 300, Ymm 500 and Margin
                     ' 50 are stored as "400 X 600Mm".
                     rowNew(8) = (.Xmm + (.Margin * 2)) & " X " & (.Ymm + (.Margin * 2)) & "Mm"
-                    rowNew(9) = Replace(.Notes, "'", "''")
+                    rowNew(9) = .Notes
                     rowNew(10) = Replace(.Description, "'", "''")
                     ' Text from the eleventh character of the label onward is wrapped in # date
                     ' delimiters.
@@ -144,11 +151,12 @@ Partial Public Class frmPricing
                         da.Update(dsm, "WorkTickets")
                     Catch exA As Exception
                         MsgBox("Unable to save to DataBase." & vbCrLf & _
-                            exA.Message & vbCrLf & exA.Source & 48, MsgBoxStyle.OkOnly)
+                            exA.Message & vbCrLf & exA.Source, MsgBoxStyle.Exclamation)
+                        Continue For
                     Finally
                         CloseConnection(cnn)
                     End Try
-                    ' These stock steps still run when the insert above failed.
+                    ' These stock steps run only when the insert above succeeded.
                     Dim sngM1WW, sngM1DD, sngM2WW, sngM2DD As Integer
 
                     ' A two-moulding job deducts stock for both mouldings, each for the full Xmm
@@ -207,6 +215,7 @@ Partial Public Class frmPricing
             ' new number whether or not some tickets were already written under this one.
             xSetting.SaveSetting("User", "Options", "InvNum", (intInv + 1).ToString)
             CloseConnection(cnnV3)
+            If cnnJob IsNot Nothing Then cnnJob.Close()
             Me.Cursor = Cursors.Default
             gbtSave.Enabled = True
             Exit Sub
