@@ -83,11 +83,21 @@ Public Class frmSQL
                 ' literal.
                 strSql = strCommon & "WHERE MolID = " & "'" & txtSQL.Text.Replace("'", "''") & "'" & "ORDER BY WorkTicketID"
             Case "Date Received"
-                ' Converting the text to a Date throws if the entry is not a date. The calendar
+                ' The entry must be a date before it is converted. The calendar
                 ' fills the box in short-date format.
+                If Not IsDate(txtSQL.Text) Then
+                    MsgBox("Enter a valid date.", MsgBoxStyle.Information)
+                    txtSQL.Focus()
+                    Exit Sub
+                End If
                 datSQL = txtSQL.Text
                 strSql = strCommon & "WHERE DateReceived LIKE " & "'" & datSQL & "'" & " ORDER BY WorkTicketID"
             Case "Collection Date"
+                If Not IsDate(txtSQL.Text) Then
+                    MsgBox("Enter a valid date.", MsgBoxStyle.Information)
+                    txtSQL.Focus()
+                    Exit Sub
+                End If
                 datSQL = txtSQL.Text
                 strSql = strCommon & "WHERE DateCollected LIKE " & "'" & datSQL & "'" & " ORDER BY WorkTicketID"
             Case "All records"
