@@ -62,7 +62,7 @@ Public Class frmSuppNum
 
         Dim cDbase As New cDatabase
         'Get MolID of selected Supplier no.
-        Dim dt As DataTable = cDbase.sqlSelect("SELECT MolID FROM Mouldings WHERE Supplier = '" & Replace(cboSupp.SelectedItem.ToString, "'", "''") & "' AND [Supplier No] = '" & Replace(cboSuppNum.SelectedItem.ToString, "'", "''") & "'")
+        Dim dt As DataTable = cDbase.sqlSelect("SELECT MolID FROM Mouldings WHERE Supplier = '" & Replace(cboSupp.SelectedItem.ToString, "'", "''") & "' AND [Supplier No] = '" & Replace(cboSuppNum.Text, "'", "''") & "'")
         If dt IsNot Nothing Then
             ' Only the first matching row's MolID is kept. If dt is Nothing, strID keeps its
             ' earlier value.
