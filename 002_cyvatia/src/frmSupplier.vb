@@ -3,6 +3,9 @@
 ''' set the shared strSql to list one supplier's mouldings.
 ''' </summary>
 Public Class frmSupplier
+    Private ReadOnly fntMolSmall As New System.Drawing.Font("Microsoft Sans Serif", 10, FontStyle.Regular)
+    Private ReadOnly fntMolLarge As New System.Drawing.Font("Microsoft Sans Serif", 12, FontStyle.Regular)
+
     Private Sub gbtOk_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles gbtOk.Click
         If txtMolItem.Visible Then
             If Not MouldingInDatabase(txtMolItem.Text) Then
@@ -26,10 +29,15 @@ Public Class frmSupplier
 
     Private Sub txtMolItem_TextChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles txtMolItem.TextChanged
         If Len(txtMolItem.Text) > 5 Then
-            txtMolItem.Font = New System.Drawing.Font("Microsoft Sans Serif", 10, FontStyle.Regular)
+            txtMolItem.Font = fntMolSmall
         Else
-            txtMolItem.Font = New System.Drawing.Font("Microsoft Sans Serif", 12, FontStyle.Regular)
+            txtMolItem.Font = fntMolLarge
         End If
+    End Sub
+
+    Private Sub frmSupplier_Disposed(ByVal sender As Object, ByVal e As System.EventArgs) Handles Me.Disposed
+        fntMolSmall.Dispose()
+        fntMolLarge.Dispose()
     End Sub
 
     Private Sub frmSupplier_Shown(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Me.Shown
