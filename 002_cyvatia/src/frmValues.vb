@@ -371,12 +371,6 @@ Public Class frmValues
             Exit Sub
         End If
 
-        ' Stored as one string "value,base", e.g. "12,500". The selection handler reads the value
-        ' back with Val, which stops at the comma.
-        xValue.SaveSetting("User", "Mounts", _
-            cboMountVal.Text, _
-            txtMountVal.Text & "," & txtMtBase.Text)
-
         'record base message
         If txtMtBase.Text = "" Then txtMtBase.Text = "0"
         If Not IsNumeric(txtMtBase.Text) Then
@@ -385,6 +379,12 @@ Public Class frmValues
             txtMtBase.SelectAll()
             Exit Sub
         End If
+
+        ' Stored as one string "value,base", e.g. "12,500". The selection handler reads the value
+        ' back with Val, which stops at the comma.
+        xValue.SaveSetting("User", "Mounts", _
+            cboMountVal.Text, _
+            txtMountVal.Text & "," & txtMtBase.Text)
 
         'setup the message and display
         strMessage = txtMountVal.Text & " " & strPence _
@@ -421,10 +421,6 @@ Public Class frmValues
             Exit Sub
         End If
 
-        xValue.SaveSetting("User", "Glass", _
-            cboGlassVal.Text, _
-            txtGlassVal.Text & "," & txtGlBase.Text)
-
         'record base message
         If txtGlBase.Text = "" Then txtGlBase.Text = "0"
         If Not IsNumeric(txtGlBase.Text) Then
@@ -433,6 +429,10 @@ Public Class frmValues
             txtGlBase.SelectAll()
             Exit Sub
         End If
+
+        xValue.SaveSetting("User", "Glass", _
+            cboGlassVal.Text, _
+            txtGlassVal.Text & "," & txtGlBase.Text)
 
         'set up the final message
         strMessage = txtGlassVal.Text & " " & strPence _
@@ -666,6 +666,7 @@ Public Class frmValues
             cnnCheck.Open()
             Dim ds As New DataSet
             daCheck.Fill(ds, "MouldingsBase")
+            cnnCheck.Close()
 
             ' Mouldings still on the old default, or on 0, take the new default. A moulding with
             ' its own base is left alone. Example: a default of 350 changed to 400 turns rows of
@@ -690,13 +691,13 @@ Public Class frmValues
                     Dim numRows As Integer = dCmd.ExecuteNonQuery
                     daCheck.Update(ds, "MouldingsBase")
                     strObase = numRows.ToString & " Mouldings using default Base cost have been updated."
+                    'the new base becomes the one to compare against
+                    dblOldBase = baseTotal
                 Catch Ex As Exception
                     MsgBox("Unable to update DataBase (moulding base)." _
                     & vbCrLf & Ex.Message & vbCrLf & Ex.Source)
                 Finally
                     cnnV3.Close()
-                    'the new base becomes the one to compare against
-                    dblOldBase = baseTotal
                 End Try
             End If
         End If
@@ -731,6 +732,7 @@ Public Class frmValues
             cnnCheck.Open()
             Dim ds As New DataSet
             daCheck.Fill(ds, "Mouldings")
+            cnnCheck.Close()
 
             ' Same rule as for the base: rows at the old default markup or at 0 move to the new
             ' one, and the others keep their own. Example: a markup of 4 changed to 5 turns rows
@@ -1156,6 +1158,7 @@ Public Class frmValues
 
         Else
             ' If no mounts are stored, the list stops here and nothing is opened.
+            sw.Close()
             MsgBox("Unable to print (Mounts).")
             Exit Sub
         End If
@@ -1189,6 +1192,7 @@ Public Class frmValues
 
             Next fLen
         Else
+            sw.Close()
             MsgBox("Unable to print (Glass).")
             Exit Sub
         End If
@@ -1231,6 +1235,7 @@ Public Class frmValues
                 sw.WriteLine(vbTab & strSt & "   " & strString)
             Next i
         Else
+            sw.Close()
             MsgBox("Unable to print (Sundries).")
             Exit Sub
         End If
