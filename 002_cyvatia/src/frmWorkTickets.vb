@@ -9,6 +9,7 @@ Public Class frmWorkTickets
     Dim opMode As String
 
     Dim strCurrencyText As String = ""
+    Dim objCurrencyBox As Control
 
     Dim dadWT As OleDbDataAdapter
     Dim dstWT As DataSet
@@ -83,8 +84,8 @@ Public Class frmWorkTickets
             End If
         Next
         ' This clears the digit buffer shared by the cost and deposit key handlers, so the next
-        ' edit starts from an empty amount. During one edit, digits typed in either box go into
-        ' the same buffer.
+        ' edit starts from an empty amount. During one edit, the buffer is emptied whenever
+        ' typing moves to the other box.
         strCurrencyText = ""
         Me.nudQuantity.ReadOnly = True
         Me.nudQuantity.BackColor = Color.White
@@ -140,6 +141,9 @@ Public Class frmWorkTickets
         Dim cmdWT As OleDbCommandBuilder
         Dim exExcept As Exception
 
+        If Not cnnV3 Is Nothing Then
+            cnnV3.Close()
+        End If
         DBConnection()
         cnnV3 = New OleDbConnection(DBConnection)
         cnnV3.Open()
@@ -277,6 +281,9 @@ Public Class frmWorkTickets
                 If Not IsDBNull(.Rows(currentRow).Item("EMail")) Then
                     Me.llbEMail.Text = .Rows(currentRow).Item("EMail").ToString
                     Me.ttWorkTicket.SetToolTip(Me.llbEMail, Me.llbEMail.Text)
+                Else
+                    Me.llbEMail.Text = ""
+                    Me.ttWorkTicket.SetToolTip(Me.llbEMail, "")
                 End If
 
                 ' nudMargin accepts 0 to 300. A stored value outside that range throws and is
@@ -285,6 +292,7 @@ Public Class frmWorkTickets
                 If Not (IsDBNull(.Rows(currentRow).Item("MountCol"))) Then
                     nudMargin.Value = .Rows(currentRow).Item("MountCol")
                 Else
+                    nudMargin.Value = nudMargin.Minimum
                     nudMargin.Enabled = False
 
                 End If
@@ -332,6 +340,7 @@ Public Class frmWorkTickets
 
                     If IsDBNull(.Rows(currentRow).Item("Deposit")) Then
                         Me.lblDeposit.Text = "No Deposit"
+                        Me.txtDeposit.Visible = False
                     Else
 
                         wtDeposit = .Rows(currentRow).Item("Deposit")
@@ -1084,6 +1093,11 @@ NoMol1:
             Exit Sub
         End If
 
+        If Not objCurrencyBox Is Me.txtCost Then
+            strCurrencyText = ""
+            objCurrencyBox = Me.txtCost
+        End If
+
 
         ' Validate that only numbers are pressed (0 to 9), #8 is backspace
         If ((keyChar < "0"c) Or (keyChar > "9"c)) AndAlso keyChar <> ChrW(8) Then
@@ -1196,6 +1210,11 @@ NoMol1:
         If Me.txtDeposit.ReadOnly = True Then
             e.Handled = True
             Exit Sub
+        End If
+
+        If Not objCurrencyBox Is Me.txtDeposit Then
+            strCurrencyText = ""
+            objCurrencyBox = Me.txtDeposit
         End If
 
 
