@@ -4,12 +4,14 @@ Imports System.Net.Mail
 Module modEMail
 
     ''' <summary>
-    ''' The mail program registered for mailto opens a draft. Only line breaks in the body are
-    ''' percent-encoded, as %0D%0A, so they survive in the URL.
+    ''' The mail program registered for mailto opens a draft. In the body, line breaks (as
+    ''' %0D%0A) and the percent, ampersand and hash signs are percent-encoded, so they survive
+    ''' in the URL.
     ''' </summary>
     Public Sub SendMail(ByVal strTo As String, Optional ByVal strSubject As String = "Your framing", Optional ByVal strBody As String = "")
         ' sends an email - as requested on form S/V)
 
+        strBody = Replace(Replace(Replace(strBody, "%", "%25"), "&", "%26"), "#", "%23")
         strBody = Replace(strBody, Environment.NewLine, "%0D%0A")
         Dim Objprocess As New Process()
 
@@ -81,6 +83,9 @@ Module modEMail
             MsgBox("EMail sent to " & strTo, MsgBoxStyle.Information)
         Catch ex As Exception
             MsgBox("Problem sending EMail." & vbCrLf & ex.Message, MsgBoxStyle.Exclamation, "Oops")
+        Finally
+            Mailclass.Dispose()
+            Smtpclass.Dispose()
         End Try
 
     End Sub
