@@ -68,6 +68,11 @@ Module modExcel
 
         Catch ex As Exception
             MsgBox("Problem loading data into Excel sheet." & vbCrLf & ex.Message, MsgBoxStyle.Exclamation)
+            ReleaseObject(xlWorksheet)
+            xlWorkbook.Close(False, Type.Missing, Type.Missing)
+            ReleaseObject(xlWorkbook)
+            xlApp.Quit()
+            ReleaseObject(xlApp)
             Return False
         Finally
             ' The Finally block restores the cursor on both paths, including the early Return
