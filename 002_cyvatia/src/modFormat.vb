@@ -151,6 +151,7 @@ Module modFormat
         ' In .NET, Brushes must be disposed of:
         b.Dispose()
         f.Dispose()
+        sf.Dispose()
 
     End Sub
 
