@@ -93,12 +93,15 @@ Module modPDFprint
         If Not tblCust Is Nothing Then
             With tblCust
                 strCust = .Rows(0)("Title").ToString & " " & .Rows(0)("FirstName").ToString & " " & .Rows(0)("Name").ToString & " (Id." & .Rows(0)("CustID").ToString & ")"
+                strTel = ""
                 If Not IsDBNull(.Rows(0)("PhoneNumber")) Then strTel = .Rows(0)("PhoneNumber").ToString
                 If Not IsDBNull(.Rows(0)("StreetAddress")) Then
                     strCustAd = .Rows(0)("StreetAddress").ToString
                 Else
                     strCustAd = ""
                 End If
+                strCustCity = ""
+                strCustPc = ""
                 If Not IsDBNull(.Rows(0)("City")) Then strCustCity = .Rows(0)("City").ToString
                 If Not IsDBNull(.Rows(0)("PostCode")) Then strCustPc = .Rows(0)("PostCode").ToString
             End With
@@ -177,6 +180,7 @@ Module modPDFprint
         Dim i As Integer
         ' Page numbering restarts for each invoice.
         intPageNum = 1
+        sngDep1 = 0
 
         Cursor.Current = Cursors.WaitCursor
         GetWTData()
@@ -291,6 +295,7 @@ Module modPDFprint
                     Else
                         imgImage = XImage.FromFile(strLetterHeadImg)
                         .DrawImage(imgImage, x, 60 * mmCorrection)
+                        imgImage.Dispose()
                     End If
                 End If
                 .DrawString(strVATNum, fntBldBody, XBrushes.Black, 600 * mmCorrection, 210 * mmCorrection)
@@ -351,8 +356,8 @@ Module modPDFprint
         ' InvoiceTotal sets intTotalJobs as a side effect, so it must run before the final-page
         ' test.
         sngInvTot = InvoiceTotal(intInvPrint)
-        ' sngDep1 holds only this page's deposits. The amount to pay subtracts it from the whole
-        ' invoice total.
+        ' sngDep1 holds the deposits of this page and the earlier pages. The amount to pay
+        ' subtracts it from the whole invoice total.
         If sngDep1 <> 0 Then
             Dim sngNewPayment As Single
             Dim strOwed, strDep2 As String
@@ -399,10 +404,12 @@ Module modPDFprint
         End With
         ' The page number feeds the heading tag of the next page.
         intPageNum = intPageNum + 1
-        ' Discount and deposit are cleared after every page, so they only count toward the page
-        ' just drawn.
-        sngTotalDisc = 0
-        sngDep1 = 0
+        ' Discount and deposit are cleared after the final page, so they only count toward this
+        ' invoice.
+        If intTotalJobs = i Then
+            sngTotalDisc = 0
+            sngDep1 = 0
+        End If
 
     End Sub
 
