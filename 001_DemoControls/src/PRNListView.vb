@@ -515,7 +515,7 @@ Public Class PRNListView
                 For i As Integer = 0 To Me.Columns.Count - 1
 
                     ' draw the vertical column border
-                    e.Graphics.DrawLine(New Pen(_borderColor), X, Ytop, X, Y)
+                    e.Graphics.DrawLine(P, X, Ytop, X, Y)
 
                     ' set Cell WIDTH allowing for column padding per column value 
                     cellWidth = CType((colWidth(i) * (PageWidth - ((Columns.Count - 0) * _ColumnPadding))) / TWidth, Integer)
@@ -525,10 +525,10 @@ Public Class PRNListView
 
                 ' After the loop X is the right edge of the last cell, so this line closes the
                 ' table on the right.
-                e.Graphics.DrawLine(New Pen(_borderColor), X, Ytop, X, Y)
+                e.Graphics.DrawLine(P, X, Ytop, X, Y)
 
                 '            Now print  bottom line on page
-                e.Graphics.DrawLine(New Pen(_borderColor), PD.DefaultPageSettings.Margins.Left, Y, PD.DefaultPageSettings.Margins.Left + PageWidth, Y)
+                e.Graphics.DrawLine(P, PD.DefaultPageSettings.Margins.Left, Y, PD.DefaultPageSettings.Margins.Left + PageWidth, Y)
 
                 ' We now have another page, set startrow
                 ' startrow is the row to continue from 
@@ -564,7 +564,7 @@ Public Class PRNListView
         For i As Integer = 0 To Me.Columns.Count - 1
 
             ' draw the vertical column border
-            e.Graphics.DrawLine(New Pen(_borderColor), X, Ytop, X, Y)
+            e.Graphics.DrawLine(P, X, Ytop, X, Y)
 
             ' set Cell WIDTH allowing for column padding per column value 
             cellWidth = CType((colWidth(i) * (PageWidth - ((Columns.Count - 0) * _ColumnPadding))) / TWidth, Integer)
@@ -572,10 +572,10 @@ Public Class PRNListView
 
         Next
 
-        e.Graphics.DrawLine(New Pen(_borderColor), X, Ytop, X, Y)
+        e.Graphics.DrawLine(P, X, Ytop, X, Y)
 
         '            Now print  bottom line on page
-        e.Graphics.DrawLine(New Pen(_borderColor), PD.DefaultPageSettings.Margins.Left, Y, PD.DefaultPageSettings.Margins.Left + PageWidth - _ColumnPadding, Y)
+        e.Graphics.DrawLine(P, PD.DefaultPageSettings.Margins.Left, Y, PD.DefaultPageSettings.Margins.Left + PageWidth - _ColumnPadding, Y)
 
         '============================================================
         '       complete printing 
@@ -616,7 +616,7 @@ Public Class PRNListView
 
         If _PrintReportDate Then
             G.DrawString("PRINTED ON " & Today().ToShortDateString, _
-            _TitleSmallFont, New SolidBrush(Color.DarkGray), X, Y)
+            _TitleSmallFont, Brushes.DarkGray, X, Y)
         End If
 
         '--------------------------------------------------
@@ -627,7 +627,7 @@ Public Class PRNListView
         'for these we need a variable Page No, inserted into the page printing event
         If _PrintPageNumbers Then
             G.DrawString("PAGE No " & PageNo.ToString, _
-                       _TitleSmallFont, New SolidBrush(Color.DarkGray), _
+                       _TitleSmallFont, Brushes.DarkGray, _
                         New RectangleF(X, Y, PageWidth, _TitleSmallFont.GetHeight(G)), SFormat)
 
         End If
