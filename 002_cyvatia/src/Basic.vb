@@ -580,6 +580,7 @@ PastDbCheck:
         If blnBasicChanged = True Then
             MsgBox("Details have changed since 'Total Price' was clicked." & vbCrLf & "Note new price.", MsgBoxStyle.Exclamation, "Oops.")
             gbtPrice.PerformClick()
+            If blnBasicChanged Then Exit Sub
         End If
         Quantity(numFrame.Value, txtMoulding2.Text)
     End Sub

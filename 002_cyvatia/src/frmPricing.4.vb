@@ -216,6 +216,7 @@ Partial Public Class frmPricing
 			MsgBox("Details have changed since 'Total Price' was clicked." + ControlChars.CrLf + _
 			 "Note new price.", MsgBoxStyle.Exclamation, "Oops.")
 			gbtPrice.PerformClick()
+			If blnChanged Then Exit Sub
 		End If
 
 		Quantity(Me.numFrame.Value, Me.txtMoulding2.Text)
