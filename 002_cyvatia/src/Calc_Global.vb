@@ -23,5 +23,6 @@ Module Calc_Global
         lgBrush.Dispose()
         myBrush.Dispose()
         TxtFont.Dispose()
+        Sf.Dispose()
     End Sub
 End Module
