@@ -315,6 +315,7 @@ Public Class frmBasicOptions
         g.ResetTransform()
         backgroundColor.Dispose()
         textColor.Dispose()
+        sf.Dispose()
     End Sub
     ''' <summary>
     ''' The database is replaced only after OK, and DefaultButton2 puts the focus on Cancel.
