@@ -551,6 +551,9 @@ Public Class frmOptions
         If Val(txtWarnY.Text) = 0 Then
             MsgBox("Size Warning dimension not given!") : txtWarnY.Focus() : Exit Sub
         End If
+        If txtWaste.Text.Trim = "" Then
+            MsgBox("Waste % not given!") : txtWaste.Focus() : Exit Sub
+        End If
         ' Only a lower number is rejected, so re-entering the current number passes. The text
         ' colour is reset to black because KeyUp turned it red.
         If Val(txtInvNum.Text) < intCurrentInvNum Then
