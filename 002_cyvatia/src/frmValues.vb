@@ -762,13 +762,13 @@ Public Class frmValues
                     daCheck.Update(ds, "Mouldings")
 
                     strOmarkup = numRows.ToString & " Mouldings using default Markup have been updated."
+                    'the new markup becomes the one to compare against
+                    dblOldMarkup = markupTotal
                 Catch Ex As Exception
                     MsgBox("Unable to update DataBase (moulding markup)." _
                     & vbCrLf & Ex.Message & vbCrLf & Ex.Source)
                 Finally
                     cnnV3.Close()
-                    'the new markup becomes the one to compare against
-                    dblOldMarkup = markupTotal
                 End Try
             End If
 
