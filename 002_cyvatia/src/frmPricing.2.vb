@@ -53,6 +53,7 @@ Partial Public Class frmPricing
     Dim PageSetup As New PageSetupDialog
 
     Dim strCurrencyText As String = ""
+    Dim objCurrencyBox As Control
 
     ''' <summary>
     ''' ArrayList stores Object, so under Option Strict On every item read back must be cast to its

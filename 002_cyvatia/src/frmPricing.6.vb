@@ -316,6 +316,10 @@ Partial Public Class frmPricing
             e.Handled = True
             Exit Sub
         End If
+        If Not objCurrencyBox Is txtPrice Then
+            strCurrencyText = ""
+            objCurrencyBox = txtPrice
+        End If
         'Only digits and backspace are accepted
         If (e.KeyChar < Chr(48) Or e.KeyChar > Chr(57)) AndAlso (e.KeyChar <> Chr(8)) Then
             Beep()

@@ -12,6 +12,10 @@ Partial Public Class frmPricing
             e.Handled = True
             Exit Sub
         End If
+        If Not objCurrencyBox Is txtDeposit Then
+            strCurrencyText = ""
+            objCurrencyBox = txtDeposit
+        End If
 
         ' Backspace on an empty entry leaves it empty rather than failing.
         If e.KeyChar = vbBack Then ' backspace
