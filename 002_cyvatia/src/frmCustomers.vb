@@ -587,12 +587,12 @@ Public Class frmCustomers
             'populate the new rowAdd with values from the form
 
             rowAdd(1) = Replace(txtName.Text, "'", "''")
-            rowAdd(2) = Replace(txtStreet.Text, "'", "''")
+            rowAdd(2) = txtStreet.Text
             rowAdd(3) = txtTown.Text.ToString()
             rowAdd(4) = txtPostcode.Text.ToString()
             rowAdd(5) = txtTitle.Text.ToString()
             rowAdd(6) = txtPhone.Text.ToString()
-            rowAdd(7) = Replace(txtNotes.Text, "'", "''")
+            rowAdd(7) = txtNotes.Text
             rowAdd(8) = ""
             rowAdd(9) = txtEMail.Text.ToString()
             rowAdd(10) = txtInitial.Text.ToString()
