@@ -1,4 +1,7 @@
 Public Class Basic
+    Private ReadOnly fntMolSmall As New Font("Microsoft Sans Serif", 10, FontStyle.Bold)
+    Private ReadOnly fntMolLarge As New Font("Microsoft Sans Serif", 12, FontStyle.Bold)
+
     ''' <summary>
     ''' This count is added to the stored running total when the form closes.
     ''' </summary>
@@ -1012,8 +1015,8 @@ PastDbCheck:
     Private Sub txtMoulding_TextChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles txtMoulding.TextChanged
         ' Codes longer than 4 characters use a smaller font so they fit the box.
         If Len(txtMoulding.Text) > 4 Then
-            txtMoulding.Font = New Font("Microsoft Sans Serif", 10, FontStyle.Bold)
-        Else : txtMoulding.Font = New Font("Microsoft Sans Serif", 12, FontStyle.Bold)
+            txtMoulding.Font = fntMolSmall
+        Else : txtMoulding.Font = fntMolLarge
         End If
         ' If the first moulding is emptied while a second is present, the second moves up. Pricing
         ' and the tooltip always read the first box first.
@@ -1029,12 +1032,17 @@ PastDbCheck:
 
     Private Sub txtMoulding2_TextChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles txtMoulding2.TextChanged
         If Len(txtMoulding2.Text) > 4 Then
-            txtMoulding2.Font = New Font("Microsoft Sans Serif", 10, FontStyle.Bold)
-        Else : txtMoulding2.Font = New Font("Microsoft Sans Serif", 12, FontStyle.Bold)
+            txtMoulding2.Font = fntMolSmall
+        Else : txtMoulding2.Font = fntMolLarge
         End If
         cRimIn.Reset()
         ttMol.SetToolTip(txtMoulding2, "")
         blnBasicChanged = True
+    End Sub
+
+    Private Sub Basic_Disposed(ByVal sender As Object, ByVal e As System.EventArgs) Handles Me.Disposed
+        fntMolSmall.Dispose()
+        fntMolLarge.Dispose()
     End Sub
 
     Private Sub txtX_TextChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles txtX.TextChanged

@@ -1,4 +1,6 @@
 Public Class frmMolLengths
+    Private ReadOnly fntMolSmall As New Font("Microsoft Sans Serif", 9, FontStyle.Bold)
+    Private ReadOnly fntMolLarge As New Font("Microsoft Sans Serif", 10, FontStyle.Bold)
 
 	Private Sub gbtClose_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles gbtClose.Click
 		Me.Close()
@@ -118,9 +120,14 @@ Public Class frmMolLengths
     Private Sub txtMolLength_TextChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles txtMolLength.TextChanged
         ' Codes longer than four characters get a smaller font so up to ten fit in the box.
         If Len(Me.txtMolLength.Text) > 4 Then
-            Me.txtMolLength.Font = New Font("Microsoft Sans Serif", 9, FontStyle.Bold)
+            Me.txtMolLength.Font = fntMolSmall
         Else
-            Me.txtMolLength.Font = New Font("Microsoft Sans Serif", 10, FontStyle.Bold)
+            Me.txtMolLength.Font = fntMolLarge
         End If
+    End Sub
+
+    Private Sub frmMolLengths_Disposed(ByVal sender As Object, ByVal e As System.EventArgs) Handles Me.Disposed
+        fntMolSmall.Dispose()
+        fntMolLarge.Dispose()
     End Sub
 End Class

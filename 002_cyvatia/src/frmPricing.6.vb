@@ -1,5 +1,7 @@
 Partial Public Class frmPricing
     Inherits System.Windows.Forms.Form
+    Private ReadOnly fntMolSmall As New Font("Microsoft Sans Serif", 10, FontStyle.Bold)
+    Private ReadOnly fntMolLarge As New Font("Microsoft Sans Serif", 12, FontStyle.Bold)
 
     Private Sub prtPremQuote_PrintPage(ByVal sender As Object, ByVal e As System.Drawing.Printing.PrintPageEventArgs) Handles prtPremQuote.PrintPage
         Dim blnLetterHead As Boolean
@@ -227,9 +229,9 @@ Partial Public Class frmPricing
     Private Sub txtMoulding_TextChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles txtMoulding.TextChanged
         ' Codes longer than six characters get a smaller font so they fit the box.
         If Len(txtMoulding.Text) > 6 Then
-            txtMoulding.Font = New Font("Microsoft Sans Serif", 10, FontStyle.Bold)
+            txtMoulding.Font = fntMolSmall
         Else
-            txtMoulding.Font = New Font("Microsoft Sans Serif", 12, FontStyle.Bold)
+            txtMoulding.Font = fntMolLarge
         End If
 
         ' A second moulding is never left on its own. If the first is cleared, the second moves
@@ -254,15 +256,20 @@ Partial Public Class frmPricing
 
     Private Sub txtMoulding2_TextChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles txtMoulding2.TextChanged
         If Len(txtMoulding2.Text) > 6 Then
-            txtMoulding2.Font = New Font("Microsoft Sans Serif", 10, FontStyle.Bold)
+            txtMoulding2.Font = fntMolSmall
         Else
-            txtMoulding2.Font = New Font("Microsoft Sans Serif", 12, FontStyle.Bold)
+            txtMoulding2.Font = fntMolLarge
         End If
         If cRimIn IsNot Nothing Then
             cRimIn.Reset()
             strCaption2 = ""
             blnChanged = True
         End If
+    End Sub
+
+    Private Sub frmPricing_Disposed(ByVal sender As Object, ByVal e As System.EventArgs) Handles Me.Disposed
+        fntMolSmall.Dispose()
+        fntMolLarge.Dispose()
     End Sub
 
     Private Sub cboMount_SelectedIndexChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles cboMount.SelectedIndexChanged
