@@ -159,6 +159,7 @@ Partial Public Class frmPricing
                         'File is OK so now create my_image 
                         Dim MyImage As Image = Bitmap.FromFile(IO.Path.GetFullPath(my_Filepath))
                         .DrawImage(MyImage, paghead, 60 * pagheight)
+                        MyImage.Dispose()
                     End If
                 End If
 

@@ -391,6 +391,7 @@ Public Class frmPrint
                         Dim ppcBG As Image
                         ppcBG = Bitmap.FromFile(IO.Path.GetFullPath(strDetailImg))
                         .DrawImage(ppcBG, intC, System.Convert.ToInt32(60 * decFactor))
+                        ppcBG.Dispose()
                     End If
                 End If
                 .DrawString(strTax, fntBldBody, Brushes.Black, System.Convert.ToInt32(590 * decFactor), System.Convert.ToInt32(210 * decFactor))
