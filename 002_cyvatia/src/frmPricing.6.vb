@@ -134,6 +134,7 @@ Partial Public Class frmPricing
                 .DrawString(strAdd1, prnsub, brushHead, paghead, 130 * pagheight)
 
                 .DrawString(strAdd2, prnsub, brushHead, 630 * pagheight, 65 * pagheight)
+                brushHead.Dispose()
 
                 'Tax number from Vat registry setting
                 .DrawString(strVatNum, prnmt, Brushes.Black, 590 * pagheight, 150 * pagheight)
@@ -205,6 +206,8 @@ Partial Public Class frmPricing
             .DrawString("(Printed " & tday & ")", prnstat, Brushes.Gray, paghead, 1020 * pagheight)
         End With
 
+        prnprint.Dispose() : prnneed.Dispose() : prnopt.Dispose() : prnhead.Dispose()
+        prnmol.Dispose() : prnmt.Dispose() : prnsub.Dispose() : prnstat.Dispose()
         ' A quote is always a single page.
         e.HasMorePages = False
         Cursor = Cursors.Default
