@@ -118,14 +118,23 @@ Public Class BasicTests
         xReg.SaveSetting("V4", "Options", "Backup", backup)
         b.txtX.Text = "10" : b.txtY.Text = "8" : b.txtMoulding.Text = "A102"
         b.gbtPrice.PerformClick()
-        Using modal As New Modal(DialogResult.Yes)
+        ' No to the first exit keeps the screen and counts nothing; the second is answered Yes.
+        Using modal As New Modal(DialogResult.No, DialogResult.Yes)
             b.mnuExit.PerformClick()
-            Assert.StartsWith("One price was issued during this session (1 in total).", modal.Texts.Single())
+            b.mnuExit.PerformClick()
+            Assert.Equal(2, modal.Texts.Count)
+            Assert.StartsWith("One price was issued during this session (1 in total).", modal.Texts.Last())
         End Using
         Assert.False(b.Visible)
         Assert.True(File.Exists(Path.Combine(backup, "V3.mdb")))
         Assert.Equal(File.ReadAllText(cyvatia.App_Path() & "User.xml"), File.ReadAllText(Path.Combine(backup, "User.xml")))
         Assert.Equal("1", xReg.GetSetting("V4", "Prog", "Stat"))
+    End Sub
+
+    <Fact>
+    Public Sub WholePoundsRoundsUpOnlyAPriceWithPence()
+        xReg.SaveSetting("User", "Options", "WholePounds", "True")
+        Assert.Equal({13.0F, 13.0F}, {cyvatia.WholePounds(12.3F), cyvatia.WholePounds(13.0F)})
     End Sub
 
     <Fact>

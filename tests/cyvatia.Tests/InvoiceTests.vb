@@ -27,6 +27,7 @@ Public Class InvoiceTests
             frm.gbtPrice.PerformClick()
             modal.OnForm(Of cyvatia.frmJobDescriptions)(Sub(f)
                                                             f.txtDescription.Text = "WEDDING"
+                                                            f.txtJobNotes.Text = "Customer's own mount"
                                                             f.gbtOk.PerformClick()
                                                         End Sub)
             frm.gbtAdd.PerformClick()
@@ -44,6 +45,7 @@ Public Class InvoiceTests
         Dim t As DataRow = db.sqlSelect("SELECT * FROM WorkTickets").Rows.Cast(Of DataRow).Single()
         Assert.Equal({"1", "1", "A101", "WEDDING", "2"}, {t("InvNum"), t("CustID"), t("MolID"), t("Description"), t("Quantity")}.Select(Function(v) v.ToString()))
         Assert.Equal(cyvatia.datCollect, CDate(t("DateCollected")))
+        Assert.Equal("Customer's own mount", t("Notes"))
         ' Two 10 x 8 inch frames of a 20 mm moulding with 10% waste take 2.36 m of its 30.
         Dim m As DataRow = db.sqlSelect("SELECT Used, Stock FROM Mouldings WHERE MolID = 'A101'").Rows(0)
         Assert.Equal({2, 28}, {CInt(m("Used")), CInt(m("Stock"))})
@@ -69,6 +71,22 @@ Public Class InvoiceTests
             Threading.Thread.Sleep(100)
         Next
         Assert.Contains(pdf, File.ReadAllLines(log))
+    End Sub
+
+    <Fact>
+    Public Sub InvoiceOverTwoPagesOwesItsTotalLessEveryDeposit()
+        ' Eight tickets of 40: seven on the first page, one on the second, a deposit of 10 on each page.
+        For t As Integer = 1 To 8
+            db.SaveToDatabase("INSERT INTO WorkTickets (InvNum, CustID, Cost, MolID, Mount, Glass, Rebate, Description, DateCollected, DateReceived, Collected, Completed, Quantity, Mol2ID, Deposit) " &
+                              "VALUES (7, 2, 40, 'A102', 'None, ', 'None', '300 X 200Mm', 'PRINT', #2026,12,24#, #2026,12,17#, False, False, 1, '', " & If(t = 1 Or t = 8, 10, -1) & ")")
+        Next
+        cyvatia.intInvPrint = 7
+        Dim pdf As String = Path.Combine(My.Computer.FileSystem.SpecialDirectories.MyDocuments, "CYVATIA_Inv_Copies", "Invoice - 7.pdf")
+        Using modal As New Modal(DialogResult.No)
+            cyvatia.PDFControl()
+        End Using
+        Shell("pdftotext -f 2 """ & pdf & """ """ & pdf & ".txt""", AppWinStyle.Hide, True)
+        Assert.Contains("(to pay - " & FormatCurrency(300, 2, TriState.True, TriState.False) & ")", File.ReadAllText(pdf & ".txt"))
     End Sub
 
     <Fact>

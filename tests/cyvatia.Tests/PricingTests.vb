@@ -300,6 +300,18 @@ Public Class PricingTests
         calc.gbtCalc.PerformClick()
         ' Ten at a markup of 3, with VAT at 20%.
         Assert.Equal(FormatCurrency(36, -1, TriState.True, TriState.False), calc.txtRetail.Text)
+
+        ' Dimensions from a length: all three sizes are asked for, and the choice opens again
+        ' after Return.
+        calc.cboCalc.SelectedItem = "Dimensions from length."
+        calc.txtSize1.Text = "10"
+        Using modal As New Modal()
+            calc.gbtWhatIf.PerformClick()
+            Assert.Equal({"Please fill in the length, width and first dimension."}, modal.Texts)
+        End Using
+        calc.gbtReturn.PerformClick()
+        calc.cboCalc.SelectedItem = "Dimensions from length."
+        Assert.True(calc.grpWhatIf.Visible)
     End Sub
 
     <Fact>

@@ -74,6 +74,8 @@ Public Class UtilitiesTests
     <Fact>
     Public Sub PriceListUpdatesMarksDeletesAndAddsMouldings()
         db.SaveToDatabase("INSERT INTO Mouldings (MolID, Supplier, [Supplier No], Width, Price, Notes, [Current]) VALUES ('B220', 'Brantwood Frames', 'RW-22', 22, 3.3, 'Red wash', True)")
+        ' Another supplier's moulding under the same supplier number as B210.
+        db.SaveToDatabase("INSERT INTO Mouldings (MolID, Supplier, [Supplier No], Width, Price, Notes, [Current]) VALUES ('X140', 'Other Frames', 'GL-40', 40, 5, 'Other gold', True)")
         ' A list saved from a browser, in a folder whose name has capitals.
         Dim xls As String = Path.Combine(home, "Downloads", "Brantwood FramesMouldings.xls")
         Directory.CreateDirectory(Path.GetDirectoryName(xls))
@@ -103,11 +105,16 @@ Public Class UtilitiesTests
         Assert.Equal({42D, 8.25D}, {CDec(mols.Rows(0)("Width")), CDec(mols.Rows(0)("Price"))})
         Assert.EndsWith("DISCONTINUED " & Today, CStr(mols.Rows(1)("Notes")))
         Assert.Equal("Silver 20", mols.Rows(2)("Notes"))
+        Dim other As DataRow = db.sqlSelect("SELECT Width, Price, Notes FROM Mouldings WHERE MolID = 'X140'").Rows(0)
+        Assert.Equal({40D, 5D}, {CDec(other("Width")), CDec(other("Price"))})
+        Assert.Equal("Other gold", other("Notes"))
     End Sub
 
     <Fact>
     Public Sub CsvFileListsTheMouldingsNotDiscontinued()
         db.sqlUpdate({"Notes"}, {"Silver flat DISCONTINUED"}, "Mouldings", "WHERE MolID = 'B215'")
+        ' A moulding without notes is not discontinued.
+        db.SaveToDatabase("UPDATE Mouldings SET Notes = NULL WHERE MolID = 'A101'")
         Dim csv As String = Path.Combine(home, "Mouldings.csv")
         Using modal As New Modal(), dlg As Timer = FileDialog(csv)
             cyvatia.AppFile()
