@@ -1,5 +1,5 @@
 ''' <summary>
-''' J31, J32: the Basic screen. It opens only with a Basic code, so the tests begin at the form,
+''' The Basic screen. It opens only with a Basic code, so the tests begin at the form,
 ''' shown as on a first start that loads the sample database.
 ''' </summary>
 Public Class BasicTests

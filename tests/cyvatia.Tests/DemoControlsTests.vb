@@ -1,5 +1,5 @@
 ''' <summary>
-''' J33: DemoControls' PRNListView prints a list as a bordered table over pages, and PRNTextBox
+''' DemoControls' PRNListView prints a list as a bordered table over pages, and PRNTextBox
 ''' prints its text, through their own page setup and preview, on the PDF printer.
 ''' </summary>
 Public Class DemoControlsTests

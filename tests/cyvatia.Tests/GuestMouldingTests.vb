@@ -1,4 +1,4 @@
-''' <summary>J3: a GUEST moulding is priced from the width and price typed into GuestMol.</summary>
+''' <summary>A GUEST moulding is priced from the width and price typed into GuestMol.</summary>
 Public Class GuestMouldingTests
     Inherits ProgramTest
 

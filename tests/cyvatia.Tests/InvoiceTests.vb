@@ -1,5 +1,5 @@
 ''' <summary>
-''' J10, J11: work tickets saved from the Premier screen's invoice, and the invoice as PDF.
+''' Work tickets saved from the Premier screen's invoice, and the invoice as PDF.
 ''' </summary>
 Public Class InvoiceTests
     Inherits ProgramTest

@@ -1,5 +1,5 @@
 ''' <summary>
-''' J16-J23: frmList's views and the record forms it opens (work tickets, mouldings, mounts,
+''' frmList's views and the record forms it opens (work tickets, mouldings, mounts,
 ''' customers), on the sample database with tickets added to it.
 ''' </summary>
 Public Class ListsTests

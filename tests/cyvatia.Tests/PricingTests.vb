@@ -1,7 +1,7 @@
 Imports System.Reflection
 
 ''' <summary>
-''' J3-J9, J12-J15: the Premier screen (frmPricing) and the tools it opens, on the sample database
+''' The Premier screen (frmPricing) and the tools it opens, on the sample database
 ''' and labels (FirstRun's "Yes").
 ''' </summary>
 Public Class PricingTests

@@ -1,5 +1,5 @@
 ''' <summary>
-''' J28-J30: the Setup menu's screens (Customise, Values, Options with the password and footers)
+''' The Setup menu's screens (Customise, Values, Options with the password and footers)
 ''' and where what they save is read.
 ''' </summary>
 Public Class SetupTests

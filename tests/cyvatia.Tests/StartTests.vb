@@ -1,4 +1,4 @@
-''' <summary>J1 and J2: the start screen, the trial, Continue to the Premier screen, FirstRun, the codes.</summary>
+''' <summary>The start screen, the trial, Continue to the Premier screen, FirstRun, the codes.</summary>
 Public Class StartTests
     Inherits ProgramTest
 

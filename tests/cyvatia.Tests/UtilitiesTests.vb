@@ -2,7 +2,7 @@ Imports ExcelDataReader
 Imports NPOI.HSSF.UserModel
 
 ''' <summary>
-''' J22, J24-J27: the Excel job sheet, a supplier's price list, the mouldings CSV, database export
+''' The Excel job sheet, a supplier's price list, the mouldings CSV, database export
 ''' and import, and frmArchive's utilities, on the sample database with tickets added to it.
 ''' </summary>
 Public Class UtilitiesTests
