@@ -162,9 +162,9 @@ Module Globals
         Dim myColorU As Long
         Dim myColorL As Long
         Dim xmlReg As New xmlReg(True)
-        Dim TrueFalse As String = xmlReg.GetSetting("V4", "Form", "DefaultCol", "true")
+        Dim strDefaultCol As String = xmlReg.GetSetting("V4", "Form", "DefaultCol", "true")
         ' Only the exact string "true" selects the built-in colours.
-        If TrueFalse = "true" Then
+        If strDefaultCol = "true" Then
             light = ColorTranslator.FromOle(&HFFCF9C)
             dark = ColorTranslator.FromOle(&H7B5D4A)
             Exit Sub
@@ -214,13 +214,13 @@ Module Globals
     End Sub
 
 
-    Public Sub ConvertCurr(ByRef sortthis As String)
+    Public Sub ConvertCurr(ByRef strAmount As String)
         ' A leading non-digit is taken as a currency symbol and dropped ("£12.50" gives "12.50").
         ' Otherwise the last character is dropped ("12,50€" gives "12,50").
-        If Not IsNumeric(Mid(sortthis, 1, 1)) Then
-            sortthis = Mid(sortthis, 2)
+        If Not IsNumeric(Mid(strAmount, 1, 1)) Then
+            strAmount = Mid(strAmount, 2)
         Else
-            sortthis = Mid(sortthis, 1, Len(sortthis) - 1)
+            strAmount = Mid(strAmount, 1, Len(strAmount) - 1)
         End If
 
     End Sub
@@ -252,9 +252,9 @@ Module Globals
     End Function
 
     Public Function LightorDark(col As String) As Boolean
-        Dim cc As Double
-        cc = ColorTranslator.FromHtml(col).GetBrightness()
-        Select Case cc
+        Dim dblBrightness As Double
+        dblBrightness = ColorTranslator.FromHtml(col).GetBrightness()
+        Select Case dblBrightness
             ' True means a dark colour (brightness below 0.5). col takes an HTML colour such as
             ' "#336699" or a colour name.
             Case < 0.5
@@ -317,7 +317,7 @@ Module Globals
 
     Public Function GetInvDeposit(inv As Integer) As Single
         Dim r As Integer
-        Dim sngDep As Single = 0
+        Dim sngTotalDep As Single = 0
         Dim dep As Single
         Dim d As New cDatabase
         Dim dt As DataTable = d.sqlSelect("SELECT Deposit FROM WorkTickets WHERE InvNum = " & inv & "")
@@ -328,10 +328,10 @@ Module Globals
                 ' A deposit of -1 counts as no deposit. Every row sharing the invoice number is
                 ' added.
                 If dep = -1 Then dep = 0
-                sngDep = sngDep + dep
+                sngTotalDep = sngTotalDep + dep
             Next
         End If
-        Return sngDep
+        Return sngTotalDep
 
     End Function
 
