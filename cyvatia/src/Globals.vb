@@ -14,14 +14,12 @@ Module Globals
 
 
     Function App_Path() As String
-        Dim str_path As String
         ' Application.CommonAppDataPath ends in a product-version folder, and reading it creates
         ' that folder. Taking the parent keeps the database in one place across version changes.
         Dim di As IO.DirectoryInfo = IO.Directory.GetParent(Application.CommonAppDataPath)
-        str_path = di.FullName
         ' The trailing backslash lets callers append a file name directly, as in App_Path() &
         ' "V3.mdb".
-        Return str_path & "\"
+        Return di.FullName & "\"
     End Function
 
     Function AppExe_Path() As String
@@ -34,8 +32,7 @@ Module Globals
         Dim str_db As String
         Dim xmlReg As New xmlReg(True)
 
-        Dim userAppDataPath = xmlReg.GetSetting("V4", "Options", "UseNetwork", "False")
-        blnNetwork = CBool(userAppDataPath)
+        blnNetwork = CBool(xmlReg.GetSetting("V4", "Options", "UseNetwork", "False"))
         If blnNetwork = False Then
             DBPath = App_Path() & "V3.mdb"
         Else
@@ -179,7 +176,6 @@ Module Globals
 
     Public Sub FindName(Customer As String, Name As String, ByRef Result As Integer)
         Dim strNo As String
-        Dim i As Integer
 
         Customer = UCase(Customer)
         strNo = Val(Customer).ToString()
@@ -188,8 +184,7 @@ Module Globals
         ' Customer is upper-cased but Name is not, so Name must be upper case to match. Result is
         ' 0 when not found.
         Customer = Mid(Customer, Len(strNo) + 3, Len(Name))
-        i = InStr(Customer, Name)
-        Result = i
+        Result = InStr(Customer, Name)
     End Sub
 
     Public Sub GetAddress(ByRef Name As String, ByRef Add1 As String, ByRef Add2 As String, ByRef Town As String, ByRef Postcode As String, ByRef Phone As String)
