@@ -13,9 +13,9 @@ Module modFormat
         End If
     End Function
 
-    Sub FormatBox(ByRef Text As Single)
+    Sub FormatBox(ByRef sngValue As Single)
 
-        Text = Format(Text, "#,##0.00")
+        sngValue = Format(sngValue, "#,##0.00")
 
     End Sub
 
@@ -156,7 +156,7 @@ Module modFormat
     End Sub
 
     Sub InitializeList(ByRef lst As System.Windows.Forms.ListBox, ByVal name As String)
-        Dim ds As DataTable
+        Dim dt As DataTable
         Dim strSQLSelect As String
         Dim myDB As cDatabase
         Dim i As Integer
@@ -172,10 +172,10 @@ Module modFormat
         ' list is left empty and its visibility is unchanged.
         lst.Items.Clear()
         myDB = New cDatabase
-        ds = myDB.sqlSelect(strSQLSelect)
+        dt = myDB.sqlSelect(strSQLSelect)
 
-        If (Not (ds) Is Nothing) Then
-            With ds
+        If (Not (dt) Is Nothing) Then
+            With dt
                 For i = 0 To .Rows.Count - 1
                     lst.Items.Add(.Rows(i).Item("CUSTID").ToString + "  " _
                         + .Rows(i).Item("NAME").ToString + "  " _
