@@ -4,9 +4,9 @@ Module modFormat
         Dim MyValue As Integer
         MyValue = MsgBox(message, MsgBoxStyle.Question + _
          MsgBoxStyle.DefaultButton2 + MsgBoxStyle.YesNo)
-        ' 7 is MsgBoxResult.No. Any other result counts as yes. DefaultButton2 makes No the
-        ' default, so pressing Enter declines.
-        If MyValue = 7 Then
+        ' Any result other than No counts as yes. DefaultButton2 makes No the default, so
+        ' pressing Enter declines.
+        If MyValue = MsgBoxResult.No Then
             Return False
         Else
             Return True
