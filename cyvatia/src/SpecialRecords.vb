@@ -25,8 +25,8 @@ Module SpecialRecords
 
     Private Function CreateZeroRecord(ByRef Record As String) As String
 
-        Dim cnString As OleDbConnection
-        Dim dtString As OleDbCommand
+        Dim cnnMouldings As OleDbConnection
+        Dim cmdInsert As OleDbCommand
         Dim selectString As String
         Dim dA As OleDbDataAdapter
         Dim Ds As DataSet
@@ -45,26 +45,26 @@ Module SpecialRecords
 
         DBConnection()
 
-        cnString = New OleDbConnection(DBConnection)
+        cnnMouldings = New OleDbConnection(DBConnection)
         ' Open is outside the Try, so a connection failure goes to the caller rather than to the
         ' message box, and the Finally does not run.
-        cnString.Open()
+        cnnMouldings.Open()
 
-        dtString = New OleDbCommand(strInsert, cnString)
+        cmdInsert = New OleDbCommand(strInsert, cnnMouldings)
 
         Record = ""
 
-        dA.SelectCommand = New OleDbCommand(selectString, cnString)
+        dA.SelectCommand = New OleDbCommand(selectString, cnnMouldings)
 
         With dA
-            .InsertCommand = dtString
+            .InsertCommand = cmdInsert
 
             ' Fill loads the table schema so that NewRow has every column. The rows it loads come
             ' in unchanged, so Update sends only the added row through InsertCommand.
             .Fill(Ds, "ZeroRecords")
         End With
 
-        With dtString
+        With cmdInsert
             ' Each parameter takes its value from the named column of the row being inserted.
             .Parameters.Add("@MolID", OleDbType.VarChar, 10, "MolID")
             .Parameters.Add("@Supplier", OleDbType.VarChar, 50, "Supplier")
@@ -108,7 +108,7 @@ Module SpecialRecords
             Return ""
 
         Finally
-            CloseConnection(cnString)
+            CloseConnection(cnnMouldings)
 
         End Try
 
@@ -141,8 +141,8 @@ Module SpecialRecords
 
     Private Function CreateGuestRecord(ByRef Record As String) As String
 
-        Dim cnString As OleDbConnection
-        Dim dtString As OleDbCommand
+        Dim cnnMouldings As OleDbConnection
+        Dim cmdInsert As OleDbCommand
         Dim selectString As String
         Dim dA As OleDbDataAdapter
         Dim Ds As DataSet
@@ -155,29 +155,29 @@ Module SpecialRecords
 
         DBConnection()
 
-        cnString = New OleDbConnection(DBConnection)
-        cnString.Open()
+        cnnMouldings = New OleDbConnection(DBConnection)
+        cnnMouldings.Open()
 
         ' The ? placeholders are matched by position, so the parameter order below must follow
         ' this column list.
         insertString = "INSERT INTO Mouldings(MolID, Supplier, [Supplier No], Width, Price, " & _
                     "Notes, Waste, Used, Stock,[Current])  VALUES(?,?,?,?,?,?,?,?,?,?)"
 
-        dtString = New OleDbCommand(insertString, cnString)
+        cmdInsert = New OleDbCommand(insertString, cnnMouldings)
 
         Record = ""
 
-        dA.SelectCommand = New OleDbCommand(selectString, cnString)
+        dA.SelectCommand = New OleDbCommand(selectString, cnnMouldings)
 
         With dA
-            .InsertCommand = dtString
+            .InsertCommand = cmdInsert
 
             ' Fill supplies the schema for NewRow. The loaded rows are unchanged, so Update
             ' inserts only the new GUEST row.
             .Fill(Ds, "GuestRecords")
         End With
 
-        With dtString
+        With cmdInsert
             .Parameters.Add("@MolID", OleDbType.VarChar, 10, "MolID")
             .Parameters.Add("@Supplier", OleDbType.VarChar, 50, "Supplier")
             .Parameters.Add("@Supplier No", OleDbType.VarChar, 50, "Supplier No")
@@ -222,7 +222,7 @@ Module SpecialRecords
 
         Finally
 
-            CloseConnection(cnString)
+            CloseConnection(cnnMouldings)
 
         End Try
 
