@@ -162,16 +162,16 @@ Module Common
     End Sub
 
     Public Function RimCost2(ByVal mol1 As TextBox, ByVal mol2 As TextBox, ByVal number As NumericUpDown, Optional ByVal lowstock As Label = Nothing) As Single
-        Dim bytLowStock As Integer
+        Dim intLowStock As Integer
         Dim sngRimPerimeter As Single
         sngRimPerimeter = sngPerimeter
         Dim strMessage As String = ""
         ' Low-stock warnings apply only in Premier mode. A LowStock threshold of 0 turns them off,
         ' as does any other mode.
         If strProgMode = "Premier" Then
-            bytLowStock = Val(xSetting.GetSetting("User", "Options", "LowStock", "3"))
+            intLowStock = Val(xSetting.GetSetting("User", "Options", "LowStock", "3"))
         Else
-            bytLowStock = 0
+            intLowStock = 0
         End If
         If mol2.Text <> "" Then
             GetMolData(cRimIn, mol2.Text, sngRimPerimeter, True)
@@ -195,11 +195,11 @@ Module Common
             ' overwritten with the empty text.
             If Mid(mol1.Text, 1, 1) <> "#" Then
                 'Check stock levels
-                If cRimOut.Stock < bytLowStock And bytLowStock <> 0 Then
+                If cRimOut.Stock < intLowStock And intLowStock <> 0 Then
                     strMessage = "Low stock (Moulding ID - " & cRimOut.MolId & ")! "
                 End If
                 'Check stock levels
-                If mol2.Text <> "" And cRimIn.Stock < bytLowStock And bytLowStock <> 0 Then
+                If mol2.Text <> "" And cRimIn.Stock < intLowStock And intLowStock <> 0 Then
                     strMessage = strMessage & "Low stock (Moulding ID - " & cRimIn.MolId & ")!"
                 End If
                 ' This assignment replaces any low-stock text built above, so a not-stocked outer
@@ -256,7 +256,7 @@ Module Common
 
     Public Sub MountPrice(ByVal cbo As ComboBox, ByRef mtprice As Single)
         Dim intCount As Integer
-        Dim strBase As Integer
+        Dim intBase As Integer
         Dim sngVal As Single
         arMountLabels = xSetting.GetAllSettings("User", "Mounts")
         If cbo.Text = "None" Then
@@ -267,20 +267,20 @@ Module Common
             For intCount = LBound(arMountLabels, 1) To UBound(arMountLabels, 1)
                 If arMountLabels(intCount, 0).ToString = cbo.Text Then
                     sngVal = Val(arMountLabels(intCount, 1))
-                    FindBase((arMountLabels(intCount, 1)), strBase)
+                    FindBase((arMountLabels(intCount, 1)), intBase)
                     Exit For
                 End If
             Next
             ' Price is rate times area plus a fixed base. Val reads only the leading number of a
             ' "rate,base" value, so "0.02,150" on an area of 2000 gives 0.02 x 2000 + 150 = 190. A
             ' label with no match prices at 0.
-            mtprice = (sngVal * sngArea) + strBase
+            mtprice = (sngVal * sngArea) + intBase
             arMountLabels = Nothing
         End If
     End Sub
     Public Sub GlassPrice(ByVal cbo As ComboBox, ByRef glprice As Single)
         Dim intCount As Integer
-        Dim strBase As Integer
+        Dim intBase As Integer
         Dim sngVal As Single
         arGlassLabels = xSetting.GetAllSettings("User", "Glass") 'reads from registry
         If cbo.Text = "None" Then
@@ -291,12 +291,12 @@ Module Common
             For intCount = LBound(arGlassLabels, 1) To UBound(arGlassLabels, 1)
                 If arGlassLabels(intCount, 0).ToString = cbo.Text Then ' = arRegLabels to give glass type
                     sngVal = Val(arGlassLabels(intCount, 1))
-                    FindBase((arGlassLabels(intCount, 1)), strBase) ' see if base cost needs applying
+                    FindBase((arGlassLabels(intCount, 1)), intBase) ' see if base cost needs applying
                     Exit For
                 End If
             Next
             ' Same rule as mounts: rate times area plus base, and 0 when the label is not found.
-            glprice = (sngVal * sngArea) + strBase
+            glprice = (sngVal * sngArea) + intBase
             arGlassLabels = Nothing
         End If
     End Sub
@@ -1187,8 +1187,8 @@ Module Common
         Dim sngQty As Single
         Dim sngAdd As Single
         Dim intNum As Integer
-        Dim sngRebateX As Integer
-        Dim sngRebateY As Integer
+        Dim intRebateX As Integer
+        Dim intRebateY As Integer
         Dim intSep As Integer
 
         ' A numeric string is the count itself. Otherwise the count is read from the ninth
@@ -1198,14 +1198,14 @@ Module Common
         Else
             intNum = Val(Mid(number, 9))
         End If
-        sngRebateX = Val(rebate)
+        intRebateX = Val(rebate)
         ' With no separator found, intSep is 0 and Mid from position 1 re-reads the first number,
         ' so Y equals X.
         intSep = InStr(rebate, UCase("x"))
-        sngRebateY = Val(Mid(rebate, intSep + 1))
+        intRebateY = Val(Mid(rebate, intSep + 1))
         ' Worked example: rebate 400X300, width 20, waste 10 and 2 frames give (800 + 600 + 160) /
         ' 1000 = 1.56. Times 1.1 that is 1.716, times 2 it is 3.432, returned as 3.43.
-        sngAdd = ((2 * sngRebateX) + (2 * sngRebateY) + (8 * width)) / 1000
+        sngAdd = ((2 * intRebateX) + (2 * intRebateY) + (8 * width)) / 1000
         sngAdd = sngAdd * (waste + 100) / 100
         sngAdd *= intNum
         sngQty = FormatNumber(sngAdd, 2, True)
