@@ -489,14 +489,14 @@ Module Common
             End If
             Try
                 Dim dbfile As String
-                Dim BuySell As Boolean
+                Dim blnLetterHeadImg As Boolean
                 dbfile = DBPath()
                 ' The database is always saved as V3.mdb in the backup folder, whatever file name
                 ' DBPath returns.
                 FileCopy(dbfile, strPath & "\V3.mdb")
                 FileCopy(App_Path() & "User.xml", strPath & "\User.xml")
-                BuySell = xSetting.GetSetting("User", "Print", "LetterHeadImg", "false")
-                If BuySell = True Then
+                blnLetterHeadImg = xSetting.GetSetting("User", "Print", "LetterHeadImg", "false")
+                If blnLetterHeadImg = True Then
                     Dim letterhead As String
                     letterhead = App_Path() & "letterhead.bmp"
                     If File.Exists(letterhead) = True Then
@@ -1542,13 +1542,13 @@ Module Common
         Dim sqlGet As String = "SELECT * FROM WorkTickets"
         Dim DB As New cDatabase
         Dim connectM2 As OleDbConnection
-        Dim sqlHead As DataTable
+        Dim dtWorkTickets As DataTable
         Dim notesValue As Integer
-        sqlHead = DB.sqlSelect(sqlGet)
-        If IsNothing(sqlHead) Then
+        dtWorkTickets = DB.sqlSelect(sqlGet)
+        If IsNothing(dtWorkTickets) Then
             Exit Sub
         End If
-        notesValue = sqlHead.Columns("Notes").MaxLength
+        notesValue = dtWorkTickets.Columns("Notes").MaxLength
         ' Only a MaxLength of exactly 200 is left alone. Any other length, including a larger one,
         ' is set to 200.
         If notesValue = 200 Then
@@ -1573,16 +1573,16 @@ Module Common
         Dim sqlGet As String = "SELECT * FROM WorkTickets"
         Dim DB As New cDatabase
         Dim connectM2 As OleDbConnection
-        Dim sqlHead As DataTable
-        Dim notesValue As Integer
-        sqlHead = DB.sqlSelect(sqlGet)
-        If IsNothing(sqlHead) Then
+        Dim dtWorkTickets As DataTable
+        Dim intOtherLength As Integer
+        dtWorkTickets = DB.sqlSelect(sqlGet)
+        If IsNothing(dtWorkTickets) Then
             Exit Sub
         End If
-        notesValue = sqlHead.Columns("Other").MaxLength
+        intOtherLength = dtWorkTickets.Columns("Other").MaxLength
         ' Only a MaxLength of exactly 120 is left alone. Any other length, including a larger one,
         ' is set to 120.
-        If notesValue = 120 Then
+        If intOtherLength = 120 Then
             Exit Sub
         End If
         connectM2 = New OleDbConnection(DBConnection)
@@ -1677,12 +1677,12 @@ Module Common
     Public Function RecycleDb() As Boolean
         CloseConnection(cnnV3)
         If File.Exists(App_Path() & "V3.mdb") Then
-            Dim filename As String
+            Dim strStamp As String
             Dim newFile As String
             ' Keeps a timestamped copy, V3_ddMMyyyy_HHmmss.mdb, on the Desktop and then sends that
             ' copy to the Recycle Bin. The live V3.mdb stays in place for the caller to overwrite.
-            filename = DateTime.Now.ToString("ddMMyyyy") & "_" & DateTime.Now.ToString("HHmmss")
-            newFile = My.Computer.FileSystem.SpecialDirectories.Desktop & "\V3_" & filename & ".mdb"
+            strStamp = DateTime.Now.ToString("ddMMyyyy") & "_" & DateTime.Now.ToString("HHmmss")
+            newFile = My.Computer.FileSystem.SpecialDirectories.Desktop & "\V3_" & strStamp & ".mdb"
             My.Computer.FileSystem.CopyFile(App_Path() & "V3.mdb", newFile, True) 'copy db to desktop with new name
             Application.DoEvents()
             ' A False here leaves the copy on the Desktop. A failed copy above throws to the
@@ -1703,10 +1703,10 @@ Module Common
 
     Public Function RecycleXml() As Boolean
         CloseConnection(cnnV3)
-        Dim filename As String
+        Dim strStamp As String
         Dim newFile As String
-        filename = DateTime.Now.ToString("ddMMyyyy") & "_" & DateTime.Now.ToString("HHmmss")
-        newFile = My.Computer.FileSystem.SpecialDirectories.Desktop & "\User_" & filename & ".xml"
+        strStamp = DateTime.Now.ToString("ddMMyyyy") & "_" & DateTime.Now.ToString("HHmmss")
+        newFile = My.Computer.FileSystem.SpecialDirectories.Desktop & "\User_" & strStamp & ".xml"
         My.Computer.FileSystem.CopyFile(App_Path() & "User.xml", newFile, True) 'copy file to desktop with new name
         Application.DoEvents()
         Try
