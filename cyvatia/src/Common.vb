@@ -165,7 +165,7 @@ Module Common
         Dim intLowStock As Integer
         Dim sngRimPerimeter As Single
         sngRimPerimeter = sngPerimeter
-        Dim strMessage As String = ""
+        Dim strStockMessage As String = ""
         ' Low-stock warnings apply only in Premier mode. A LowStock threshold of 0 turns them off,
         ' as does any other mode.
         If strProgMode = "Premier" Then
@@ -196,27 +196,27 @@ Module Common
             If Mid(mol1.Text, 1, 1) <> "#" Then
                 'Check stock levels
                 If cRimOut.Stock < intLowStock And intLowStock <> 0 Then
-                    strMessage = "Low stock (Moulding ID - " & cRimOut.MolId & ")! "
+                    strStockMessage = "Low stock (Moulding ID - " & cRimOut.MolId & ")! "
                 End If
                 'Check stock levels
                 If mol2.Text <> "" And cRimIn.Stock < intLowStock And intLowStock <> 0 Then
-                    strMessage = strMessage & "Low stock (Moulding ID - " & cRimIn.MolId & ")!"
+                    strStockMessage = strStockMessage & "Low stock (Moulding ID - " & cRimIn.MolId & ")!"
                 End If
                 ' This assignment replaces any low-stock text built above, so a not-stocked outer
                 ' moulding hides both low-stock warnings. The GUEST check after it then replaces
                 ' everything. Keep this order if messages are added.
                 If cRimOut.Current = False Then
-                    strMessage = "Moulding " & cRimOut.MolId & " is not stocked. "
+                    strStockMessage = "Moulding " & cRimOut.MolId & " is not stocked. "
                 End If
                 If mol2.Text <> "" And cRimIn.Current = False Then
-                    strMessage = strMessage & "Moulding " & cRimIn.MolId & " is not stocked."
+                    strStockMessage = strStockMessage & "Moulding " & cRimIn.MolId & " is not stocked."
                 End If
                 If mol1.Text = "GUEST" Or mol2.Text = "GUEST" Then
-                    strMessage = "'Guest' moulding will need to be ordered."
+                    strStockMessage = "'Guest' moulding will need to be ordered."
                 End If
             End If
             If lowstock IsNot Nothing Then
-                lowstock.Text = strMessage
+                lowstock.Text = strStockMessage
             End If
         End If
         Dim sngRimCost As Single
