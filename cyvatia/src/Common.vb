@@ -219,9 +219,7 @@ Module Common
                 lowstock.Text = strStockMessage
             End If
         End If
-        Dim sngRimCost As Single
-        sngRimCost = CostOfRim(cRimOut) + CostOfRim(cRimIn)
-        Return sngRimCost
+        Return CostOfRim(cRimOut) + CostOfRim(cRimIn)
     End Function
 
     Public Function DeletedMol(ByVal Mol As String) As Boolean
@@ -641,7 +639,7 @@ Module Common
         SetAllCursors(Cursors.WaitCursor)
         Cursor.Current = Cursors.WaitCursor 'in case set earlier
         Application.DoEvents()
-        dbfilefrom = odgImport.FileName.ToString
+        dbfilefrom = odgImport.FileName
         'Add a check database file here
         If CheckDBfile(dbfilefrom, "Mouldings") = False Then
             MsgBox("Selected file does not contain 'Mouldings' table.", MsgBoxStyle.Exclamation, "Oops")
@@ -657,7 +655,7 @@ Module Common
         End If
         Cursor.Current = Cursors.Default
         SetAllCursors(Cursors.Default)
-        fInfo = New FileInfo(odgImport.FileName.ToString)
+        fInfo = New FileInfo(odgImport.FileName)
         Dim dbfileto As String = App_Path() & "V3.mdb"
         currDate = FileDateTime(dbfileto).ToString
         newDate = fInfo.LastWriteTime.ToLocalTime
@@ -685,7 +683,7 @@ Module Common
             'Update database structure for older copies of v3 (from original or from demo)
             'check for existence of any fields that should be found in a working database
             DbUpgradeCheck()
-            MsgBox("Database successfully imported from - " & vbCrLf & fInfo.FullName.ToString & _
+            MsgBox("Database successfully imported from - " & vbCrLf & fInfo.FullName & _
             vbCrLf & "A copy of the old Database has been placed in the Recycle Bin." _
             , MsgBoxStyle.Information)
             xSetting.SaveSetting("V4", "Archive", "Zeroed", "0") ' so that if the library needed zeroing, we don't have to do it twice 
@@ -717,8 +715,8 @@ Module Common
             dbfileto = DBPath()
             Application.DoEvents()
             My.Computer.FileSystem.CopyFile _
-            (dbfileto, sfgExport.FileName.ToString, True)
-            MsgBox("Database successfully exported to -  " & vbCrLf & sfgExport.FileName.ToString & _
+            (dbfileto, sfgExport.FileName, True)
+            MsgBox("Database successfully exported to -  " & vbCrLf & sfgExport.FileName & _
             vbCrLf & "From -" & vbCrLf & dbfileto, MsgBoxStyle.Information)
             sfgExport.Dispose()
         Catch ex As Exception 'V3.mdb is already in use
@@ -1045,9 +1043,7 @@ Module Common
     ''' </summary>
     Public Sub PriceBreakdown(ByVal frame As Single, ByVal mount As Single, ByRef glass As Single, _
     ByVal sundries As Single, ByRef disc As Single, ByVal number As Integer)
-        Dim strTax As String
-        strTax = Tax()
-        strBreakdownMessage = "Price breakdown, per item (ex." & strTax & ")"
+        strBreakdownMessage = "Price breakdown, per item (ex." & Tax() & ")"
         strBreakdownMessage = strBreakdownMessage & vbCrLf & vbCrLf & "Frame -  " & FormatCurrency((frame / 100), , TriState.True, TriState.False)
         strBreakdownMessage = strBreakdownMessage & vbCrLf & "  Mount -    " & FormatCurrency((mount / 100), , TriState.True, TriState.False)
         strBreakdownMessage = strBreakdownMessage & vbCrLf & " Glass -    " & FormatCurrency((glass / 100), , TriState.True, TriState.False)
@@ -1067,7 +1063,7 @@ Module Common
             Case Is > 3
                 str = str & " "
             Case 1 To 3
-                If str = UCase("SIR") Then
+                If str = "SIR" Then
                     str = str & " "
                 Else
                     str = str & ". "
@@ -1152,11 +1148,9 @@ Module Common
     End Function
 
     Public Function Instance() As Integer
-        Dim inst As Integer
         ' Counts processes with this program's name, this one included, so 1 means no other copy
         ' is running.
-        inst = Process.GetProcessesByName(Process.GetCurrentProcess.ProcessName).GetUpperBound(0) + 1
-        Return inst
+        Return Process.GetProcessesByName(Process.GetCurrentProcess.ProcessName).GetUpperBound(0) + 1
     End Function
 
     Public Sub GetMolDetails(ByVal ID As String, ByRef supplier As String, _
@@ -1201,7 +1195,7 @@ Module Common
         intRebateX = Val(rebate)
         ' With no separator found, intSep is 0 and Mid from position 1 re-reads the first number,
         ' so Y equals X.
-        intSep = InStr(rebate, UCase("x"))
+        intSep = InStr(rebate, "X")
         intRebateY = Val(Mid(rebate, intSep + 1))
         ' Worked example: rebate 400X300, width 20, waste 10 and 2 frames give (800 + 600 + 160) /
         ' 1000 = 1.56. Times 1.1 that is 1.716, times 2 it is 3.432, returned as 3.43.
