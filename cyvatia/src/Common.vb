@@ -478,9 +478,9 @@ Module Common
             If System.IO.Directory.Exists(strPath) = False Then
                 Dim intBack As Integer
                 intBack = MsgBox("Unable to find Backup location" & vbCrLf & "Continue to close program?", MsgBoxStyle.Exclamation Or MsgBoxStyle.YesNo Or MsgBoxStyle.DefaultButton2, "Oops!")
-                ' 7 is the MsgBox result for No. Ok becomes False only on No; Yes carries on into
-                ' the copy although the folder was not found.
-                If intBack = 7 Then
+                ' Ok becomes False only on No; Yes carries on into the copy although the folder was
+                ' not found.
+                If intBack = MsgBoxResult.No Then
                     Ok = False
                     Exit Sub
                 End If
@@ -507,7 +507,7 @@ Module Common
             Catch ex As Exception
                 Dim intDBFile As Integer
                 intDBFile = MsgBox("Unable to backup database file. " & vbCrLf & ex.Message & vbCrLf & "Continue to close program?", MsgBoxStyle.Exclamation Or MsgBoxStyle.YesNo Or MsgBoxStyle.DefaultButton2, "Oops!")
-                If intDBFile = 7 Then
+                If intDBFile = MsgBoxResult.No Then
                     Ok = False
                 Else
                     Ok = True
@@ -537,7 +537,7 @@ Module Common
         Dim intOK As Integer
         intOK = MsgBox("Existing database file will be overwritten." & vbCrLf & "Continue?", _
         MsgBoxStyle.Exclamation Or MsgBoxStyle.OkCancel Or MsgBoxStyle.DefaultButton2, " ! With Care !")
-        If intOK = 2 Then ' 2 = cancel 1 = ok
+        If intOK = MsgBoxResult.Cancel Then
             Exit Sub
         End If
         Try
@@ -562,7 +562,7 @@ Module Common
         Dim intOK As Integer
         intOK = MsgBox("Existing Labels/Values file will be overwritten." & vbCrLf & "Continue?", _
         MsgBoxStyle.Exclamation Or MsgBoxStyle.OkCancel Or MsgBoxStyle.DefaultButton2, " ! With Care !")
-        If intOK = 2 Then ' user clicked CANCEL
+        If intOK = MsgBoxResult.Cancel Then ' user clicked CANCEL
             Exit Sub
         End If
         Try
@@ -663,7 +663,7 @@ Module Common
         "The existing Database was last modified - " & currDate & vbCrLf & _
         "The new Database was last modified - " & newDate & vbCrLf & "Import new Database?", _
         MsgBoxStyle.Information Or MsgBoxStyle.YesNo Or MsgBoxStyle.DefaultButton2, "Careful !")
-        If Ok = 7 Then
+        If Ok = MsgBoxResult.No Then
             'user clicked no
             odgImport.Dispose()
             Exit Sub
@@ -672,7 +672,7 @@ Module Common
         If RecycleDb() = False Then
             Ok = MsgBox("Unable to send old Database file to Recycle Bin" & vbCrLf & _
             "Continue without a backup copy?", MsgBoxStyle.Information Or MsgBoxStyle.YesNo, "Careful!")
-            If Ok = 7 Then ' 7 = No
+            If Ok = MsgBoxResult.No Then
                 odgImport.Dispose()
                 Exit Sub
             End If
@@ -846,7 +846,7 @@ Module Common
             strMess2 = "Do you want to load an initial Database, with some suggested values & labels?"
             intOK = MsgBox(strMess1 & vbCrLf & strMess2, MsgBoxStyle.YesNo Or MsgBoxStyle.Question)
             ' On No, an existing V3.mdb is kept; only when none exists is a blank one installed.
-            If intOK = 7 Then
+            If intOK = MsgBoxResult.No Then
                 'overwrite V4 flag to false if already have a v3, empty one if not
 
                 If File.Exists(App_Path() & "V3.mdb") = True Then
