@@ -58,16 +58,16 @@ Module modPDFprint
     Private Function InvoiceTotal(ByVal invnum As Integer) As Single
         Dim db As New cDatabase
         Dim dt As DataTable
-        Dim sngTotal As Single
+        Dim sngSum As Single
         Dim i As Integer
 
         ' Sums the cost of every ticket on the invoice, not just the current page.
         dt = db.sqlSelect("SELECT cost FROM worktickets WHERE invnum = " & invnum & "")
         If Not dt Is Nothing Then
             For i = 0 To dt.Rows.Count - 1
-                sngTotal = sngTotal + CSng(dt.Rows(i)("cost"))
+                sngSum = sngSum + CSng(dt.Rows(i)("cost"))
             Next
-            InvoiceTotal = sngTotal
+            InvoiceTotal = sngSum
             intTotalJobs = dt.Rows.Count
         Else
             InvoiceTotal = 0
@@ -209,23 +209,23 @@ Module modPDFprint
         ' Every layout coordinate is multiplied by 0.72. Assigning the product to an Integer
         ' rounds it, so x = 60 * 0.72 = 43.2 becomes 43.
         Dim mmCorrection As Decimal = 0.72D
-        Dim lngReg1 As Long
+        Dim lngHeaderCol As Long
         Dim sngInvTot As Single
 
         Dim xBrush As XBrush
 
         Dim x, xDesc, xMount, xQuant, xCost As Integer
         Dim yDetail, FinalItem As Integer
-        Dim FooterText, strInvHead, strInvHead2, strSent, strDate, strTag, strAddress4, strTelNum, strVATNum As String
-        Dim blnLetterhead, blnLetterhead2 As Boolean
+        Dim FooterText, strAdd1, strAdd2, strPostcode, strDate, strTag, strTown, strTelNum, strVATNum As String
+        Dim blnLetterhead, blnLetterheadImg As Boolean
         Dim strLetterHeadImg As String
 
         Dim imgImage As XImage
         'assign values for later use...
-        strInvHead = ""
-        strInvHead2 = ""
-        strSent = ""
-        strAddress4 = ""
+        strAdd1 = ""
+        strAdd2 = ""
+        strPostcode = ""
+        strTown = ""
         strTelNum = ""
         strVATNum = ""
         strTag = "Invoice Num. - " & intInvPrint & " (page " & intPageNum & ")"
@@ -233,7 +233,7 @@ Module modPDFprint
 
         ' The "true"/"false" setting strings are converted implicitly to Boolean.
         blnLetterhead = Common.xSetting.GetSetting("User", "Options", "Letterhead", "false")
-        blnLetterhead2 = Common.xSetting.GetSetting("User", "Print", "LetterHeadImg", "false")
+        blnLetterheadImg = Common.xSetting.GetSetting("User", "Print", "LetterHeadImg", "false")
         sngTotal = 0
 
         ' left margin
@@ -246,7 +246,7 @@ Module modPDFprint
         ' y for detail of first work ticket
         yDetail = 350 * mmCorrection
 
-        GetAddress(strName, strInvHead, strInvHead2, strAddress4, strSent, strTelNum)
+        GetAddress(strName, strAdd1, strAdd2, strTown, strPostcode, strTelNum)
         ' GetAddress gives the bare label "Tel. " when there is no number, and it is dropped here.
         If strTelNum = "Tel. " Then strTelNum = ""
         If TaxReg() Then
@@ -261,22 +261,22 @@ Module modPDFprint
         GetFonts()
         ' The drawn heading appears only when neither letterhead option is set. With a letterhead
         ' the VAT line moves down to 210.
-        If Not blnLetterhead And Not blnLetterhead2 Then
+        If Not blnLetterhead And Not blnLetterheadImg Then
             ' The heading colour is stored as an ARGB integer and defaults to blue.
-            lngReg1 = Common.xSetting.GetSetting("User", "Options", "HeaderCol", Color.Blue.ToArgb)
-            xBrush = New XSolidBrush(XColor.FromArgb(CInt(lngReg1)))
+            lngHeaderCol = Common.xSetting.GetSetting("User", "Options", "HeaderCol", Color.Blue.ToArgb)
+            xBrush = New XSolidBrush(XColor.FromArgb(CInt(lngHeaderCol)))
             ' ********* Inv heading ********
             With gfxP
                 .DrawString(strName, fntAddLarge, xBrush, x, 65 * mmCorrection)
-                If strInvHead2 = "" Then
-                    .DrawString(strInvHead, fntBody, xBrush, x, 95 * mmCorrection)
-                    .DrawString(strAddress4, fntBody, xBrush, x, 110 * mmCorrection)
+                If strAdd2 = "" Then
+                    .DrawString(strAdd1, fntBody, xBrush, x, 95 * mmCorrection)
+                    .DrawString(strTown, fntBody, xBrush, x, 110 * mmCorrection)
                 Else
-                    .DrawString(strInvHead, fntBody, xBrush, x, 85 * mmCorrection)
-                    .DrawString(strInvHead2, fntBody, xBrush, x, 100 * mmCorrection)
-                    .DrawString(strAddress4, fntBody, xBrush, x, 115 * mmCorrection)
+                    .DrawString(strAdd1, fntBody, xBrush, x, 85 * mmCorrection)
+                    .DrawString(strAdd2, fntBody, xBrush, x, 100 * mmCorrection)
+                    .DrawString(strTown, fntBody, xBrush, x, 115 * mmCorrection)
                 End If
-                .DrawString(strSent, fntBody, xBrush, x, 130 * mmCorrection)
+                .DrawString(strPostcode, fntBody, xBrush, x, 130 * mmCorrection)
                 .DrawString(strTelNum, fntBldAdd, xBrush, 630 * mmCorrection, 65 * mmCorrection)
                 .DrawString(strVATNum, fntBldBody, XBrushes.Black, 600 * mmCorrection, 155 * mmCorrection)
                 .DrawLine(XPens.Black, x, 170 * mmCorrection, 780 * mmCorrection, 170 * mmCorrection)
@@ -285,7 +285,7 @@ Module modPDFprint
             ' *******************************************
         Else
             With gfxP
-                If blnLetterhead2 Then
+                If blnLetterheadImg Then
                     strLetterHeadImg = App_Path() & "letterhead.bmp"
 
                     If Not File.Exists(strLetterHeadImg) Then
