@@ -10,41 +10,41 @@ Partial Public Class frmPricing
         Dim strVatNum2 As String = ""
         Dim sngVat As Single
 
-        Dim pagheight As Decimal
-        Dim paghead, saghead As Integer
+        Dim decScale As Decimal
+        Dim intLeftMargin, intLineY As Integer
 
-        Dim strCompany, strAddress, strContact, strAdd, strAdd1, strAdd2, strInvdate, strFooter As String
-        Dim strJobNum, strDate, strMolID, strXmm, strYmm, strMount, strGlass, strSundry, strPrice As String
+        Dim strCompany, strAddLine1, strAddLine2, strTown, strPostcode, strPhone, strInvdate, strFooter As String
+        Dim strRebate, strDiscount, strMolID, strQuantity, strYmm, strMount, strGlass, strSundry, strPrice As String
         Dim prnmol, prnmt As Font
         Dim prnneed, prnopt, prnhead, prnsub, prnstat As Font
         Dim prnprint As Font
         Dim strFont As String
-        Dim tday As String
+        Dim strToday As String
 
         strCompany = ""
-        strAddress = ""
-        strContact = ""
-        strAdd = ""
-        strAdd1 = ""
-        strAdd2 = ""
-        strDate = ""
+        strAddLine1 = ""
+        strAddLine2 = ""
+        strTown = ""
+        strPostcode = ""
+        strPhone = ""
+        strDiscount = ""
         strInvdate = ""
-        strJobNum = ""
+        strRebate = ""
         strMolID = ""
-        strXmm = ""
+        strQuantity = ""
         strYmm = ""
         strMount = ""
         strGlass = ""
         strSundry = ""
         strFooter = ""
         strPrice = ""
-        tday = ""
+        strToday = ""
 
-        ' All page positions scale by this factor. For example, paghead = 60 × 0.72 = 43.2, stored
-        ' as 43, and saghead = 320 × 0.72 = 230.4, stored as 230.
-        pagheight = 0.72D
-        paghead = pagheight * 60
-        saghead = pagheight * 320 'space before start after margin
+        ' All page positions scale by this factor. For example, intLeftMargin = 60 × 0.72 = 43.2,
+        ' stored as 43, and intLineY = 320 × 0.72 = 230.4, stored as 230.
+        decScale = 0.72D
+        intLeftMargin = decScale * 60
+        intLineY = decScale * 320 'space before start after margin
 
         strFont = xSetting.GetSetting("User", "Options", "InvFont", "Arial")
         prnprint = New Font(strFont, 18, FontStyle.Bold)
@@ -61,7 +61,7 @@ Partial Public Class frmPricing
         blnLetterHead = xSetting.GetSetting("User", "Options", "Letterhead", "false")
         blnLetterImage = xSetting.GetSetting("User", "Print", "LetterHeadImg", "false")
 
-        Dim xxx As Integer
+        Dim intCol1 As Integer
         Dim col2, col3 As Integer
         Dim strpage As String
 
@@ -69,23 +69,23 @@ Partial Public Class frmPricing
 
 
         'LINE UP COLLUMNS
-        xxx = paghead + 180 * pagheight
-        col2 = paghead + 280 * pagheight
-        col3 = paghead + 490 * pagheight
+        intCol1 = intLeftMargin + 180 * decScale
+        col2 = intLeftMargin + 280 * decScale
+        col3 = intLeftMargin + 490 * decScale
         Dim x As Integer
-        x = paghead + 640 * pagheight
-        tday = "Date - " & Today.ToShortDateString
+        x = intLeftMargin + 640 * decScale
+        strToday = "Date - " & Today.ToShortDateString
 
         'set point up to make units the same for printing or screen
         PointUnits(e.Graphics, prtPremQuote)
 
         'Get Company name and Address
-        GetAddress(strCompany, strAddress, strContact, strAdd, strAdd1, strAdd2)
+        GetAddress(strCompany, strAddLine1, strAddLine2, strTown, strPostcode, strPhone)
         ' A contact line that is only the "Tel. " prefix means no number is set, so nothing is
         ' printed.
-        If strAdd2 = "Tel. " Then strAdd2 = ""
+        If strPhone = "Tel. " Then strPhone = ""
 
-        QuoteDetails(strJobNum, strMolID, strMount, strGlass, strSundry, strPrice, strXmm, strDate)
+        QuoteDetails(strRebate, strMolID, strMount, strGlass, strSundry, strPrice, strQuantity, strDiscount)
 
         strVatNum = xSetting.GetSetting("User", "Options", "VATNum", "")
         If strVatNum <> "" Then
@@ -128,24 +128,24 @@ Partial Public Class frmPricing
             With e.Graphics
 
                 'Draw company heading on Page
-                .DrawString(strCompany, prnprint, brushHead, paghead, 60 * pagheight)
-                .DrawString(strAddress, prnsub, brushHead, paghead, 90 * pagheight)
-                .DrawString(strAdd, prnsub, brushHead, paghead, 110 * pagheight)
-                .DrawString(strAdd1, prnsub, brushHead, paghead, 130 * pagheight)
+                .DrawString(strCompany, prnprint, brushHead, intLeftMargin, 60 * decScale)
+                .DrawString(strAddLine1, prnsub, brushHead, intLeftMargin, 90 * decScale)
+                .DrawString(strTown, prnsub, brushHead, intLeftMargin, 110 * decScale)
+                .DrawString(strPostcode, prnsub, brushHead, intLeftMargin, 130 * decScale)
 
-                .DrawString(strAdd2, prnsub, brushHead, 630 * pagheight, 65 * pagheight)
+                .DrawString(strPhone, prnsub, brushHead, 630 * decScale, 65 * decScale)
                 brushHead.Dispose()
 
                 'Tax number from Vat registry setting
-                .DrawString(strVatNum, prnmt, Brushes.Black, 590 * pagheight, 150 * pagheight)
+                .DrawString(strVatNum, prnmt, Brushes.Black, 590 * decScale, 150 * decScale)
                 'Date is at a line under
-                .DrawString(tday, prnmt, Brushes.Black, 630 * pagheight, 200 * pagheight)
+                .DrawString(strToday, prnmt, Brushes.Black, 630 * decScale, 200 * decScale)
 
-                .DrawLine(Pens.Black, paghead, 180 * pagheight, 780 * pagheight, 180 * pagheight)
-                .DrawLine(Pens.Black, paghead, 970 * pagheight, 780 * pagheight, 970 * pagheight)
+                .DrawLine(Pens.Black, intLeftMargin, 180 * decScale, 780 * decScale, 180 * decScale)
+                .DrawLine(Pens.Black, intLeftMargin, 970 * decScale, 780 * decScale, 970 * decScale)
 
                 'Destination
-                .DrawString(strInvdate, prnmt, Brushes.Black, 280 * pagheight, 250 * pagheight)
+                .DrawString(strInvdate, prnmt, Brushes.Black, 280 * decScale, 250 * decScale)
             End With
         Else
             With e.Graphics
@@ -159,51 +159,51 @@ Partial Public Class frmPricing
                     Else
                         'File is OK so now create my_image 
                         Dim MyImage As Image = Bitmap.FromFile(IO.Path.GetFullPath(my_Filepath))
-                        .DrawImage(MyImage, paghead, 60 * pagheight)
+                        .DrawImage(MyImage, intLeftMargin, 60 * decScale)
                         MyImage.Dispose()
                     End If
                 End If
 
-                .DrawString(strVatNum, prnmt, Brushes.Black, 590 * pagheight, 210 * pagheight)
-                .DrawString(tday, prnmt, Brushes.Black, 630 * pagheight, 230 * pagheight)
-                .DrawString(strInvdate, prnmt, Brushes.Black, 280 * pagheight, 250 * pagheight)
-                .DrawLine(Pens.Black, paghead, 970 * pagheight, 780 * pagheight, 970 * pagheight)
+                .DrawString(strVatNum, prnmt, Brushes.Black, 590 * decScale, 210 * decScale)
+                .DrawString(strToday, prnmt, Brushes.Black, 630 * decScale, 230 * decScale)
+                .DrawString(strInvdate, prnmt, Brushes.Black, 280 * decScale, 250 * decScale)
+                .DrawLine(Pens.Black, intLeftMargin, 970 * decScale, 780 * decScale, 970 * decScale)
             End With
         End If
 
         'Print details
         With e.Graphics
             'Quote HEADER in Bold print... header Blue
-            .DrawString(prtPremQuote.DocumentName, prnhead, Brushes.Blue, paghead, saghead)
+            .DrawString(prtPremQuote.DocumentName, prnhead, Brushes.Blue, intLeftMargin, intLineY)
 
             'Print sub paragraph of details
-            saghead += CInt(60 * pagheight)
-            .DrawString(strJobNum, prnmt, Brushes.Black, xxx, saghead)
-            saghead += CInt(30 * pagheight)
-            .DrawString(strMolID, prnmt, Brushes.Black, xxx, saghead)
-            saghead += CInt(30 * pagheight)
-            .DrawString(strMount, prnmt, Brushes.Black, xxx, saghead)
-            saghead += CInt(30 * pagheight)
-            .DrawString(strGlass, prnmt, Brushes.Black, xxx, saghead)
-            saghead += CInt(30 * pagheight)
-            .DrawString(strSundry, prnmt, Brushes.Black, xxx, saghead)
-            saghead += CInt(30 * pagheight)
-            .DrawString(strXmm, prnmt, Brushes.Black, xxx, saghead)
-            saghead += CInt(30 * pagheight)
-            .DrawString(strDate, prnmt, Brushes.Black, xxx, saghead)
-            saghead += CInt(30 * pagheight)
-            .DrawString("Total Price - " & strPrice, prnneed, Brushes.Black, xxx, saghead)
-            saghead += CInt(28 * pagheight)
+            intLineY += CInt(60 * decScale)
+            .DrawString(strRebate, prnmt, Brushes.Black, intCol1, intLineY)
+            intLineY += CInt(30 * decScale)
+            .DrawString(strMolID, prnmt, Brushes.Black, intCol1, intLineY)
+            intLineY += CInt(30 * decScale)
+            .DrawString(strMount, prnmt, Brushes.Black, intCol1, intLineY)
+            intLineY += CInt(30 * decScale)
+            .DrawString(strGlass, prnmt, Brushes.Black, intCol1, intLineY)
+            intLineY += CInt(30 * decScale)
+            .DrawString(strSundry, prnmt, Brushes.Black, intCol1, intLineY)
+            intLineY += CInt(30 * decScale)
+            .DrawString(strQuantity, prnmt, Brushes.Black, intCol1, intLineY)
+            intLineY += CInt(30 * decScale)
+            .DrawString(strDiscount, prnmt, Brushes.Black, intCol1, intLineY)
+            intLineY += CInt(30 * decScale)
+            .DrawString("Total Price - " & strPrice, prnneed, Brushes.Black, intCol1, intLineY)
+            intLineY += CInt(28 * decScale)
             ' The tax line exists only when a tax number is set. The row space is kept even when
             ' it is empty.
-            If strVatNum2 <> "" Then .DrawString(strVatNum2, prnmol, Brushes.Black, xxx, saghead)
-            saghead += CInt(60 * pagheight)
+            If strVatNum2 <> "" Then .DrawString(strVatNum2, prnmol, Brushes.Black, intCol1, intLineY)
+            intLineY += CInt(60 * decScale)
 
-            .DrawString("Notes -", prnhead, Brushes.Blue, paghead, saghead)
+            .DrawString("Notes -", prnhead, Brushes.Blue, intLeftMargin, intLineY)
             ' The footer sits at a fixed position below the rule at 970, however many detail rows
             ' were printed.
-            .DrawString(strFooter, prnmol, Brushes.Blue, paghead, 1000 * pagheight)
-            .DrawString("(Printed " & tday & ")", prnstat, Brushes.Gray, paghead, 1020 * pagheight)
+            .DrawString(strFooter, prnmol, Brushes.Blue, intLeftMargin, 1000 * decScale)
+            .DrawString("(Printed " & strToday & ")", prnstat, Brushes.Gray, intLeftMargin, 1020 * decScale)
         End With
 
         prnprint.Dispose() : prnneed.Dispose() : prnopt.Dispose() : prnhead.Dispose()
