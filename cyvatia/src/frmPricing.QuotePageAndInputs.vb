@@ -320,7 +320,7 @@ Partial Public Class frmPricing
     End Sub
 
     Private Sub txtPrice_KeyPress(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyPressEventArgs) Handles txtPrice.KeyPress
-        Dim intMaxLength As Integer
+        Dim intDigits As Integer
 
         ' Keys are discarded while the price is locked. A double-click unlocks it.
         If txtPrice.ReadOnly Then
@@ -332,14 +332,14 @@ Partial Public Class frmPricing
             objCurrencyBox = txtPrice
         End If
         'Only digits and backspace are accepted
-        If (e.KeyChar < Chr(48) Or e.KeyChar > Chr(57)) AndAlso (e.KeyChar <> Chr(8)) Then
+        If (e.KeyChar < "0"c Or e.KeyChar > "9"c) AndAlso (e.KeyChar <> vbBack) Then
             Beep()
             e.Handled = True
             Exit Sub
         End If
         'Data input
         'Pounds and pence handier.
-        If (e.KeyChar = Chr(8)) Then
+        If (e.KeyChar = vbBack) Then
             'Backspace
             If strCurrencyText.Length > 0 Then
                 ' Each key press rebuilds the text from this digit string. The decimal point is
@@ -349,16 +349,16 @@ Partial Public Class frmPricing
         Else
             strCurrencyText = strCurrencyText & e.KeyChar
         End If
-        intMaxLength = strCurrencyText.Length
+        intDigits = strCurrencyText.Length
         ' Worked examples: "5" shows 0.05, "50" shows 0.50, "1234" shows 12.34, and no digits
         ' shows an empty box.
-        If intMaxLength = 0 Then
+        If intDigits = 0 Then
             txtPrice.Text = ""
-        ElseIf intMaxLength = 1 Then
+        ElseIf intDigits = 1 Then
             txtPrice.Text = "0.0" & strCurrencyText
-        ElseIf intMaxLength = 2 Then
+        ElseIf intDigits = 2 Then
             txtPrice.Text = "0." & strCurrencyText
-        ElseIf intMaxLength > 2 Then
+        ElseIf intDigits > 2 Then
             txtPrice.Text = strCurrencyText.Substring(0, strCurrencyText.Length - 2) & _
                 "." & strCurrencyText.Substring(strCurrencyText.Length - 2)
         End If
@@ -412,27 +412,25 @@ Partial Public Class frmPricing
         End If
 
         Dim frmMail As frmEMail
-        Dim strJobNum As String = ""
-        Dim strFooter As String = ""
-        Dim strAdd As String = ""
-        Dim strDate As String = ""
+        Dim strRebate As String = ""
+        Dim strGlass As String = ""
+        Dim strQuantity As String = ""
+        Dim strDiscount As String = ""
         Dim strTo, strMain As String
         frmMail = New frmEMail
         Dim xReg As New xmlReg(True)
         strTo = xReg.GetSetting("User", "Address", "EMail", "info@framing-shop.example")
         strMain = ""
 
-        ' QuoteDetails fills these in the same positions as in the print handler. strFooter
-        ' receives the slot that is strGlass there, and strAdd the slot that is strXmm.
-        QuoteDetails(strJobNum, strMol, strMt, strFooter, strSund, strPrice, strAdd, strDate)
+        QuoteDetails(strRebate, strMol, strMt, strGlass, strSund, strPrice, strQuantity, strDiscount)
 
         strMain = "QUOTATION - Issued " & Today & ", " & Environment.NewLine
-        strMain = strMain & strJobNum & ", " & Environment.NewLine
+        strMain = strMain & strRebate & ", " & Environment.NewLine
         strMain = strMain & strMol & ", " & Environment.NewLine
         strMain = strMain & strMt & ", " & Environment.NewLine
-        strMain = strMain & strFooter & ", " & Environment.NewLine
+        strMain = strMain & strGlass & ", " & Environment.NewLine
         strMain = strMain & strSund & ", " & Environment.NewLine
-        strMain = strMain & strAdd & " " & Environment.NewLine
+        strMain = strMain & strQuantity & " " & Environment.NewLine
         strMain = strMain & "Total Price - " & strPrice
 
         Dim email As New GetEMail
@@ -484,19 +482,19 @@ Partial Public Class frmPricing
     End Sub
 
     Private Sub lstJobs_SelectedIndexChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles lstJobs.SelectedIndexChanged
-        Dim bln As Boolean
+        Dim blnStandard As Boolean
         Dim arSund As Array
-        Dim valsi As Array
+        Dim arSundSettings As Array
         Dim si As Integer
         Dim i As Integer
-        Dim sngex As Double
+        Dim dblExtra As Double
         Dim strEdit As String
         Dim strSi As String
-        Dim Sel As Integer
-        Dim Selsub As Integer
-        Dim selfir As Integer
-        Dim selsur As String
-        Dim selnum As String
+        Dim intJob As Integer
+        Dim intRestLen As Integer
+        Dim intNumLen As Integer
+        Dim strSettingName As String
+        Dim strJobLine As String
         Dim strResult As String
         Dim clr As Color
 
@@ -519,7 +517,7 @@ Partial Public Class frmPricing
         strResult = job.Result
         Select Case strResult
             Case "Edit"
-                bln = True
+                blnStandard = True
                 lstJobs.Enabled = False
                 Clear()
                 gbtClear.Enabled = False
@@ -551,26 +549,26 @@ Partial Public Class frmPricing
                     ' list items here.
                     arSund = Split(clOldJob.Sundries, ", ")
                     lstSundries.Items.AddRange(arSund)
-                    valsi = xSetting.GetAllSettings("User", "Sundries")  'only convert once
+                    arSundSettings = xSetting.GetAllSettings("User", "Sundries")  'only convert once
                     For si = 0 To lstSundries.Items.Count - 1
                         strSi = lstSundries.Items.Item(si).ToString
                         ' Sundries whose text matches a setting name in the Sundries section are
                         ' standard items. Any that do not match are extras, and the number in
                         ' their text is added to sngExCost.
-                        If IsArray(valsi) Then
-                            For i = LBound(valsi) To UBound(valsi)
-                                selsur = valsi.GetValue(i, 0).ToString  'first column holds the setting names
-                                If selsur = strSi Then  'If matching just continue with next item
-                                    bln = True
+                        If IsArray(arSundSettings) Then
+                            For i = LBound(arSundSettings) To UBound(arSundSettings)
+                                strSettingName = arSundSettings.GetValue(i, 0).ToString  'first column holds the setting names
+                                If strSettingName = strSi Then  'If matching just continue with next item
+                                    blnStandard = True
                                     Exit For
                                 Else
-                                    bln = False
+                                    blnStandard = False
                                 End If
                             Next i
 
-                            If bln = False Then
-                                sngex = GetNumberFromString(strSi)
-                                sngExCost = sngExCost + CSng(sngex)
+                            If blnStandard = False Then
+                                dblExtra = GetNumberFromString(strSi)
+                                sngExCost = sngExCost + CSng(dblExtra)
                             End If
                         End If
                     Next
@@ -595,12 +593,12 @@ Partial Public Class frmPricing
                 lstJobs.Items.Remove(lstJobs.SelectedItem)
 
                 'Update list for Deletion
-                For Sel = 0 To lstJobs.Items.Count - 1
-                    selnum = lstJobs.Items.Item(Sel).ToString
-                    selfir = Len(CStr(Val(selnum)))
-                    Selsub = Len(selnum) - selfir
-                    strSi = Sel + 1
-                    lstJobs.Items.Item(Sel) = strSi & Mid(selnum, selfir + 1, Selsub)
+                For intJob = 0 To lstJobs.Items.Count - 1
+                    strJobLine = lstJobs.Items.Item(intJob).ToString
+                    intNumLen = Len(CStr(Val(strJobLine)))
+                    intRestLen = Len(strJobLine) - intNumLen
+                    strSi = intJob + 1
+                    lstJobs.Items.Item(intJob) = strSi & Mid(strJobLine, intNumLen + 1, intRestLen)
                 Next
                 MsgBox("Job " & strEdit & " has been removed from list.", MsgBoxStyle.Information)
                 JobTabText()
@@ -637,24 +635,24 @@ Partial Public Class frmPricing
     End Sub
 
     Private Sub grpInvTotal_MouseEnter(ByVal sender As Object, ByVal e As System.EventArgs) Handles grpInvTotal.MouseEnter
-        Dim strTax As Single
-        Dim s1 As String
+        Dim sngTaxPercent As Single
+        Dim strTip As String
         ttMol.RemoveAll()
         ' The breakdown only appears once there is a total and the shop is tax registered.
         If Not (lblInvTotal.Text = "") AndAlso TaxReg() Then
-            Dim sngChange As Single
-            s1 = ""
+            Dim sngExTax As Single
+            strTip = ""
             'Calculations from Pricing to find formatted amount
-            Dim s2 As String
-            s2 = lblInvTotal.Text
-            TaxPercent(strTax)
-            ConvertCurr(s2)
-            'now s2 is a number
-            sngChange = s2
+            Dim strTotal As String
+            strTotal = lblInvTotal.Text
+            TaxPercent(sngTaxPercent)
+            ConvertCurr(strTotal)
+            'now strTotal is a number
+            sngExTax = strTotal
             'FORMAT: the price with tax exclusive
-            sngChange = sngChange * (100 / (strTax + 100))
-            s1 = "Total ex. " & Tax() & " (" & strTax & "%)  " & vbCrLf & FormatCurrency(sngChange, , TriState.True, TriState.False)
-            ttMol.SetToolTip(grpInvTotal, s1)
+            sngExTax = sngExTax * (100 / (sngTaxPercent + 100))
+            strTip = "Total ex. " & Tax() & " (" & sngTaxPercent & "%)  " & vbCrLf & FormatCurrency(sngExTax, , TriState.True, TriState.False)
+            ttMol.SetToolTip(grpInvTotal, strTip)
         End If
     End Sub
 
