@@ -40,7 +40,7 @@ Partial Public Class frmPricing
     End Sub
     Private Sub Preview()
         Dim oCnfg As New xmlReg(True)
-        Dim strRouterFile As String = App_Path() & "PreView.txt"
+        Dim strPreviewCopy As String = App_Path() & "PreView.txt"
         Dim strPath As String = oCnfg.GetSetting("User", "Options", "PVpath", "C:\Program Files\Pre-View\EstData.vis")
         Clear()
         Try
@@ -53,8 +53,8 @@ Partial Public Class frmPricing
                 Beep()
                 MsgBox("Unable to find the data from 'Pre-View'." & ControlChars.CrLf &
                        "- Search for file 'EstData.vis'.", MsgBoxStyle.Information)
-                Dim opnRouter As New OpenFileDialog
-                With opnRouter
+                Dim opnPreview As New OpenFileDialog
+                With opnPreview
                     .Title = "Find Pre-View data."
                     .FileName = "EstData.vis"
                     .Filter = "Pre-View data file (.vis)|*.vis"
@@ -62,21 +62,19 @@ Partial Public Class frmPricing
                     .AddExtension = True
                 End With
                 ' Cancelling leaves the saved path unchanged and imports nothing.
-                If (opnRouter.ShowDialog = DialogResult.Cancel) Then Exit Sub
-                strPath = opnRouter.FileName.ToString
+                If (opnPreview.ShowDialog = DialogResult.Cancel) Then Exit Sub
+                strPath = opnPreview.FileName
                 ' The chosen path is stored so the next import finds the file without asking.
                 oCnfg.SaveSetting("User", "Options", "PVpath", strPath)
             End If
 
-            FileCopy(strPath, strRouterFile)
-            Dim str As String = ""
+            FileCopy(strPath, strPreviewCopy)
             Dim strX As String = ""
             strFrame = ""
             strWidth = ""
             strLength = ""
 
-            str = App_Path() & "PreView.txt"
-            FileOpen(1, str, OpenMode.Input)
+            FileOpen(1, strPreviewCopy, OpenMode.Input)
             ' Input reads one comma-delimited field at a time. If a prefix appears more than once,
             ' the last field with it wins.
             While Not EOF(1)
@@ -139,7 +137,7 @@ Partial Public Class frmPricing
 #End Region
     Private Sub RenewLabels()
         Dim oCnfg As New xmlReg(True)
-        Dim intTermDate As Integer  'Length of turnround
+        Dim intTurnroundDays As Integer  'Length of turnround
         Dim strSize As String
 
         cboMount.Sorted = oCnfg.GetSetting("User", "Sort", "MtAlpha", "False")
@@ -165,8 +163,8 @@ Partial Public Class frmPricing
 
         nudMargin.Enabled = False
 
-        intTermDate = oCnfg.GetSetting("User", "Start", "Turnround", "7")
-        datCollect = CollectionDate(intTermDate, 0)
+        intTurnroundDays = oCnfg.GetSetting("User", "Start", "Turnround", "7")
+        datCollect = CollectionDate(intTurnroundDays, 0)
         lblColDate.Text = "Collect on " & datCollect
 
         strSize = xSetting.GetSetting("User", "Options", "Measurement", "Inches")
@@ -305,12 +303,12 @@ Partial Public Class frmPricing
     Private Sub GetMolStock(ByVal mol As String, ByVal molquantity As Single)
         Dim dt As DataTable
         Dim field() As String = {"STOCK", "USED"}
-        Dim rdbOut As Integer
-        Dim rdbIn As Integer
+        Dim intStock As Integer
+        Dim intUsed As Integer
         Dim snglOut As Single
         Dim snglIn As Single
-        Dim snglWorkOut As Single
-        Dim snglWorkIn As Single
+        Dim sngStock As Single
+        Dim sngUsed As Single
         ' Single quotes are doubled so a moulding code containing an apostrophe stays inside the
         ' SQL string literal.
         Dim strMolSql As String = Replace(mol, "'", "''")
@@ -321,26 +319,26 @@ Partial Public Class frmPricing
         ' applied.
         If Not dt Is Nothing Then
             If IsDBNull(dt.Rows(0).Item("Used")) Then
-                snglWorkIn = 0
+                sngUsed = 0
             Else
-                snglWorkIn = dt.Rows(0).Item("Used")
+                sngUsed = dt.Rows(0).Item("Used")
             End If
             If IsDBNull(dt.Rows(0).Item("Stock")) Then
-                snglWorkOut = 0
+                sngStock = 0
             Else
-                snglWorkOut = dt.Rows(0).Item("Stock")
+                sngStock = dt.Rows(0).Item("Stock")
             End If
         End If
         snglOut = molquantity
-        snglWorkIn += snglOut
+        sngUsed += snglOut
         ' Assigning a Single to an Integer rounds to the nearest whole number. For example, used 4
         ' + 2.3 = 6.3 is written as 6, and stock 12.6 - 2.3 = 10.3 is written as 10.
-        rdbIn = snglWorkIn
-        snglWorkOut -= snglOut
-        rdbOut = snglWorkOut
+        intUsed = sngUsed
+        sngStock -= snglOut
+        intStock = sngStock
 
         ' Values go in the same order as the field list above: STOCK first, then USED.
-        Dim writevalue() As String = {rdbOut, rdbIn}
+        Dim writevalue() As String = {intStock, intUsed}
         Dim db2 As New cDatabase
         db2.sqlUpdate(field, writevalue, "mouldings", "WHERE MolID = '" & strMolSql & "'")
     End Sub
@@ -368,12 +366,12 @@ Partial Public Class frmPricing
         Dim strBackupMess As String = ""
         Dim strBackupPath As String = xSetting.GetSetting("V4", "Options", "Backup", "Click here to set automatic backup path.")
         Dim intStatTotal As Integer = Val(xSetting.GetSetting("V4", "Prog", "Stat", "0"))
-        Dim bln As Boolean = xSetting.GetSetting("V4", "Options", "UseNetwork", False)
+        Dim blnUseNetwork As Boolean = xSetting.GetSetting("V4", "Options", "UseNetwork", False)
 
         ' BACKUP SUBROUTINE
         If strBackupPath = "Click here to set automatic backup path." Then
         Else
-            If bln Then
+            If blnUseNetwork Then
                 strBackupMess = "Networked Database & the Values file will be copied to - " & strBackupPath
             Else
                 strBackupMess = "Database & Values files will be copied to - " & strBackupPath
