@@ -17,7 +17,7 @@ Partial Public Class frmPricing
         '   Save details
         Dim intInv As Int32
         Dim frm As frmPrint
-        Dim strID As String = ""
+        Dim strTicketIDs As String = ""
         Dim x As New xmlReg(True)
         Dim cnnJob As System.Data.OleDb.OleDbConnection = Nothing
 
@@ -200,9 +200,9 @@ Partial Public Class frmPricing
             tbl2 = db.sqlSelect("SELECT WorkTicketID FROM WorkTickets WHERE InvNum = " & intInv & "")
             If Not tbl2 Is Nothing Then
                 For intTic As Int32 = 0 To tbl2.Rows.Count - 1
-                    ' With strID starting empty, the result is a list with a leading separator,
-                    ' such as ", 12, 13".
-                    strID &= ", " & tbl2.Rows(intTic).Item("WorkTicketID")
+                    ' With strTicketIDs starting empty, the result is a list with a leading
+                    ' separator, such as ", 12, 13".
+                    strTicketIDs &= ", " & tbl2.Rows(intTic).Item("WorkTicketID")
                 Next
             End If
 
@@ -234,7 +234,7 @@ Partial Public Class frmPricing
         Else
             strPrintWtInv = ""
             frm.lblInvInfo.Text = "Invoice Number " & intInv & vbCrLf & _
-            "work ticket(s) " & strID & vbCrLf & _
+            "work ticket(s) " & strTicketIDs & vbCrLf & _
             "has been saved."
 
             intInvPrint = intInv
@@ -246,7 +246,7 @@ Partial Public Class frmPricing
             ' When printing is cancelled, the flag and the saved IDs are cleared for the next
             ' save.
             If blnCancelPrint = True Then blnCancelPrint = False : _
-                strCustDetails = "" : strID = ""
+                strCustDetails = "" : strTicketIDs = ""
         End If
 
 
@@ -401,14 +401,13 @@ Partial Public Class frmPricing
     Private Sub mtsBasic_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles mtsBasic.Click
 
         Dim x As New xmlReg(True)
-        Dim intA As Int32
+        Dim intAnswer As Int32
 
-        intA = MsgBox("Do you wish to use the Basic program?   " & vbCrLf & _
-                      "    Program will close and restart.   ", _
-                      MsgBoxStyle.YesNo Or MsgBoxStyle.Question Or MsgBoxStyle.DefaultButton2, " Change program type.")
+        intAnswer = MsgBox("Do you wish to use the Basic program?   " & vbCrLf & _
+                           "    Program will close and restart.   ", _
+                           MsgBoxStyle.YesNo Or MsgBoxStyle.Question Or MsgBoxStyle.DefaultButton2, " Change program type.")
 
-        ' 7 is the No result, which is the default button here.
-        If intA = 7 Then Exit Sub
+        If intAnswer = MsgBoxResult.No Then Exit Sub
 
         If blnTrial = False Then
             ' The old seller number is read before it is overwritten, so SellerNum2 keeps the
