@@ -383,7 +383,7 @@ Partial Public Class frmPricing
 		Else
 				' In edit mode the list line is rebuilt with the 1-based position, so index 2 is
 				' shown as "3 - description".
-				Me.lstJobs.Items(lstJobs.SelectedIndex) = CStr(CInt(lstJobs.SelectedIndex.ToString) + 1) & " - " & clArTemp.Description
+				Me.lstJobs.Items(lstJobs.SelectedIndex) = CStr(lstJobs.SelectedIndex + 1) & " - " & clArTemp.Description
 		End If
 
 		' The running total is read back from the label text, the job price is added, and the sum
