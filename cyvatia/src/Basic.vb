@@ -713,19 +713,19 @@ PastDbCheck:
         ' inch.
         Dim inch As Decimal = 0.72D
         Dim leftmargin As Integer = inch * 60
-        ' Despite its name, this is used as the running vertical position of the body lines, which
-        ' moves down the page after each line. 0.72 * 320 rounds to 230 points.
-        Dim rightmargin As Integer = inch * 320
+        ' The running vertical position of the body lines, which moves down the page after each
+        ' line. 0.72 * 320 rounds to 230 points.
+        Dim intLineY As Integer = inch * 320
         Dim col1, col3, col4, col5 As Integer
         Dim blnLetterHead As Boolean
-        Dim strAttn As String = ""
-        Dim strAttn1 As String = ""
-        Dim strAttn2 As String = ""
-        Dim strAttn3 As String = ""
+        Dim strCompany As String = ""
+        Dim strAddLine1 As String = ""
+        Dim strAddLine2 As String = ""
+        Dim strTown As String = ""
         Dim strDate As String = ""
         Dim strDocName As String = ""
-        Dim strCustRef As String = ""
-        Dim strCustRef1 As String = ""
+        Dim strPostcode As String = ""
+        Dim strPhone As String = ""
         Dim strRef As String = ""
         Dim strDimensions As String = ""
         Dim strMoulding As String = ""
@@ -761,11 +761,11 @@ PastDbCheck:
         col5 = leftmargin + inch * 640
         'Establish date
         strDate = "Date - " & Today.ToShortDateString
-        'Get details of recipient of quote
-        GetAddress(strAttn, strAttn1, strAttn2, strAttn3, strCustRef, strCustRef1)
+        'Get the shop's own name, address and phone for the heading
+        GetAddress(strCompany, strAddLine1, strAddLine2, strTown, strPostcode, strPhone)
         ' A phone line holding only the "Tel. " prefix is left blank.
-        If strCustRef1 = "Tel. " Then
-            strCustRef1 = ""
+        If strPhone = "Tel. " Then
+            strPhone = ""
         End If
         'Get size of rebate (the bit that holds the glazing)
         sngX = CSng(Trim(txtX.Text))
@@ -833,11 +833,11 @@ PastDbCheck:
                                                              System.Drawing.Color.Blue.ToArgb))
             Dim strokeBrush As System.Drawing.Brush = New System.Drawing.SolidBrush( _
                             System.Drawing.Color.FromArgb(lngColor))
-            grfHeader.DrawString(strAttn, fntPartHead, strokeBrush, leftmargin, inch * 60)
-            grfHeader.DrawString(strAttn1, fntCourier, strokeBrush, leftmargin, inch * 90)
-            grfHeader.DrawString(strAttn3, fntCourier, strokeBrush, leftmargin, inch * 110)
-            grfHeader.DrawString(strCustRef, fntCourier, strokeBrush, leftmargin, inch * 130)
-            grfHeader.DrawString(strCustRef1, fntCourier, strokeBrush, inch * 630, inch * 65)
+            grfHeader.DrawString(strCompany, fntPartHead, strokeBrush, leftmargin, inch * 60)
+            grfHeader.DrawString(strAddLine1, fntCourier, strokeBrush, leftmargin, inch * 90)
+            grfHeader.DrawString(strTown, fntCourier, strokeBrush, leftmargin, inch * 110)
+            grfHeader.DrawString(strPostcode, fntCourier, strokeBrush, leftmargin, inch * 130)
+            grfHeader.DrawString(strPhone, fntCourier, strokeBrush, inch * 630, inch * 65)
             strokeBrush.Dispose()
             grfHeader.DrawString(strVatNum, fntTitle, System.Drawing.Brushes.Black, _
                               inch * 590, inch * 150)
@@ -868,38 +868,38 @@ PastDbCheck:
         Dim gr1 As System.Drawing.Graphics
         gr1 = e.Graphics
         'Deal with title of document - 'Quotation' 'Estimate' 'Estimation' etc.'
-        gr1.DrawString(prtQuote.DocumentName, fntBigBold, System.Drawing.Brushes.Blue, leftmargin, rightmargin)
+        gr1.DrawString(prtQuote.DocumentName, fntBigBold, System.Drawing.Brushes.Blue, leftmargin, intLineY)
 
-        rightmargin = rightmargin + CInt(inch * 60)
-        gr1.DrawString(strDimensions, fntTitle, System.Drawing.Brushes.Black, col1, rightmargin)
+        intLineY = intLineY + CInt(inch * 60)
+        gr1.DrawString(strDimensions, fntTitle, System.Drawing.Brushes.Black, col1, intLineY)
 
-        rightmargin = rightmargin + CInt(inch * 30)
-        gr1.DrawString(strMoulding, fntTitle, System.Drawing.Brushes.Black, col1, rightmargin)
+        intLineY = intLineY + CInt(inch * 30)
+        gr1.DrawString(strMoulding, fntTitle, System.Drawing.Brushes.Black, col1, intLineY)
 
-        rightmargin = rightmargin + CInt(inch * 30)
-        gr1.DrawString(strMount, fntTitle, System.Drawing.Brushes.Black, col1, rightmargin)
+        intLineY = intLineY + CInt(inch * 30)
+        gr1.DrawString(strMount, fntTitle, System.Drawing.Brushes.Black, col1, intLineY)
 
-        rightmargin = rightmargin + CInt(inch * 30)
-        gr1.DrawString(strGlass, fntTitle, System.Drawing.Brushes.Black, col1, rightmargin)
+        intLineY = intLineY + CInt(inch * 30)
+        gr1.DrawString(strGlass, fntTitle, System.Drawing.Brushes.Black, col1, intLineY)
 
-        rightmargin = rightmargin + CInt(inch * 30)
-        gr1.DrawString(strSundries, fntTitle, System.Drawing.Brushes.Black, col1, rightmargin)
+        intLineY = intLineY + CInt(inch * 30)
+        gr1.DrawString(strSundries, fntTitle, System.Drawing.Brushes.Black, col1, intLineY)
 
-        rightmargin = rightmargin + CInt(inch * 30)
-        gr1.DrawString(strQuantity, fntTitle, System.Drawing.Brushes.Black, col1, rightmargin)
+        intLineY = intLineY + CInt(inch * 30)
+        gr1.DrawString(strQuantity, fntTitle, System.Drawing.Brushes.Black, col1, intLineY)
 
-        rightmargin = rightmargin + CInt(inch * 30)
-        gr1.DrawString(strDiscount, fntTitle, System.Drawing.Brushes.Black, col1, rightmargin)
+        intLineY = intLineY + CInt(inch * 30)
+        gr1.DrawString(strDiscount, fntTitle, System.Drawing.Brushes.Black, col1, intLineY)
 
-        rightmargin = rightmargin + CInt(inch * 30)
-        gr1.DrawString("Total Price - " & strPrice, fntHead, System.Drawing.Brushes.Black, col1, rightmargin)
+        intLineY = intLineY + CInt(inch * 30)
+        gr1.DrawString("Total Price - " & strPrice, fntHead, System.Drawing.Brushes.Black, col1, intLineY)
 
-        rightmargin = rightmargin + CInt(inch * 28)
+        intLineY = intLineY + CInt(inch * 28)
         If TaxReg() Then
-            gr1.DrawString("(" & strTax & " " & strReg & ")", fntBody, System.Drawing.Brushes.Black, col1, rightmargin)
+            gr1.DrawString("(" & strTax & " " & strReg & ")", fntBody, System.Drawing.Brushes.Black, col1, intLineY)
         End If
-        rightmargin = rightmargin + CInt(inch * 60)
-        gr1.DrawString("Notes -", fntBigBold, System.Drawing.Brushes.Blue, leftmargin, rightmargin)
+        intLineY = intLineY + CInt(inch * 60)
+        gr1.DrawString("Notes -", fntBigBold, System.Drawing.Brushes.Blue, leftmargin, intLineY)
         ' Notes over 75 characters use the smaller footer font.
         If Len(strNotes) > 75 Then
             gr1.DrawString(strNotes, fntFooter, System.Drawing.Brushes.Blue, leftmargin, inch * 1000)
