@@ -462,21 +462,21 @@ ebarly:
             GoTo ebarly
         End If
 
-        Dim Width As Integer    ' Width of moulding (need to subtract x2)
-        Dim Length As Single    ' Length of moulding used
-        Dim Size1 As Single     ' First dimension
-        Dim Size2 As Single     ' Size to work out, subract 8 for corners
-        Width = CInt(txtWidth.Text)
+        Dim intMolWidth As Integer    ' Width of moulding (need to subtract x2)
+        Dim sngMolLength As Single    ' Length of moulding used
+        Dim sngSize1 As Single        ' First dimension
+        Dim sngSize2 As Single        ' Size to work out, subract 8 for corners
+        intMolWidth = CInt(txtWidth.Text)
         ' The length is typed in metres, while the width and sizes are in millimetres, so it is
         ' scaled here before the subtraction.
-        Length = CSng(txtLength.Text) * 1000
-        Size1 = CSng(txtSize1.Text)
+        sngMolLength = CSng(txtLength.Text) * 1000
+        sngSize1 = CSng(txtSize1.Text)
 
         ' Both mitred corners eat into the moulding, so eight widths come off the length along
         ' with two of the first dimension, and the rest is split between the two remaining sides.
         ' For example, 3 m, width 20 and first size 500 gives (3000 - 160 - 1000) / 2 = 920.
-        Size2 = (Length - (Width * 8) - (Size1 * 2)) / 2
-        txtSize2.Text = CStr(Size2)
+        sngSize2 = (sngMolLength - (intMolWidth * 8) - (sngSize1 * 2)) / 2
+        txtSize2.Text = CStr(sngSize2)
 
 ebarly:
 
