@@ -70,13 +70,13 @@ Public Class GuestMol
             e.Handled = True
             Return
         End If
-        If (e.KeyChar < Chr(48) Or e.KeyChar > Chr(57)) AndAlso e.KeyChar <> Chr(8) Then
+        If (e.KeyChar < "0"c Or e.KeyChar > "9"c) AndAlso e.KeyChar <> vbBack Then
             Beep()
             e.Handled = True
             Return
         End If
 
-        If e.KeyChar = Chr(8) Then
+        If e.KeyChar = vbBack Then
             If strCurrencyText.Length > 0 Then
                 strCurrencyText = strCurrencyText.Substring(0, strCurrencyText.Length - 1)
             End If
