@@ -114,12 +114,9 @@ Public Class frmCustomers
     ''' </summary>
     Private Sub GetData(ByVal sql As String)
         'getData method
-        Dim tblTemp As DataTable
         Dim mydb As New cDatabase
 
-        tblTemp = mydb.sqlSelect(sql)
-
-        tblCust = tblTemp
+        tblCust = mydb.sqlSelect(sql)
         currentRow = 0
 
     End Sub
@@ -163,8 +160,8 @@ Public Class frmCustomers
         Dim intJobsRes As Integer
         Dim sngTotCost As Single
         Dim sngAverage As Single
-        Dim dtsRes As DateTime
-        Dim dtsEarl As DateTime
+        Dim datEarliest As DateTime
+        Dim datLatest As DateTime
         Dim mydb As New cDatabase
         Dim sql As String
         Dim tblJob As DataTable
@@ -182,19 +179,18 @@ Public Class frmCustomers
 
         ' One row per work ticket, so the count is the number of jobs.
         intJobsRes = tblJob.Rows.Count
-        dtsEarl = Now.AddYears(-50)
-        dtsRes = Now()
+        datLatest = Now.AddYears(-50)
+        datEarliest = Now()
 
-        ' After this loop dtsEarl holds the latest DateReceived and dtsRes the earliest; the start
-        ' values of fifty years back and now give way to any job dated between them.
+        ' The start values of fifty years back and now give way to any job dated between them.
         For i = 0 To tblJob.Rows.Count - 1
             sngTotCost = sngTotCost + CSng(tblJob.Rows(i)("Cost"))
-            If CDate(tblJob.Rows(i)("DateReceived")) > dtsEarl Then
-                dtsEarl = CDate(tblJob.Rows(i)("DateReceived"))
+            If CDate(tblJob.Rows(i)("DateReceived")) > datLatest Then
+                datLatest = CDate(tblJob.Rows(i)("DateReceived"))
             End If
 
-            If CDate(tblJob.Rows(i)("DateReceived")) < dtsRes Then
-                dtsRes = CDate(tblJob.Rows(i)("DateReceived"))
+            If CDate(tblJob.Rows(i)("DateReceived")) < datEarliest Then
+                datEarliest = CDate(tblJob.Rows(i)("DateReceived"))
             End If
 
         Next
@@ -209,8 +205,8 @@ Public Class frmCustomers
         lblAvRes.Text = FormatCurrency(sngAverage, , TriState.True, TriState.False)
         ' lblDateRes sits by "Last job -", so it takes the latest date; lblEarlRes sits by
         ' "Earliest job -" and takes the earliest.
-        lblDateRes.Text = dtsEarl.ToString("dd/MM/yyyy")
-        lblEarlRes.Text = dtsRes.ToString("dd/MM/yyyy")
+        lblDateRes.Text = datLatest.ToString("dd/MM/yyyy")
+        lblEarlRes.Text = datEarliest.ToString("dd/MM/yyyy")
 
     End Sub
 
@@ -281,7 +277,7 @@ Public Class frmCustomers
         Dim msg As Integer
         Dim testNameNumber As String
         Dim existingNameNumber As String
-        Dim ex As String
+        Dim strPhoneEnd As String
         Dim sql As String
 
         Dim mydb As cDatabase
@@ -302,13 +298,13 @@ Public Class frmCustomers
             With tblCheck
                 For record = 0 To .Rows.Count - 1
                     If IsDBNull(.Rows(record).Item(1)) Then
-                        ex = "0"
+                        strPhoneEnd = "0"
                     Else 'take last six digits of the phone number.
                         ' Example: name "SMITH" with phone "01234 567890" gives the key
                         ' "SMITH567890". A missing phone on either side becomes "0".
-                        ex = Microsoft.VisualBasic.Right(.Rows(record).Item(1).ToString(), 6)
+                        strPhoneEnd = Microsoft.VisualBasic.Right(.Rows(record).Item(1).ToString(), 6)
                     End If
-                    existingNameNumber = .Rows(record).Item(0).ToString & ex
+                    existingNameNumber = .Rows(record).Item(0).ToString & strPhoneEnd
                     'custPhone = "0" where no phone number.
                     If txtPhone.Text = "" Then
                         custPhone = "0"
@@ -557,7 +553,7 @@ Public Class frmCustomers
             Dim strCustomers As String
             Dim connCustomers As OleDb.OleDbConnection
             Dim dadCustomers As OleDb.OleDbDataAdapter
-            Dim drEachRecord As OleDb.OleDbCommandBuilder
+            Dim cmdBuildCustomers As OleDb.OleDbCommandBuilder
             Dim dst As DataSet
             Dim dtb As DataTable
             Dim rowAdd As DataRow
@@ -570,7 +566,7 @@ Public Class frmCustomers
             dadCustomers = New OleDb.OleDbDataAdapter(strCustomers, connCustomers)
             dadCustomers.SelectCommand = New OleDb.OleDbCommand(strCustomers, connCustomers)
 
-            drEachRecord = New OleDb.OleDbCommandBuilder(dadCustomers)
+            cmdBuildCustomers = New OleDb.OleDbCommandBuilder(dadCustomers)
 
             dst = New DataSet
             dadCustomers.Fill(dst, "Customers")
@@ -579,7 +575,7 @@ Public Class frmCustomers
 
             'insert command for new record
 
-            dadCustomers.InsertCommand = drEachRecord.GetInsertCommand
+            dadCustomers.InsertCommand = cmdBuildCustomers.GetInsertCommand
 
             'dataRow variable to add as new row in datatable
             rowAdd = dtb.NewRow
@@ -588,14 +584,14 @@ Public Class frmCustomers
 
             rowAdd(1) = Replace(txtName.Text, "'", "''")
             rowAdd(2) = txtStreet.Text
-            rowAdd(3) = txtTown.Text.ToString()
-            rowAdd(4) = txtPostcode.Text.ToString()
-            rowAdd(5) = txtTitle.Text.ToString()
-            rowAdd(6) = txtPhone.Text.ToString()
+            rowAdd(3) = txtTown.Text
+            rowAdd(4) = txtPostcode.Text
+            rowAdd(5) = txtTitle.Text
+            rowAdd(6) = txtPhone.Text
             rowAdd(7) = txtNotes.Text
             rowAdd(8) = ""
-            rowAdd(9) = txtEMail.Text.ToString()
-            rowAdd(10) = txtInitial.Text.ToString()
+            rowAdd(9) = txtEMail.Text
+            rowAdd(10) = txtInitial.Text
 
             Try
                 dtb.Rows.Add(rowAdd)
@@ -618,16 +614,16 @@ Public Class frmCustomers
             'edit selected row to new values.
 
             CrecID = Val(Mid(tabCustRecord.Text, 11))
-            ctName = txtName.Text.ToString()
-            ctStreet = txtStreet.Text.ToString()
-            ctTown = txtTown.Text.ToString()
-            ctPostcode = txtPostcode.Text.ToString()
-            ctPhone = txtPhone.Text.ToString()
-            ctNotes = txtNotes.Text.ToString()
-            ctInitial = txtInitial.Text.ToString()
+            ctName = txtName.Text
+            ctStreet = txtStreet.Text
+            ctTown = txtTown.Text
+            ctPostcode = txtPostcode.Text
+            ctPhone = txtPhone.Text
+            ctNotes = txtNotes.Text
+            ctInitial = txtInitial.Text
             ctTitle = txtTitle.Text
 
-            ctEmail = txtEMail.Text.ToString()
+            ctEmail = txtEMail.Text
             'code to write temp. values back to the Database
 
             strCustSql = "UPDATE Customers SET Name = ?," & "StreetAddress = ?" _
@@ -730,7 +726,7 @@ Public Class frmCustomers
 
         'first char only must be a character.
 
-        If AscW(e.KeyChar) = 8 Then Exit Sub
+        If e.KeyChar = ControlChars.Back Then Exit Sub
 
 
         ' Backspace is let through first; only the first character of the name is limited to
@@ -789,11 +785,11 @@ Public Class frmCustomers
             'alter - create new connection.
             cnnV3 = New OleDb.OleDbConnection(DBConnection())
 
-            Dim Customers As New OleDb.OleDbCommand(strCus, cnnV3)
+            Dim cmdDelete As New OleDb.OleDbCommand(strCus, cnnV3)
 
-            Customers.Connection.Open()
+            cmdDelete.Connection.Open()
 
-            Dim iRecsAffected As Integer = Customers.ExecuteNonQuery()
+            Dim iRecsAffected As Integer = cmdDelete.ExecuteNonQuery()
 
             If iRecsAffected > 0 Then
                 MsgBox("  Record deleted.")
