@@ -257,7 +257,7 @@ Public Class frmList
                 ' Offset by one for the blank row at index 0.
                 row = currentRow + 1
                 With PrnListView1
-                    .Items.Add(strWTID).ToString()                  'add to ListView
+                    .Items.Add(strWTID)                             'add to ListView
                     .Items(row).SubItems.Add(strName)
                     .Items(row).SubItems.Add(strPhone)
                     .Items(row).SubItems.Add(strDesc)
@@ -332,7 +332,7 @@ Public Class frmList
         'Parameters: sql - command
         '                   text - used in LV heading
         Dim strCust As String = ""
-        Dim TotItems As Single
+        Dim sngTotSpend As Single
         Dim TotJobs As Single
         Dim strTotSpend As String = ""
         Dim strNumJobs As String = ""
@@ -388,25 +388,25 @@ Public Class frmList
 
                     row = currentRow + 1
                     With PrnListView1
-                        .Items.Add(strCust).ToString()                          'get field vals - add strings to list
+                        .Items.Add(strCust)                                     'get field vals - add strings to list
                         .Items(row).SubItems.Add(strName)
                         .Items(row).SubItems.Add(strPhone)
                         .Items(row).SubItems.Add(strNumJobs)
                         .Items(row).SubItems.Add(FormatNumber(strTotSpend, 2, TriState.True))
 
                     End With
-                    TotItems += CSng(strTotSpend)     'running total
+                    sngTotSpend += CSng(strTotSpend)     'running total
                     TotJobs += CSng(strNumJobs)       'running total
                 Next
                 With PrnListView1                                              'total for report
                     .Items.Add("")
                     .Items.Add("Total")
-                    .Items(currentRow + 2).SubItems.Add(FormatCurrency(TotItems, -1, TriState.True, TriState.False))
+                    .Items(currentRow + 2).SubItems.Add(FormatCurrency(sngTotSpend, -1, TriState.True, TriState.False))
                     .Items(currentRow + 2).SubItems.Add("(" & currentRow & " Jobs)")
                 End With
                 ' TotJobs sums NumJobs over all customers, so the summary gives total spend and
                 ' total tickets.
-                value = (FormatCurrency(TotItems, -1, TriState.True, TriState.False)) & " (" & TotJobs & " Jobs)."
+                value = (FormatCurrency(sngTotSpend, -1, TriState.True, TriState.False)) & " (" & TotJobs & " Jobs)."
             End With
             Text = (Text & " - " & value)
 
@@ -428,10 +428,10 @@ Public Class frmList
         Dim ItemNumber As Integer    'number of records
         Dim totCost As Single   'cost total
         Dim extCost As Single
-        Dim disp As String = ""
+        Dim strCur As String = ""
 
         strOldSQL = sql
-        CurrencySymbol(disp)    'get current sym from db
+        CurrencySymbol(strCur)    'get current sym from db
         ShowLabels(False)
         Cursor = Cursors.WaitCursor
         Try
@@ -441,7 +441,7 @@ Public Class frmList
                 .Columns.Add("Mol ID", 80, HorizontalAlignment.Right)
                 .Columns.Add("Supplier", 120, HorizontalAlignment.Right)
                 .Columns.Add("Supplier No.", 130, HorizontalAlignment.Right)
-                .Columns.Add("Price (" & disp & ")", 70, HorizontalAlignment.Right)
+                .Columns.Add("Price (" & strCur & ")", 70, HorizontalAlignment.Right)
                 ' This title must match the text passed from mtsUsed_Click exactly. That query
                 ' returns Used in the fifth column, so the value column then shows price times
                 ' metres used.
@@ -450,7 +450,7 @@ Public Class frmList
                 Else
                     .Columns.Add("Stock (mt)", 85, HorizontalAlignment.Right)
                 End If
-                .Columns.Add("Value (" & disp & ")", 80, HorizontalAlignment.Right)
+                .Columns.Add("Value (" & strCur & ")", 80, HorizontalAlignment.Right)
             End With
             Dim db As New cDatabase
             Dim dt As DataTable = db.sqlSelect(sql)
@@ -586,10 +586,7 @@ Public Class frmList
                         ' Colour holds a packed ARGB Integer. Example: -16776961 is &HFF0000FF,
                         ' which shows 0,0,255 in the RGB column.
                         Dim c1 As System.Drawing.Color = System.Drawing.Color.FromArgb(CType(dt.Rows(intJ).Item("Colour"), Integer))
-                        Dim r3 As Integer = c1.R
-                        Dim g3 As Integer = c1.G 'Gets the green intensity
-                        Dim b3 As Integer = c1.B 'Gets the blue intensity
-                        Listitem.SubItems.Add(r3 & "," & g3 & "," & b3)
+                        Listitem.SubItems.Add(c1.R & "," & c1.G & "," & c1.B)
                         Listitem.BackColor = Color.FromArgb(CType(dt.Rows(intJ).Item("Colour"), Integer))
                         ' When LightorDark returns True, white text is drawn over the board
                         ' colour; otherwise the text is black.
@@ -1027,35 +1024,31 @@ Public Class frmList
         'last modified: 05-07-16
         Dim db As New cDatabase
         Dim Item As ListViewItem
-        Dim iForCompletion As Integer           'running total of mouldings still needing to order
+        Dim iToOrder As Integer                 'running total of mouldings still needing to order
         Dim iLowStock As Integer
         Dim ArList As ArrayList
         Dim sql As String
         Dim newSql As String
         Dim i As Integer
         Dim x As Integer
-        Dim rowSupp As DataTable
-        Dim rowNew As DataTable
+        Dim dtMol As DataTable
+        Dim dtMol2IDs As DataTable
         Dim molQty As Single                    'total mould used
         Dim width As Integer                    'mould width 
         Dim waste As Integer                    'waste
         Dim Stock As Integer                    'current stock
-        Dim intStock As Integer                 'remainder of stock
+        Dim intOrder As Integer                 'metres to order
         Dim currPrice As Single                 'mould price    30/04/09]
-        Dim strNewSQL As String                 'SQL string
-        ' This local hides the global strOldSQL, so building these per-moulding queries leaves the
-        ' global untouched.
-        Dim strOldSQL As String
+        Dim strMol2SQL As String                'SQL string
+        Dim strMolSQL As String
 
         Me.Cursor = Cursors.WaitCursor
         ProgNeeded.Visible = True
         Text = " Mouldings Needed - Processing Records"
         strView = "MouldingsNeeded"
         PrnListView1.PrintReportTitle = "Mouldings Needed"
-        ' This local hides the Globals.CurrencySymbol routine, which is why the next line names it
-        ' in full.
-        Dim CurrencySymbol As String = ""
-        Call Globals.CurrencySymbol(CurrencySymbol)
+        Dim strCur As String = ""
+        Call Globals.CurrencySymbol(strCur)
         ShowLabels(True)
         Label1.Text = ""
         Label2.Text = ""
@@ -1072,28 +1065,28 @@ Public Class frmList
             .Columns.Add("Supplier No.", 135, HorizontalAlignment.Center)
             .Columns.Add("Needed", 72, HorizontalAlignment.Center) 'amount required
             .Columns.Add("Available", 72, HorizontalAlignment.Center)  'stock
-            .Columns.Add("Order(mt)", 78, HorizontalAlignment.Center) 'remainder in stock
-            .Columns.Add("Cost(" & CurrencySymbol & ")", 85, HorizontalAlignment.Center)
+            .Columns.Add("Order(mt)", 78, HorizontalAlignment.Center) 'metres to order
+            .Columns.Add("Cost(" & strCur & ")", 85, HorizontalAlignment.Center)
         End With
         grpList.Text = "Processing records - please wait."
         ArList = New ArrayList
         'make a list of molIDs:
         sql = "SELECT DISTINCT MolID FROM WorkTickets WHERE Completed = " & False & " "
         newSql = "SELECT DISTINCT Mol2ID FROM WorkTickets WHERE Completed = " & False & " "
-        rowSupp = db.sqlSelect(sql)
-        rowNew = db.sqlSelect(newSql)
-        If Not (rowSupp Is Nothing) Then       'gets Mouldings from 
-            For i = 0 To rowSupp.Rows.Count - 1
-                ArList.Add(rowSupp.Rows(i).Item("MolID"))
+        dtMol = db.sqlSelect(sql)
+        dtMol2IDs = db.sqlSelect(newSql)
+        If Not (dtMol Is Nothing) Then         'gets Mouldings from 
+            For i = 0 To dtMol.Rows.Count - 1
+                ArList.Add(dtMol.Rows(i).Item("MolID"))
             Next
         End If
-        If Not rowNew Is Nothing Then          'gets Mouldings from 'New' database
-            For x = 0 To rowNew.Rows.Count - 1
+        If Not dtMol2IDs Is Nothing Then       'gets Mouldings from 'New' database
+            For x = 0 To dtMol2IDs.Rows.Count - 1
                 ' MolID values are already DISTINCT, and a Mol2ID is added only when it is absent.
                 ' Each ID therefore appears once, so one Remove call below clears each unwanted
                 ' value.
-                If ArList.Contains(rowNew.Rows(x).Item("Mol2ID")) = False Then
-                    ArList.Add(rowNew.Rows(x).Item("Mol2ID")) 'only inc if 'Mol2ID' not already on list
+                If ArList.Contains(dtMol2IDs.Rows(x).Item("Mol2ID")) = False Then
+                    ArList.Add(dtMol2IDs.Rows(x).Item("Mol2ID")) 'only inc if 'Mol2ID' not already on list
                 End If
             Next
         End If
@@ -1113,61 +1106,61 @@ Public Class frmList
             'check the Mouldings DB:
             sql = "Select Supplier, [Supplier No], Price, Width, Waste, Stock From Mouldings " & _
             "WHERE MolID = '" & ThisMolID & "'"
-            rowSupp = db.sqlSelect(sql)
-            If Not (rowSupp Is Nothing) Then
-                With rowSupp
-                    SupName = rowSupp.Rows(0).Item("Supplier").ToString
-                    SupID = rowSupp.Rows(0).Item("Supplier No").ToString
-                    width = rowSupp.Rows(0).Item("Width")
-                    waste = rowSupp.Rows(0).Item("Waste")
-                    Stock = rowSupp.Rows(0).Item("Stock")
-                    currPrice = rowSupp.Rows(0).Item("Price")
+            dtMol = db.sqlSelect(sql)
+            If Not (dtMol Is Nothing) Then
+                With dtMol
+                    SupName = dtMol.Rows(0).Item("Supplier").ToString
+                    SupID = dtMol.Rows(0).Item("Supplier No").ToString
+                    width = dtMol.Rows(0).Item("Width")
+                    waste = dtMol.Rows(0).Item("Waste")
+                    Stock = dtMol.Rows(0).Item("Stock")
+                    currPrice = dtMol.Rows(0).Item("Price")
                 End With
             End If
-            strOldSQL = "SELECT Rebate, Quantity from WorkTickets WHERE MolID = '" & ThisMolID & "' AND Completed = False"
-            strNewSQL = "SELECT Rebate, Quantity from WorkTickets WHERE Mol2ID = '" & ThisMolID & "' AND Completed = False"
+            strMolSQL = "SELECT Rebate, Quantity from WorkTickets WHERE MolID = '" & ThisMolID & "' AND Completed = False"
+            strMol2SQL = "SELECT Rebate, Quantity from WorkTickets WHERE Mol2ID = '" & ThisMolID & "' AND Completed = False"
             ' Metres from tickets where this ID is the first moulding and from tickets where it is
             ' the second are added together.
-            molQty = MouldingTotal(strOldSQL, ThisMolID, width, waste) 'get current total needed (old)
-            molQty = molQty + MouldingTotal(strNewSQL, ThisMolID, width, waste)         'add new total (if any)
+            molQty = MouldingTotal(strMolSQL, ThisMolID, width, waste) 'get current total needed (old)
+            molQty = molQty + MouldingTotal(strMol2SQL, ThisMolID, width, waste)         'add new total (if any)
             molQty = FormatTo2Places(molQty, 2)
             ' Stock becomes the stored stock plus the rounded quantity needed, and this sum is
             ' what the Available column shows. For example, stored Stock -3 and molQty 5.2 give
             ' Stock 2. Since 5.2 > 2, the order is 5 - 2 = 3 metres. Stored Stock 10 with molQty
             ' 4.0 gives 14, so nothing is ordered.
             Stock = Stock + CInt(molQty)
-            Dim strIntStock As String = ""
+            Dim strOrder As String = ""
             If molQty > Stock Then
-                ' intStock is CInt(molQty) minus Stock, so it works from the rounded quantity.
+                ' intOrder is CInt(molQty) minus Stock, so it works from the rounded quantity.
                 ' CInt rounds halves to even: 4.5 becomes 4 and 5.5 becomes 6. A shortfall under
                 ' half a metre gives 0. For example, needed 5.2 against Available 5 shows an order
                 ' of 0, and the row is not turned red.
-                intStock = Stock - CInt(molQty)
-                intStock = intStock * -1
-                strIntStock = intStock
+                intOrder = Stock - CInt(molQty)
+                intOrder = intOrder * -1
+                strOrder = intOrder
             Else
-                strIntStock = "-"
+                strOrder = "-"
             End If
             Item = New ListViewItem(ThisMolID)                       'new record
             Item.SubItems.Add(SupName)
             Item.SubItems.Add(SupID)
             Item.SubItems.Add(molQty)                                'total qty required
             Item.SubItems.Add(Stock)                                 'current stock
-            Item.SubItems.Add(strIntStock)                           'stock Remaining
+            Item.SubItems.Add(strOrder)                              'metres to order
             ' Stock - molQty is back to the stored stock within rounding, so blue marks mouldings
             ' whose stored stock is at or below intLow. The red set just below overrides blue.
             ' That gives three groups: red to order, blue low stock, and the default colour for
             ' stock ok.
             If Stock - molQty <= intLow Then Item.ForeColor = Blue   'existing order still required; low stock warning
-            If Not strIntStock = "-" Then                            '2/08/09 Note stock remaining
-                ' intStock is not reset for each moulding. It is read only when strIntStock holds
+            If Not strOrder = "-" Then                               '2/08/09 Note stock remaining
+                ' intOrder is not reset for each moulding. It is read only when strOrder holds
                 ' a number, and that is set in the same pass.
-                If intStock > 0 Then Item.ForeColor = Red            'insufficient stock; place order now
+                If intOrder > 0 Then Item.ForeColor = Red            'insufficient stock; place order now
             End If
-            If strIntStock = "-" Then               '[Modified 13/08/09]
+            If strOrder = "-" Then                  '[Modified 13/08/09]
                 Item.SubItems.Add(("-"))
             Else
-                Item.SubItems.Add(FormatCurrency(currPrice * intStock, -1, TriState.True, TriState.False))
+                Item.SubItems.Add(FormatCurrency(currPrice * intOrder, -1, TriState.True, TriState.False))
             End If
             PrnListView1.Items.Add(Item)
             molQty = 0                              'reset for next record
@@ -1192,14 +1185,14 @@ Public Class frmList
                 Case Color.Blue
                     iLowStock = iLowStock + 1
                 Case Color.Red
-                    iForCompletion = iForCompletion + 1
+                    iToOrder = iToOrder + 1
             End Select
         Next
-        Label1.Text = "To Order " & iForCompletion
+        Label1.Text = "To Order " & iToOrder
         Label2.Text = "Low Stock " & iLowStock
         ' The ok count comes from the moulding count rather than from the list rows, so the blank
         ' first row is left out. Example: 12 mouldings with 3 red and 2 blue give Stock Ok 7.
-        Label3.Text = "Stock Ok " & ArList.Count - (iForCompletion + iLowStock)
+        Label3.Text = "Stock Ok " & ArList.Count - (iToOrder + iLowStock)
         Me.Cursor = Cursors.Default
     End Sub
 
