@@ -385,7 +385,7 @@ Public Class frmWorkTickets
                     Me.lblRecords.Text = "This query has" & vbNewLine & .Rows.Count & " records."
                     ' With more than one row, this overwrites the staff caption set above, so
                     ' "issued by" appears only for single-record queries.
-                    Me.Text = " " & (Val(currentRow) + 1) & " out of " & .Rows.Count & " Records"
+                    Me.Text = " " & (currentRow + 1) & " out of " & .Rows.Count & " Records"
                 End If
 
 
@@ -427,10 +427,7 @@ Public Class frmWorkTickets
     End Sub
 
     Private Sub ValidateCost()
-        Dim blIsNumeric As Boolean
-
-        blIsNumeric = IsNumeric(txtCost.Text)
-        If blIsNumeric = False Then
+        If Not IsNumeric(txtCost.Text) Then
             MsgBox("Cost must be numeric!", MsgBoxStyle.Exclamation)
         End If
     End Sub
@@ -442,20 +439,20 @@ Public Class frmWorkTickets
 
     ''' <summary>
     ''' Fills Q1 and Q2 with the lengths MolQuantity returns for the current size and quantity. The
-    ''' second moulding is looked up first because the W left by its lookup is added to the first
-    ''' moulding's W before that quantity is worked out. Q2 is assigned only when Mol2 is non-empty
-    ''' and not "GUEST". Q1 is assigned only when Mol is neither "NONE" nor "GUEST". Otherwise the
-    ''' caller's value stays.
+    ''' second moulding is looked up first because the width left by its lookup is added to the
+    ''' first moulding's width before that quantity is worked out. Q2 is assigned only when Mol2 is
+    ''' non-empty and not "GUEST". Q1 is assigned only when Mol is neither "NONE" nor "GUEST".
+    ''' Otherwise the caller's value stays.
     ''' </summary>
     Private Sub ShowMolQuantities(ByRef Q1 As Single, ByRef Q2 As Single, ByVal Mol As String, ByVal Mol2 As String)
-        Dim W As Integer
-        Dim H As Integer
+        Dim intWidth As Integer
+        Dim intWaste As Integer
         Dim M, M2 As Single
         Dim strSize, strQty As String
         Dim strM1 As String = ""
         Dim strM2 As String = ""
 
-        Dim intStartM2 As Integer = 0
+        Dim intMol2Width As Integer = 0
 
         strSize = txtSizeX.Text + "X" + txtSizeY.Text
         strQty = nudQuantity.Value
@@ -466,15 +463,15 @@ Public Class frmWorkTickets
             M2 = 0
             GoTo NoMol2
         End If
-        Dim strM2Name, strM2Type, strM2Colour As String
-        strM2Name = "" : strM2Type = "" : strM2Colour = ""
+        Dim strM2Supplier, strM2SuppNum, strM2Notes As String
+        strM2Supplier = "" : strM2SuppNum = "" : strM2Notes = ""
 
-        GetMolDetails(strM2, strM2Name, strM2Type, strM2Colour, W, H)
-        '800 ---- Put mould type, name and colour together
-        strM2Name = strM2Name & " " & strM2Type
-        M2 = MolQuantity(strM2, W, H, strSize, strQty)
+        GetMolDetails(strM2, strM2Supplier, strM2SuppNum, strM2Notes, intWidth, intWaste)
+        '800 ---- Put supplier and supplier number together
+        strM2Supplier = strM2Supplier & " " & strM2SuppNum
+        M2 = MolQuantity(strM2, intWidth, intWaste, strSize, strQty)
 
-        intStartM2 = W
+        intMol2Width = intWidth
         Q2 = M2
 
 NoMol2:
@@ -485,16 +482,16 @@ NoMol2:
             GoTo NoMol1
         End If
 
-        Dim strMolName, strMolType, strMolColour As String
-        strMolName = "" : strMolType = "" : strMolColour = ""
+        Dim strMolSupplier, strMolSuppNum, strMolNotes As String
+        strMolSupplier = "" : strMolSuppNum = "" : strMolNotes = ""
 
-        GetMolDetails(strM1, strMolName, strMolType, strMolColour, W, H)
-        '800 ---- Put mould type, name and colour together
-        strMolName = strMolName & " " & strMolType
-        ' This adds the second moulding's W, which is 0 when there is none, before the first
+        GetMolDetails(strM1, strMolSupplier, strMolSuppNum, strMolNotes, intWidth, intWaste)
+        '800 ---- Put supplier and supplier number together
+        strMolSupplier = strMolSupplier & " " & strMolSuppNum
+        ' This adds the second moulding's width, which is 0 when there is none, before the first
         ' quantity is calculated.
-        W = W + intStartM2
-        M = MolQuantity(strM1, W, H, strSize, strQty)
+        intWidth = intWidth + intMol2Width
+        M = MolQuantity(strM1, intWidth, intWaste, strSize, strQty)
         Q1 = M
 
 NoMol1:
@@ -699,7 +696,7 @@ NoMol1:
         Dim intQty As Integer
         Dim sngCost As Single
         Dim cmdSql As OleDbCommand
-        Dim intTrack, intTrack2, intMsg As Integer
+        Dim intSavedRow, intWTNum, intMsg As Integer
         Dim exExcept As Exception
 
         strSQL = ""
@@ -711,8 +708,7 @@ NoMol1:
         ' save and keeps edit mode.
         If Me.chkCompleted.Checked = False And Me.chkCollect.Checked = True Then
 
-            intMsg = MsgBox(" Mark this Job as 'Completed' ?", MsgBoxStyle.Question + MsgBoxStyle.AbortRetryIgnore + _
-                MsgBoxStyle.OkCancel, Nothing)
+            intMsg = MsgBox(" Mark this Job as 'Completed' ?", MsgBoxStyle.Question + MsgBoxStyle.YesNoCancel, Nothing)
 
             Select Case intMsg
                 Case MsgBoxResult.Yes
@@ -730,26 +726,26 @@ NoMol1:
             '------------------ Get field values
             Dim strCollectDate As String = Mid(Me.lblCollect.Text, 12)
             Dim strContDate As String = ""
-            intTrack = currentRow
+            intSavedRow = currentRow
             ' The ticket ID is read back from the group caption set in FillRecord. "WorkTicket - "
             ' is 13 characters, so the number starts at position 14; "WorkTicket - 152" gives 152.
             ' Changing that caption also affects the delete and the print lookups.
-            intTrack2 = Val(Mid(Me.grpWT.Text, 14))
+            intWTNum = Val(Mid(Me.grpWT.Text, 14))
             sngCost = Val(Me.txtCost.Text)
 
             If Me.txtMol.Text = "NONE" Then
                 strMol = GetZeroID()
             Else
-                strMol = Me.txtMol.Text.ToString
+                strMol = Me.txtMol.Text
             End If
 
-            strMount = Me.txtMount.Text.ToString
-            strGlass = Me.txtGlass.Text.ToString
-            strOther = Me.txtOther.Text.ToString
+            strMount = Me.txtMount.Text
+            strGlass = Me.txtGlass.Text
+            strOther = Me.txtOther.Text
             ' This is the "W X HMm" form that FillRecord splits on the X; the X must stay if the
             ' format changes.
-            strSize = Me.txtSizeX.Text.ToString & " X " & _
-                Me.txtSizeY.Text.ToString & "Mm"
+            strSize = Me.txtSizeX.Text & " X " & _
+                Me.txtSizeY.Text & "Mm"
             strNotes = Me.txtNotes.Text
 
             intQty = nudQuantity.Value
@@ -785,7 +781,7 @@ NoMol1:
             blCompleted = CBool(Me.chkCompleted.CheckState)
 
 
-            strMol2 = Me.txtMol2.Text.ToString
+            strMol2 = Me.txtMol2.Text
             Call ValidateCost()
 
             ' A failed mould ID check goes through the Cancel button, which asks for confirmation.
@@ -859,7 +855,7 @@ NoMol1:
                         .AddWithValue("?", strDeposit)
                     End If
                     .AddWithValue("?", strContDate)
-                    .AddWithValue("?", intTrack2)
+                    .AddWithValue("?", intWTNum)
                 End With
                 cmdSql.ExecuteNonQuery()
 
@@ -883,12 +879,12 @@ NoMol1:
         Call ReadOnlyBoxes()
         Call UnLockButtons()
 
-        ' GetData reloads the rows and resets currentRow to 0. The index kept in intTrack before
+        ' GetData reloads the rows and resets currentRow to 0. The index kept in intSavedRow before
         ' the update is restored afterwards.
         Call GetData()
         Me.gbtFirst.Enabled = blEn(0) : Me.gbtBack.Enabled = blEn(1) : Me.gbtNext.Enabled = blEn(2) : Me.gbtLast.Enabled = blEn(3)
 
-        currentRow = intTrack
+        currentRow = intSavedRow
 
         Me.txtMol.SelectionStart = Len(Me.txtMol.Text)
         Me.lblCollect.ForeColor = Color.Black
@@ -913,7 +909,7 @@ NoMol1:
     End Sub
 
     Private Sub gbtPrint_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles gbtPrint.Click
-        Dim Print As New frmPrint
+        Dim frmPrintDlg As New frmPrint
 
         ' Printing needs an invoice; this text is what FillRecord writes when InvNum is "0".
         If Me.lblInv.Text = "Invoice" & vbNewLine & "None" Then
@@ -928,12 +924,12 @@ NoMol1:
         intInvPrint = Val(Mid(Me.lblInv.Text, 8))
         strStaff = ""
 
-        Print.StartPosition = FormStartPosition.CenterParent
+        frmPrintDlg.StartPosition = FormStartPosition.CenterParent
 
-        Print.lblInvInfo.Text = "Invoice number " & intInvNumber & " and work ticket(s)" & vbNewLine & "from Work Ticket records."
+        frmPrintDlg.lblInvInfo.Text = "Invoice number " & intInvNumber & " and work ticket(s)" & vbNewLine & "from Work Ticket records."
 
-        Print.ShowDialog()
-        Print.Dispose()
+        frmPrintDlg.ShowDialog()
+        frmPrintDlg.Dispose()
 
         ' When blnCancelPrint is set, it is reset and strPrintWtInv is kept; otherwise
         ' strPrintWtInv is cleared.
@@ -1012,9 +1008,9 @@ NoMol1:
 
     Private Sub txtMol_MouseEnter(ByVal sender As Object, ByVal e As System.EventArgs) Handles txtMol.MouseEnter
         Dim strTT As String
-        Dim intOldHouStock As Integer
+        Dim intMolStock As Integer
         Dim sngMolAmt As Single
-        Dim sngMolMargin As Single
+        Dim sngOtherMolAmt As Single
 
 
         '-- Save time when Edit is active
@@ -1025,13 +1021,13 @@ NoMol1:
         ' "NONE" means no first moulding, so there is no stock or quantity to show.
         If txtMol.Text <> "NONE" Then
 
-            intOldHouStock = MolStock(txtMol.Text)
+            intMolStock = MolStock(txtMol.Text)
             Call MolDetails(txtMol.Text, strTT)
 
-            Call Me.ShowMolQuantities(sngMolAmt, sngMolMargin, Trim(Me.txtMol.Text), Trim(Me.txtMol2.Text))
+            Call Me.ShowMolQuantities(sngMolAmt, sngOtherMolAmt, Trim(Me.txtMol.Text), Trim(Me.txtMol2.Text))
 
             strTT = strTT & " (" & sngMolAmt & " mts. needed)." & vbNewLine & _
-                intOldHouStock & " mts. in stock."
+                intMolStock & " mts. in stock."
 
             '800  ----  Implementing ToolTip for mould information
             Me.ttWorkTicket.ToolTipTitle = ""
@@ -1049,9 +1045,9 @@ NoMol1:
 
     Private Sub txtMol2_MouseEnter(ByVal sender As Object, ByVal e As System.EventArgs) Handles txtMol2.MouseEnter
         Dim strTT As String
-        Dim intOldHouStock As Integer
+        Dim intMolStock As Integer
         Dim sngMolAmt As Single
-        Dim sngMolMargin As Single
+        Dim sngOtherMolAmt As Single
 
 
         '-- Save time when Edit is active
@@ -1063,16 +1059,16 @@ NoMol1:
         If Trim(Me.txtMol2.Text) <> "" Then
 
 
-            intOldHouStock = MolStock(txtMol2.Text)
+            intMolStock = MolStock(txtMol2.Text)
 
             Call MolDetails(txtMol2.Text, strTT)
 
             ' The arguments are in the opposite order from txtMol_MouseEnter, so that sngMolAmt
             ' receives Q2, the second moulding's length.
-            Call Me.ShowMolQuantities(sngMolMargin, sngMolAmt, Trim(Me.txtMol.Text), Trim(Me.txtMol2.Text))
+            Call Me.ShowMolQuantities(sngOtherMolAmt, sngMolAmt, Trim(Me.txtMol.Text), Trim(Me.txtMol2.Text))
 
             strTT = strTT & " (" & sngMolAmt & " mts. needed)." & vbNewLine & _
-                intOldHouStock & " mts. in stock."
+                intMolStock & " mts. in stock."
 
             '800  ----  Implementing ToolTip for mould information
             Me.ttWorkTicket.ToolTipTitle = ""
@@ -1099,15 +1095,15 @@ NoMol1:
         End If
 
 
-        ' Validate that only numbers are pressed (0 to 9), #8 is backspace
-        If ((keyChar < "0"c) Or (keyChar > "9"c)) AndAlso keyChar <> ChrW(8) Then
+        ' Validate that only numbers are pressed (0 to 9)
+        If ((keyChar < "0"c) Or (keyChar > "9"c)) AndAlso keyChar <> ControlChars.Back Then
             Beep()
             e.Handled = True
             Exit Sub
         End If
 
         ' Add the key to the name of the currency.
-        If e.KeyChar = ChrW(8) Then
+        If e.KeyChar = ControlChars.Back Then
             ' Handles backspace as a special case.
             If strCurrencyText.Length > 0 Then
                 strCurrencyText = strCurrencyText.Substring(0, strCurrencyText.Length - 1)
@@ -1176,9 +1172,8 @@ NoMol1:
         If opMode <> "Edit" Then
             ' Len("Location") is 8, so neither the placeholder nor short names get a tooltip.
             If Len(lblLocation.Text) <= 8 Then Exit Sub
-            Dim strTT As String = Me.lblLocation.Text
             Me.ttWorkTicket.ToolTipTitle = "Location"
-            Me.ttWorkTicket.Show(strTT, Me.lblLocation)
+            Me.ttWorkTicket.Show(Me.lblLocation.Text, Me.lblLocation)
         End If
     End Sub
 
@@ -1218,15 +1213,15 @@ NoMol1:
         End If
 
 
-        ' Validate that only numbers are pressed (0 to 9), #8 is backspace
-        If ((keyChar < "0"c) Or (keyChar > "9"c)) AndAlso keyChar <> ChrW(8) Then
+        ' Validate that only numbers are pressed (0 to 9)
+        If ((keyChar < "0"c) Or (keyChar > "9"c)) AndAlso keyChar <> ControlChars.Back Then
             Beep()
             e.Handled = True
             Exit Sub
         End If
 
         ' Add the key to the name of the currency.
-        If e.KeyChar = ChrW(8) Then
+        If e.KeyChar = ControlChars.Back Then
             ' Handles backspace as a special case.
             If strCurrencyText.Length > 0 Then
                 strCurrencyText = strCurrencyText.Substring(0, strCurrencyText.Length - 1)
