@@ -16,7 +16,7 @@ Public Class frmPrint
     Private WithEvents prtWT As New PrintDocument
     Private WithEvents preinv As MyPrintPreviewDialogWithPrinterSelect
     Private WithEvents preWT As MyPrintPreviewDialogWithPrinterSelect
-    Private blnPrintToImage As Boolean
+    Private blnSaveToPdf As Boolean
     Private intInv, intPage, intTotalJobs, currentRow As Integer
     Private strName As String = "", strCust As String = "", strTel As String = "", strCustAd As String = "", strWt As String = "", strNumWT As String = "", _
     strInv As String = "", strInvDate As String = "", strDesc As String = "", strRebate As String = "", _
@@ -83,7 +83,7 @@ Public Class frmPrint
         End Select
     End Function
 
-    Private Sub GetColour(ByVal dbcol As String)
+    Private Sub GetColour(ByVal strMountText As String)
         Dim dbrColours As OleDbDataReader = Nothing
         Dim ocmColours As OleDbCommand = Nothing
         Dim strColSql As String = _
@@ -107,7 +107,7 @@ Public Class frmPrint
                 Dim intCount As Integer = 0
                 While dbrColours.Read
                     Dim strMtBd As String
-                    Dim str As String = UCase(dbcol)
+                    Dim str As String = UCase(strMountText)
                     ' Looks for each board code inside the upper-cased mount text. Colours are
                     ' added in MountBd sort order, not in the order they appear in the text.
                     Dim intMounts As Integer = InStr(str, dbrColours.Item("MountBd"))
@@ -164,10 +164,10 @@ Public Class frmPrint
 
     Private Sub AssignVar()
         Dim index As Integer = 0
-        Dim strNam, strT, str As String
+        Dim strNam, strTitle, strFirst As String
         strNam = ""
-        strT = ""
-        str = ""
+        strTitle = ""
+        strFirst = ""
 
         ' Customer and invoice details come from row 0, since every row shares the same invoice
         ' and customer.
@@ -178,14 +178,14 @@ Public Class frmPrint
             'so change if present
             strNam = .Rows(index).Item("Name")
             strNam = Replace(strNam, "''", "'")
-            If Not IsDBNull(.Rows(index).Item("Title")) Then strT = .Rows(index).Item("Title")
-            If Not IsDBNull(.Rows(currentRow).Item("FirstName")) Then str = .Rows(index).Item("FirstName")
-            Common.AddDot(strT)
-            If strT = "" And str = "" Then
+            If Not IsDBNull(.Rows(index).Item("Title")) Then strTitle = .Rows(index).Item("Title")
+            If Not IsDBNull(.Rows(currentRow).Item("FirstName")) Then strFirst = .Rows(index).Item("FirstName")
+            Common.AddDot(strTitle)
+            If strTitle = "" And strFirst = "" Then
                 ' Without a title or first name this gives "Name (Id.n)". Otherwise it gives
                 ' "Title First Name (Id.n)".
                 strCust = strNam & " (Id." & CStr(.Rows(index).Item("Customers.CustID")) & ")"
-            Else : strCust = strT & " " & str & " " & strNam & " (Id." & CStr(.Rows(index).Item("Customers.CustID")) & ")"
+            Else : strCust = strTitle & " " & strFirst & " " & strNam & " (Id." & CStr(.Rows(index).Item("Customers.CustID")) & ")"
             End If
             If Not IsDBNull(.Rows(index).Item("PhoneNumber")) Then strTel = .Rows(index).Item("PhoneNumber")
             If Not IsDBNull(.Rows(index).Item("StreetAddress")) Then strCustAd = .Rows(index).Item("StreetAddress")
@@ -314,8 +314,7 @@ Public Class frmPrint
         stradt2 = ""
         stradt3 = ""
         Dim strTax As String = ""
-        Dim dtNow As Date = Today
-        Dim strDate As String = "Date - " & dtNow.ToShortDateString
+        Dim strDate As String = "Date - " & Today.ToShortDateString
         Dim blnLhImg, blnLh As Boolean
         Dim intTop As Integer
         intTop = System.Convert.ToInt32(320 * decFactor)
@@ -357,8 +356,8 @@ Public Class frmPrint
 
         If blnLh = False And blnLhImg = False Then
             ' The header colour is stored as an ARGB integer in text and defaults to blue.
-            Dim colString As Long = CType(xSetting.GetSetting("User", "Options", "HeaderCol", Color.Blue.ToArgb.ToString), Long)
-            Dim textColor As Brush = New System.Drawing.SolidBrush(Color.FromArgb(CInt(colString)))
+            Dim lngHeaderCol As Long = CType(xSetting.GetSetting("User", "Options", "HeaderCol", Color.Blue.ToArgb.ToString), Long)
+            Dim textColor As Brush = New System.Drawing.SolidBrush(Color.FromArgb(CInt(lngHeaderCol)))
             With e.Graphics
                 .DrawString(strName, fntAddLarge, textColor, intC, System.Convert.ToInt32(60 * decFactor))
                 ' A one-line street address is drawn at 90 and 110. With a second line, three
@@ -380,7 +379,7 @@ Public Class frmPrint
         Else
             With e.Graphics
                 If blnLhImg = True Then
-                    strDetailImg = CStr(App_Path) & "letterhead.bmp"
+                    strDetailImg = App_Path() & "letterhead.bmp"
                     'check for image
                     If System.IO.File.Exists(strDetailImg) = False Then
                         MsgBox("Unable to find Letterhead image." + vbCrLf + _
@@ -449,17 +448,17 @@ Public Class frmPrint
                 Case Else
                     strCollection = strDateCollect & " - " & strCollection
             End Select
-            Dim sngTot, sng As Single
+            Dim sngTot, sngToPay As Single
             Dim strToPay As String
             sngTot = InvoiceTotal(intInvPrint)
             If sngSetDep <> 0 Then
                 Dim strPaid As String
                 strPaid = ""
-                sng = sngTot - sngDep1
-                strToPay = FormatCurrency(sng, 2, TriState.True, TriState.False, TriState.UseDefault)
+                sngToPay = sngTot - sngDep1
+                strToPay = FormatCurrency(sngToPay, 2, TriState.True, TriState.False, TriState.UseDefault)
                 strPaid = FormatCurrency(sngDep1, , TriState.True, TriState.False, TriState.UseDefault)
                 ' A negative balance means more was paid than the invoice total.
-                If sng < 0 Then
+                If sngToPay < 0 Then
                     .DrawString("Deposit paid " & strPaid & " (minus " & strToPay & ").", fntBldBody, Brushes.Red, intC, System.Convert.ToInt32(925 * decFactor))
                 Else
                     .DrawString("Deposit paid " & strPaid & " (to pay - " & strToPay & ").", fntBldBody, Brushes.Red, intC, System.Convert.ToInt32(925 * decFactor))
@@ -525,17 +524,17 @@ ErrPrint:
         Dim intMarg1 As Integer = System.Convert.ToInt32(intMargin + 150 * decFactor)
         Dim intMarg2 As Integer = System.Convert.ToInt32(intMargin + 350 * decFactor)
         Dim intMarg3 As Integer = System.Convert.ToInt32(intMargin + 550 * decFactor)
-        Dim intMolHei, intY, intInnerY As Integer
+        Dim intMolWaste, intMolWidth, intInnerWidth As Integer
         Dim intTop As Integer = System.Convert.ToInt32(120 * decFactor)
         Dim sngwMolQuan, sngrMolQuan As Single
-        Dim strGMol, strGMol2, strTol2, strTolMol, stradb2 As String
-        Dim stradb As String
+        Dim strGMol, strGMol2, strTol2, strTolMol, strMol2Notes As String
+        Dim strMolNotes As String
         strGMol = ""
         strTolMol = ""
         strGMol2 = ""
         strTol2 = ""
-        stradb2 = ""
-        stradb = ""
+        strMol2Notes = ""
+        strMolNotes = ""
         Dim blnLh As Boolean = CType(xSetting.GetSetting("User", "Options", "Letterhead", "false"), Boolean)
 
         PointUnits(e.Graphics, prtWT)
@@ -552,8 +551,8 @@ ErrPrint:
             'get details to allow adding requred 
             'molding to be ordered
             '***************************************
-            intInnerY = 0
-            ' The inner moulding is worked out first so its intY can be added to the outer
+            intInnerWidth = 0
+            ' The inner moulding is worked out first so its width can be added to the outer
             ' moulding's before MolQuantity. Swapping the two blocks would lose it.
             If Trim(strMol2) <> "" Then
                 'check for guest moulding
@@ -561,10 +560,10 @@ ErrPrint:
                     sngrMolQuan = 0
                 Else
                     'get right moulding details
-                    Common.GetMolDetails(Mid(strMol2, 16), strGMol2, strTol2, stradb2, intY, intMolHei)
+                    Common.GetMolDetails(Mid(strMol2, 16), strGMol2, strTol2, strMol2Notes, intMolWidth, intMolWaste)
                     strGMol2 = strGMol2 & " " & strTol2
-                    sngrMolQuan = Common.MolQuantity(strMol2, intY, intMolHei, strRebate, strQuantity)
-                    intInnerY = intY
+                    sngrMolQuan = Common.MolQuantity(strMol2, intMolWidth, intMolWaste, strRebate, strQuantity)
+                    intInnerWidth = intMolWidth
                 End If
             End If
 
@@ -579,18 +578,18 @@ ErrPrint:
                 If Trim(Mid(strMol, 10)) = "GUEST" Then
                     sngwMolQuan = 0
                 Else
-                    Common.GetMolDetails(Mid(strMol, 10), strGMol, strTolMol, stradb, intY, intMolHei)
+                    Common.GetMolDetails(Mid(strMol, 10), strGMol, strTolMol, strMolNotes, intMolWidth, intMolWaste)
                     strGMol = strGMol & " " & strTolMol
-                    intY = intY + intInnerY
-                    sngwMolQuan = Common.MolQuantity(strMol, intY, intMolHei, strRebate, strQuantity)
+                    intMolWidth = intMolWidth + intInnerWidth
+                    sngwMolQuan = Common.MolQuantity(strMol, intMolWidth, intMolWaste, strRebate, strQuantity)
                 End If
             End If
             'print out data
             With e.Graphics
                 ' With Letterhead on, the name is not drawn, but the spacing below still advances.
                 If blnLh = False Then
-                    Dim colString As Long = CType(xSetting.GetSetting("User", "Options", "HeaderCol", Color.Blue.ToArgb.ToString), Long)
-                    Dim textColor As Brush = New System.Drawing.SolidBrush(Color.FromArgb(CInt(colString)))
+                    Dim lngHeaderCol As Long = CType(xSetting.GetSetting("User", "Options", "HeaderCol", Color.Blue.ToArgb.ToString), Long)
+                    Dim textColor As Brush = New System.Drawing.SolidBrush(Color.FromArgb(CInt(lngHeaderCol)))
                     .DrawString(strName, fntTitle, textColor, intMargin, intTop)
                 End If
                 LineSpace(intTop)
@@ -621,7 +620,7 @@ ErrPrint:
                 If strMol <> "No Moulding" Then
                     .DrawString(sngwMolQuan & " + metres needed.", fntBody, Brushes.Gray, intMarg3, intTop)
                     intTop = intTop + System.Convert.ToInt32(20 * decFactor)
-                    .DrawString(stradb, fntSm, Brushes.Gray, intMarg1, intTop)
+                    .DrawString(strMolNotes, fntSm, Brushes.Gray, intMarg1, intTop)
                     .DrawString(Common.MolStock(Mid(strMol, 10)) & " mts. in stock. " & Today, fntSm, Brushes.Gray, intMarg3, intTop)
                 End If
                 'Line spaces
@@ -633,7 +632,7 @@ ErrPrint:
                     If sngrMolQuan <> 0 Then
                         .DrawString(sngrMolQuan & " + metres needed.", fntBody, Brushes.Gray, intMarg3, intTop)
                         intTop = intTop + System.Convert.ToInt32(20 * decFactor)
-                        .DrawString(stradb2, fntSm, Brushes.Gray, intMarg1, intTop)
+                        .DrawString(strMol2Notes, fntSm, Brushes.Gray, intMarg1, intTop)
                         .DrawString(Common.MolStock(Mid(strMol2, 16)) & " mts. in stock.", fntSm, Brushes.Gray, intMarg3, intTop)
                     End If
                 End If
@@ -696,16 +695,16 @@ ErrPrint:
                 LineSpace(intTop)
                 'print deposit if set
                 If sngSetDep <> 0 Then
-                    Dim sngDep, sngTot, sng As Single
+                    Dim sngDep, sngTot, sngToPay As Single
                     Dim strToPay, strDep As String
                     sngTot = InvoiceTotal(intInvPrint)
                     sngDep = GetInvDeposit(intInvPrint)
                     strDep = FormatCurrency(sngDep, , TriState.True, TriState.False, TriState.UseDefault)
-                    sng = sngTot - sngDep
-                    strToPay = FormatCurrency(sng, 2, TriState.True, TriState.False, TriState.UseDefault)
+                    sngToPay = sngTot - sngDep
+                    strToPay = FormatCurrency(sngToPay, 2, TriState.True, TriState.False, TriState.UseDefault)
                     ' Only an exact zero balance prints "Paid in full". This uses the invoice
                     ' deposit from GetInvDeposit, not the per-job sngDep1 that the invoice uses.
-                    Select Case sng
+                    Select Case sngToPay
                         Case 0
                             .DrawString("Paid in full", fntBody, Brushes.Red, intMargin, intTop)
                         Case Else
@@ -761,7 +760,7 @@ ErrPrint:
     Private Sub gbtPrint_Click(ByVal sender As Object, ByVal e As EventArgs) Handles gbtPrint.Click
         ' When saving to PDF, nothing goes to the printer. The box is cleared, which restores the
         ' saved copy counts.
-        Select Case blnPrintToImage
+        Select Case blnSaveToPdf
             Case True
                 PDFControl()
                 chkSaveToFile.Checked = False
@@ -909,12 +908,12 @@ ErrPrint:
         ' Saving to PDF sets both copy counts to 0 and locks them. Unchecking restores the saved
         ' counts.
         If chkSaveToFile.Checked Then
-            blnPrintToImage = True
+            blnSaveToPdf = True
             nudPrint.Value = 0
             nudWT.Value = 0
             grpCopies.Enabled = False
         Else
-            blnPrintToImage = False
+            blnSaveToPdf = False
             nudPrint.Text = xSetting.GetSetting("User", "Options", "InvCopies", "1")
             nudWT.Text = xSetting.GetSetting("User", "Options", "WTCopies", "1")
             grpCopies.Enabled = True
