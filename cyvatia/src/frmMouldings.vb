@@ -93,10 +93,10 @@ Public Class frmMouldings
         tlbMouldings = moul.sqlSelect(sql)
     End Sub
     Private Sub FillBoxes()
-        Dim st As String
-        Dim sm As String
-        st = Common.xSetting.GetSetting("User", "Frame", "FrameBase", "400")
-        sm = Common.xSetting.GetSetting("User", "Frame", "MolMarkup", "4")
+        Dim strDefBase As String
+        Dim strDefMarkup As String
+        strDefBase = Common.xSetting.GetSetting("User", "Frame", "FrameBase", "400")
+        strDefMarkup = Common.xSetting.GetSetting("User", "Frame", "MolMarkup", "4")
         Dim Mdbprice As Single = 0.0
         cboSupplier.Text = ""
         If tlbMouldings Is Nothing Then
@@ -143,23 +143,23 @@ Public Class frmMouldings
             If Not IsDBNull(.Rows(currentRow).Item("MolMarkup")) Then
                 txtMolMarkup.Text = .Rows(currentRow).Item("MolMarkup").ToString
             Else
-                txtMolMarkup.Text = sm
+                txtMolMarkup.Text = strDefMarkup
             End If
             If txtMolMarkup.Text = "0" Then
-                txtMolMarkup.Text = sm
+                txtMolMarkup.Text = strDefMarkup
             End If
             If Not IsDBNull(.Rows(currentRow).Item("MolBase")) Then
                 txtBase.Text = .Rows(currentRow).Item("MolBase").ToString
             Else
-                txtBase.Text = st
+                txtBase.Text = strDefBase
             End If
             If txtBase.Text = "0" Then
-                txtBase.Text = st
+                txtBase.Text = strDefBase
             End If
         End With
         ' Blue shows that a value equals the default setting. Typing in either box turns it black.
-        If Val(txtBase.Text) = Val(st) Then txtBase.ForeColor = Color.Blue Else txtBase.ForeColor = Color.Black
-        If Val(txtMolMarkup.Text) = Val(sm) Then txtMolMarkup.ForeColor = Color.Blue Else txtMolMarkup.ForeColor = Color.Black
+        If Val(txtBase.Text) = Val(strDefBase) Then txtBase.ForeColor = Color.Blue Else txtBase.ForeColor = Color.Black
+        If Val(txtMolMarkup.Text) = Val(strDefMarkup) Then txtMolMarkup.ForeColor = Color.Blue Else txtMolMarkup.ForeColor = Color.Black
         If txtUsed.Text = "" Then txtUsed.Text = "0"
     End Sub
     ''' <summary>
@@ -340,8 +340,8 @@ Public Class frmMouldings
             ad.InsertCommand = cb.GetInsertCommand()
             Dim rowNew As DataRow = tbl.NewRow
             rowNew.Item("MolID") = Trim(txtMolId.Text)
-            rowNew.Item("Supplier") = Trim(cboSupplier.Text.ToString)
-            rowNew.Item("Supplier No") = txtSupplierNum.Text.ToString
+            rowNew.Item("Supplier") = Trim(cboSupplier.Text)
+            rowNew.Item("Supplier No") = txtSupplierNum.Text
             rowNew.Item("Width") = Val(txtWidth.Text)
             rowNew.Item("Price") = Val(txtPrice.Text)
             rowNew.Item("MolMarkup") = Val(txtMolMarkup.Text)
@@ -371,14 +371,14 @@ Public Class frmMouldings
             ' During Edit the ID box is read-only, so this is still the ID of the record that was
             ' loaded.
             Dim strOrigMolds As String = Replace(txtMolId.Text, "'", "''")
-            Dim strSupplier As String = Replace(cboSupplier.Text.ToString, "'", "''")
-            Dim strSuppNum As String = Replace(txtSupplierNum.Text.ToString, "'", "''")
+            Dim strSupplier As String = Replace(cboSupplier.Text, "'", "''")
+            Dim strSuppNum As String = Replace(txtSupplierNum.Text, "'", "''")
             ' Val returns 0 for an empty box and stops at the first character that is not part of
             ' a number. CInt then rounds halves to even, so "12.5" is stored as 12 and "13.5" as
             ' 14.
             Dim intWidth As Integer = CInt(Val(txtWidth.Text))
             Dim sdcPrice As Single = CSng(Val(txtPrice.Text))
-            Dim sdcMolMarkup As Single = CSng(Val(txtMolMarkup.Text))
+            Dim sngMolMarkup As Single = CSng(Val(txtMolMarkup.Text))
             Dim intMolBase As Integer = CInt(Val(txtBase.Text))
             Dim strNotes As String = Replace(txtNotes.Text, "'", "''") 'disable apostrophes for write
             Dim intWaste As Integer = CInt(Val(txtWaste.Text))
@@ -390,7 +390,7 @@ Public Class frmMouldings
                 "',Width = " + CStr(intWidth) + ",Price = " + CStr(sdcPrice) + ",Notes = '" + strNotes + _
                 "',Waste = " + CStr(intWaste) + ",Used = " + CStr(intUsed) + _
                 ",Stock = " + CStr(intStock) + ",[Current] = " + CStr(blCurrent) + _
-                ",MolMarkup = " + CStr(sdcMolMarkup) + ",MolBase = " + CStr(intMolBase) + _
+                ",MolMarkup = " + CStr(sngMolMarkup) + ",MolBase = " + CStr(intMolBase) + _
                 " WHERE MolID = '" + strOrigMolds + "'"
             CloseConnection(cnnV3)
             cnnV3 = New OleDbConnection(DBConnection)
@@ -643,7 +643,7 @@ Public Class frmMouldings
     Private Sub cboSupplier_KeyPress(ByVal sender As System.Object, ByVal e As System.Windows.Forms.KeyPressEventArgs) Handles cboSupplier.KeyPress
         ' Backspace is always passed through. Other keys are upper-cased in Add or Edit and
         ' discarded otherwise, so the supplier cannot be typed over while browsing.
-        If e.KeyChar = Chr(8) Then Exit Sub
+        If e.KeyChar = ControlChars.Back Then Exit Sub
         If opMode = "Edit" Or opMode = "Add" Then
             e.KeyChar = Char.ToUpper(e.KeyChar)
         Else
