@@ -169,8 +169,7 @@ Public Class frmMounts
     ''' </summary>
     Public Function MountsArray() As Array
 
-        Dim arrC As String() = New String(4) {"MountBd", "Supplier", "SupplierNum", "Colour", "Type"}
-        MountsArray = arrC
+        Return New String(4) {"MountBd", "Supplier", "SupplierNum", "Colour", "Type"}
 
     End Function
 
@@ -190,10 +189,7 @@ Public Class frmMounts
             Exit Sub
         End If
 
-        Dim Counter As Integer
-        Counter = tblMounts.Rows.Count
-
-        If Counter = 0 Then
+        If tblMounts.Rows.Count = 0 Then
             MsgBox("No records in Mounts datatable.", MsgBoxStyle.Information)
             Exit Sub
         Else
@@ -288,7 +284,6 @@ Public Class frmMounts
         Try
 
             Dim Bl, Gr, Re As Integer
-            Dim bcol As System.Drawing.Color
             ' An empty box makes CInt throw, and a value outside 0 to 255 makes FromArgb throw.
             ' Both cases end up in the Catch below.
             Re = CInt(txtRGB1.Text)
@@ -296,8 +291,7 @@ Public Class frmMounts
             Bl = CInt(txtRGB3.Text)
             ' Alpha is forced to 255, so the saved colour is always opaque. For example, 255,0,0
             ' is stored as -65536.
-            bcol = Color.FromArgb(255, Re, Gr, Bl)
-            pbMountCol.BackColor = bcol
+            pbMountCol.BackColor = Color.FromArgb(255, Re, Gr, Bl)
 
         Catch ex As Exception
 
