@@ -245,9 +245,7 @@ Public Class frmJobDescriptions
         Dim Item As ListViewItem = lstMts.SelectedItems.Item(0)
         ' MultiSelect is off, so item 0 is the only selection. SubItems(1) holds the MountBd
         ' value.
-        Dim strMount$ = Item.SubItems(1).Text
-
-        txtMountDesc.Text += strMount & ", "
+        txtMountDesc.Text += Item.SubItems(1).Text & ", "
 
         ' close list
         lstMts.Visible = False
