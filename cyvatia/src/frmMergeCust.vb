@@ -40,12 +40,12 @@ Public Class frmMergeCust
     Private Sub gbtOk_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles gbtOk.Click
         ' Val reads only the leading digits, so "123  SMITH  JOHN  555" gives 123; text that does
         ' not start with a number gives 0.
-        Dim lngNewCust As Integer = CInt(Val(txtMergeName.Text))
+        Dim intNewCustID As Integer = CInt(Val(txtMergeName.Text))
         Dim db As New cDatabase
 
         ' See if we have a WorkTicket match
         Dim sqlWhere As String = "WHERE CustID = " & Val(lblFirstCust.Text) & ""
-        Dim sql As String = "UPDATE WorkTickets SET CustID = " & lngNewCust & " " & sqlWhere
+        Dim sql As String = "UPDATE WorkTickets SET CustID = " & intNewCustID & " " & sqlWhere
 
         Dim cnUpdate As New OleDb.OleDbConnection(DBConnection())
         Dim cmd As New OleDb.OleDbCommand
