@@ -140,7 +140,7 @@ Public Class CustSearch
     End Sub
     Private Sub cboSearch_KeyPress(ByVal sender As System.Object, ByVal e As System.Windows.Forms.KeyPressEventArgs) Handles cboSearch.KeyPress
         ' Backspace is always let through so text can be edited in either mode.
-        If e.KeyChar = Chr(8) Then Exit Sub
+        If e.KeyChar = ControlChars.Back Then Exit Sub
         If radPhone.Checked Then
             ModFormat.NumbersNoPoint(e)
         Else

@@ -199,7 +199,7 @@ Public Class frmInvoiceCustomer
 
     Private Sub cboSearch_KeyPress(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyPressEventArgs) Handles cboSearch.KeyPress
 
-        If e.KeyChar = Chr(8) Then Exit Sub
+        If e.KeyChar = ControlChars.Back Then Exit Sub
 
         ' Backspace is let through above. Otherwise only letters and spaces are accepted, and they
         ' are upper-cased, so only names can be searched, not ids or phones.
