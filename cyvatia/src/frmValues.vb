@@ -216,27 +216,23 @@ Public Class frmValues
     Private Sub frmValues_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MyBase.Load
 
 
-        Dim bmpColour As System.Drawing.Color
+        Dim colPaleBlue As System.Drawing.Color
 
         ' OLE colours are laid out as 0x00BBGGRR, so this is RGB(216, 228, 248).
-        bmpColour = System.Drawing.ColorTranslator.FromOle(&HF8E4D8) 'pale blue
+        colPaleBlue = System.Drawing.ColorTranslator.FromOle(&HF8E4D8) 'pale blue
 
-        tabFrame.BackColor = bmpColour
-        tabMount.BackColor = bmpColour
-        tabGlass.BackColor = bmpColour
-        tabSundries.BackColor = bmpColour
-        tabPercent.BackColor = bmpColour
+        tabFrame.BackColor = colPaleBlue
+        tabMount.BackColor = colPaleBlue
+        tabGlass.BackColor = colPaleBlue
+        tabSundries.BackColor = colPaleBlue
+        tabPercent.BackColor = colPaleBlue
 
         tabPercent.Text = "% + " & Tax()
 
-        grpButtons.BackColor = bmpColour
+        grpButtons.BackColor = colPaleBlue
 
         'set the reminder/instruction labels
-        Dim lbl1 As System.Windows.Forms.Label
-        Dim lbl2 As System.Windows.Forms.Label
-        lbl1 = Label2
-        lbl2 = Label1
-        FormColour(lbl1.BackColor, lbl2.BackColor)
+        FormColour(Label2.BackColor, Label1.BackColor)
         Label1.Text = "'Save' each tab page to preserve changes."
 
         ' Renew sets strPence, so it must run before the tooltips below that use it.
@@ -913,7 +909,7 @@ Public Class frmValues
                 Exit Sub
             End If
 
-            strNewFile = SaveFileDialog2.FileName.ToString
+            strNewFile = SaveFileDialog2.FileName
             strFile2Copy = App_Path() & "User.xml"
 
             ' The second CopyFile below passes no overwrite flag and throws if the target exists,
@@ -972,7 +968,7 @@ Public Class frmValues
                 Exit Sub
             End If
 
-            strNewFile = OpenFileDialog2.FileName.ToString
+            strNewFile = OpenFileDialog2.FileName
             strFile2Copy = App_Path() & "User.xml"
 
             'Now, recycle the current User.xml file and restore the
