@@ -385,10 +385,10 @@ Public Class frmOptions
     End Sub
 
     Private Sub frmOptions_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MyBase.Load
-        Dim beigeColor As Color = ColorTranslator.FromOle(&HF8E4D8)
+        Dim colPaleBlue As Color = ColorTranslator.FromOle(&HF8E4D8)
         Dim intV, intX, intY, intTR As Integer
         Dim strCurSymb As String = ""
-        Dim xClose As String
+        Dim strDaysClosed As String
         Dim xReg As New xmlReg(True)
         Dim c As Char, z As Integer
 
@@ -397,13 +397,13 @@ Public Class frmOptions
         blnLoading = True
         ' CancelButton gives gbtCancel DialogResult.Cancel; its handler decides the close instead.
         gbtCancel.DialogResult = DialogResult.None
-        TabPage1.BackColor = beigeColor
-        TabPage2.BackColor = beigeColor
-        TabPage3.BackColor = beigeColor
-        TabPage4.BackColor = beigeColor
-        TabPage5.BackColor = beigeColor
-        TabPage6.BackColor = beigeColor
-        ChkLBClosed.BackColor = beigeColor
+        TabPage1.BackColor = colPaleBlue
+        TabPage2.BackColor = colPaleBlue
+        TabPage3.BackColor = colPaleBlue
+        TabPage4.BackColor = colPaleBlue
+        TabPage5.BackColor = colPaleBlue
+        TabPage6.BackColor = colPaleBlue
+        ChkLBClosed.BackColor = colPaleBlue
         nudInv.BackColor = Color.White
         nudWT.BackColor = Color.White
 
@@ -518,10 +518,10 @@ Public Class frmOptions
         ' DaysClosed holds one digit per ticked day, indexed from Sunday = 0, in list order. For
         ' example, "06" means Sunday and Saturday. "None" means no day is ticked. Each character
         ' is read as a single digit, which is enough for the seven items.
-        xClose = xOpt.GetSetting("User", "Options", "DaysClosed", "None")
-        If xClose <> "None" Then
-            For z = 0 To xClose.Length - 1
-                c = xClose(z)
+        strDaysClosed = xOpt.GetSetting("User", "Options", "DaysClosed", "None")
+        If strDaysClosed <> "None" Then
+            For z = 0 To strDaysClosed.Length - 1
+                c = strDaysClosed(z)
                 ChkLBClosed.SetItemChecked(Val(c), True)
             Next
         End If
@@ -542,7 +542,7 @@ Public Class frmOptions
     ''' The backup/network match only warns and does not stop the save.
     ''' </summary>
     Private Sub gbtSave_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles gbtSave.Click
-        Dim strMatch As Integer, msg, x As Integer
+        Dim intMatch As Integer, msg, x As Integer
         Dim xReg As New xmlReg(True)
 
         If Val(txtWarnX.Text) = 0 Then
@@ -569,8 +569,8 @@ Public Class frmOptions
         End If
         ' Flags a backup folder that holds the network database itself. For example, backup
         ' "D:\Bk" and network "d:\bk\V3.mdb" match, because the comparison ignores case.
-        strMatch = String.Compare(lblBackup.Text & "\V3.mdb", lblNetwork.Text, True)
-        If strMatch = 0 Then
+        intMatch = String.Compare(lblBackup.Text & "\V3.mdb", lblNetwork.Text, True)
+        If intMatch = 0 Then
             MsgBox("Database backup path is illogical.", MsgBoxStyle.Exclamation)
 
         End If
@@ -797,7 +797,7 @@ Public Class frmOptions
             Cursor = Cursors.Default
             Exit Sub
         End If
-        strNetPath = OpenFileDialog1.FileName.ToString
+        strNetPath = OpenFileDialog1.FileName
         ' Only names ending exactly in "V3.mdb" are accepted, and the match is case-sensitive, so
         ' "v3.mdb" is refused.
         If Strings.Right(strNetPath, 6) <> "V3.mdb" Then
@@ -820,7 +820,7 @@ Public Class frmOptions
         If FolderBrowserDialog1.ShowDialog() = Windows.Forms.DialogResult.Cancel Then
             Cursor = Cursors.Default : Exit Sub
         End If
-        strBackupPath = FolderBrowserDialog1.SelectedPath.ToString
+        strBackupPath = FolderBrowserDialog1.SelectedPath
         lblBackup.ForeColor = Color.Blue
         lblBackup.Text = strBackupPath
     End Sub
@@ -901,8 +901,7 @@ Public Class frmOptions
                 If OpenFileDialog1.ShowDialog() = Windows.Forms.DialogResult.Cancel Then Exit Sub
                 Cursor.Current = Cursors.WaitCursor
                 Try
-                    Dim imgPath As String = OpenFileDialog1.FileName
-                    Dim bmp As Image = ResizeLetterHead(imgPath)
+                    Dim bmp As Image = ResizeLetterHead(OpenFileDialog1.FileName)
 
                     Dim xP As String = IO.Path.GetFullPath(App_Path() & "letterhead.bmp")
                     bmp.Save(xP)
