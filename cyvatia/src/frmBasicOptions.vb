@@ -97,7 +97,7 @@ Public Class frmBasicOptions
         End If
     End Sub
     Private Sub frmBasicOptions_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MyBase.Load
-        Dim strGeneral As String = ""
+        Dim strCurSymb As String = ""
 
         ' CancelButton gives gbtCancel DialogResult.Cancel, which closes the form on Mono whatever the answer.
         gbtCancel.DialogResult = DialogResult.None
@@ -114,9 +114,8 @@ Public Class frmBasicOptions
         sngOldWaste = txtWaste.Text
 
         txtMin.Text = xOpt.GetSetting("User", "Options", "MinCharge", "0")
-        ' strGeneral is used below as the currency symbol in the checkbox text and the tooltips.
-        CurrencySymbol(strGeneral)
-        chkWholePounds.Text = "Whole " & strGeneral & "'s"
+        CurrencySymbol(strCurSymb)
+        chkWholePounds.Text = "Whole " & strCurSymb & "'s"
         chkWholePounds.Checked = xOpt.GetSetting("User", "Options", "WholePounds", False)
         strSystem = xOpt.GetSetting("User", "Options", "Measurement", "Inches")
         If xOpt.GetSetting("User", "Options", "Letterhead", "False") = "True" Then
@@ -169,8 +168,8 @@ Public Class frmBasicOptions
         With ToolTip1
             .SetToolTip(GroupBox1, "Largest size Board/Glass stocked")
             .SetToolTip(txtWaste, "% of moulding wasted.")
-            .SetToolTip(txtMin, "Minimum charge (in " & strGeneral & "'s).")
-            .SetToolTip(chkWholePounds, "Issue prices in whole " & strGeneral & "'s." & vbCrLf & "(rounds price up.)")
+            .SetToolTip(txtMin, "Minimum charge (in " & strCurSymb & "'s).")
+            .SetToolTip(chkWholePounds, "Issue prices in whole " & strCurSymb & "'s." & vbCrLf & "(rounds price up.)")
             .SetToolTip(chkLetterhead, "Tick to use own printed letterhead.")
             .SetToolTip(grpCopies, "Sets the number of copies normally printed.")
             .SetToolTip(grpFooter, "Message at the bottom of Invoice/Quotes." & vbCrLf & "         (upto 115 characters/spaces)")
@@ -212,7 +211,7 @@ Public Class frmBasicOptions
             Me.Cursor = Cursors.Default
             Exit Sub
         Else
-            strBackupPath = FolderBrowserDialog1.SelectedPath.ToString()
+            strBackupPath = FolderBrowserDialog1.SelectedPath
             lblBackup.ForeColor = Color.Blue
             lblBackup.Text = strBackupPath
         End If
