@@ -76,7 +76,7 @@ Public Class frmCustomise
 
     Private Sub gbtMtRem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles gbtMtRem.Click
         Dim rowdeleted As String
-        Dim CycleMe As Integer
+        Dim intAnswer As Integer
 
         If cboMtLabels.SelectedIndex = -1 Then
             MsgBox("No label selected.")
@@ -85,9 +85,9 @@ Public Class frmCustomise
 
         ' MsgBox returns a MsgBoxResult, held here as an Integer. Closing the box counts as
         ' Cancel.
-        CycleMe = MsgBox("Remove " & cboMtLabels.SelectedItem.ToString & " label?", MsgBoxStyle.OkCancel)
+        intAnswer = MsgBox("Remove " & cboMtLabels.SelectedItem.ToString & " label?", MsgBoxStyle.OkCancel)
 
-        If CycleMe = MsgBoxResult.Cancel Then
+        If intAnswer = MsgBoxResult.Cancel Then
             Exit Sub
         Else
             ' A result of "0" means nothing was deleted, and no confirmation is shown. The list is
@@ -124,16 +124,16 @@ Public Class frmCustomise
 
     Private Sub gbtGlRem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles gbtGlRem.Click
         Dim rowdeleted As String
-        Dim CycleMe As Integer
+        Dim intAnswer As Integer
 
         If cboGlLabels.SelectedIndex = -1 Then
             MsgBox("No label selected.")
             Exit Sub
         End If
 
-        CycleMe = MsgBox("Remove " & cboGlLabels.SelectedItem.ToString & " label?", MsgBoxStyle.OkCancel)
+        intAnswer = MsgBox("Remove " & cboGlLabels.SelectedItem.ToString & " label?", MsgBoxStyle.OkCancel)
 
-        If CycleMe = MsgBoxResult.Cancel Then
+        If intAnswer = MsgBoxResult.Cancel Then
             Exit Sub
         Else
             ' Attempt to remove label and then check result. 
@@ -167,16 +167,16 @@ Public Class frmCustomise
 
     Private Sub gbtStaffRem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles gbtStaffRem.Click
         Dim rowdeleted As String
-        Dim CycleMe As Integer
+        Dim intAnswer As Integer
 
         If cboStaffLabels.SelectedIndex = -1 Then
             MsgBox("No label selected.")
             Exit Sub
         End If
 
-        CycleMe = MsgBox("Remove " & cboStaffLabels.SelectedItem.ToString & " label?", MsgBoxStyle.OkCancel)
+        intAnswer = MsgBox("Remove " & cboStaffLabels.SelectedItem.ToString & " label?", MsgBoxStyle.OkCancel)
 
-        If CycleMe = MsgBoxResult.Cancel Then
+        If intAnswer = MsgBoxResult.Cancel Then
             Exit Sub
         Else
             ' Attempt to remove label and then check result. 
@@ -288,16 +288,16 @@ Public Class frmCustomise
 
     Private Sub gbtSundRem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles gbtSundRem.Click
         Dim rowdeleted As String
-        Dim CycleMe As Integer
+        Dim intAnswer As Integer
 
         If cboSundLabels.SelectedIndex = -1 Then
             MsgBox("No label selected.")
             Exit Sub
         End If
 
-        CycleMe = MsgBox("Remove " & cboSundLabels.SelectedItem.ToString & " label?", MsgBoxStyle.OkCancel)
+        intAnswer = MsgBox("Remove " & cboSundLabels.SelectedItem.ToString & " label?", MsgBoxStyle.OkCancel)
 
-        If CycleMe = MsgBoxResult.Cancel Then
+        If intAnswer = MsgBoxResult.Cancel Then
             Exit Sub
         Else
             ' Attempt to remove label and then check result. 
