@@ -109,7 +109,7 @@ Public Class frmArchive
         Dim intActn As Integer, intOK As Integer
         Dim intPtr As Integer, intValCount As Integer
         Dim strSQL As String = "SELECT CustID, Name, Initial, Title FROM Customers ORDER BY Name"
-        Dim cDB As cDatabase = New cDatabase, rdrCust As DataTable = cDB.sqlSelect(strSQL)      'SELECT
+        Dim cDB As cDatabase = New cDatabase, dtCust As DataTable = cDB.sqlSelect(strSQL)      'SELECT
         ' The list always has one slot more than the number of orphans found. intPtr is both the
         ' count and the index of the next empty slot.
         ReDim strCustList(intPtr)
@@ -120,27 +120,27 @@ Public Class frmArchive
         ' Close is disabled while the loops run. gbtCancel_Click also refuses while the wait
         ' cursor is showing.
         Me.gbtCancel.Enabled = False    'can't cancel this process once started.
-        If Not rdrCust Is Nothing Then
+        If Not dtCust Is Nothing Then
             ' The maximum is the last row index, not the row count. The bar stops one short of it,
             ' so with 100 customers the maximum is 99 and the bar stops at 98.
-            intValCount = rdrCust.Rows.Count - 1   'store length of the reader
+            intValCount = dtCust.Rows.Count - 1   'store length of the table
             pgb1.Value = 0
             pgb1.Maximum = intValCount
             Me.lblProgress.Text = " Searching for orphan records in Customers."
 
             System.Windows.Forms.Cursor.Current = Cursors.WaitCursor      'change to wait cursor
 
-            For intCount = 0 To rdrCust.Rows.Count - 1       'for each record in the reader
+            For intCount = 0 To dtCust.Rows.Count - 1       'for each record in the table
                 'Get the CustID and name
-                Dim lngID As Integer = CInt(rdrCust.Rows(intCount)("CustID"))
-                Dim cDB2 = New cDatabase, rdrWT As DataTable = cDB2.sqlSelect("SELECT CustID FROM WorkTickets WHERE CustID = " & lngID & "")
+                Dim intCustID As Integer = CInt(dtCust.Rows(intCount)("CustID"))
+                Dim cDB2 = New cDatabase, dtWT As DataTable = cDB2.sqlSelect("SELECT CustID FROM WorkTickets WHERE CustID = " & intCustID & "")
                 ' A Nothing result is treated as "this customer has no WorkTicket".
-                If rdrWT Is Nothing Then     'if there is not a WorkTicket record for this Customer
+                If dtWT Is Nothing Then     'if there is not a WorkTicket record for this Customer
                     Dim strListLine As String = ""
-                    With rdrCust
+                    With dtCust
                         ' The list line starts with the numeric CustID followed by a space. The
                         ' delete loop relies on this layout to read the ID back.
-                        strListLine = CStr(lngID) & " "
+                        strListLine = CStr(intCustID) & " "
                         strListLine = strListLine & .Rows(intCount)("Title").ToString & " "
                         strListLine = strListLine & .Rows(intCount)("Initial").ToString & " "
                         strListLine = strListLine & .Rows(intCount)("Name").ToString
@@ -153,7 +153,7 @@ Public Class frmArchive
                     ' ViewInfoFile below. The file is removed by KillTempFiles afterwards.
                     InfoFile(strListLine, "OrphanCust")             'write info to file
                 Else
-                    rdrWT.Dispose()   'close the reader
+                    dtWT.Dispose()   'dispose of the table
                 End If
                 If pgb1.Value < intValCount - 1 Then pgb1.Value += 1     'increment the progress bar but not to the end
                 ' DoEvents keeps the form painting and the progress bar moving during this long
@@ -185,14 +185,14 @@ Public Class frmArchive
                         Me.lblProgress.Text = "Deleting orphan Customer records."
 
                         System.Windows.Forms.Cursor.Current = Cursors.WaitCursor     'change to wait cursor
-                        Dim strMsg As String
+                        Dim strWhere As String
                         For intCount = 0 To intPtr - 1      'for each record in the reader
                             ' Val reads the leading number and stops at the first space. For
                             ' example, "123 Mr J Smith" gives 123.
-                            Dim lngID As Integer = CInt(Val(strCustList(intCount)))
+                            Dim intCustID As Integer = CInt(Val(strCustList(intCount)))
                             Dim cDB2 As cDatabase = New cDatabase
-                            strMsg = "WHERE CustID =" & lngID & ""
-                            cDB2.sqlDelete("Customers", strMsg)                         'DELETE
+                            strWhere = "WHERE CustID =" & intCustID & ""
+                            cDB2.sqlDelete("Customers", strWhere)                         'DELETE
                             If pgb1.Value < intPtr Then pgb1.Value += 1     'increment the progress bar
                             Application.DoEvents()
                         Next
@@ -218,22 +218,22 @@ Public Class frmArchive
         ' deleted here.
         Dim strSQLMol As String = "SELECT MolID, Supplier, [Supplier No] FROM Mouldings WHERE [Current] = " & True & ""
         cDB = New cDatabase              'cDatabase
-        Dim rdrMol As DataTable = cDB.sqlSelect(strSQLMol)  'SELECT
+        Dim dtMol As DataTable = cDB.sqlSelect(strSQLMol)  'SELECT
 
-        If Not rdrMol Is Nothing Then
-            intValCount = rdrMol.Rows.Count - 1   'store length of the reader
+        If Not dtMol Is Nothing Then
+            intValCount = dtMol.Rows.Count - 1   'store length of the table
             pgb1.Value = 0
             pgb1.Maximum = intValCount
             Me.lblProgress.Text = " Searching for orphan records in Mouldings."
 
             System.Windows.Forms.Cursor.Current = Cursors.WaitCursor          'change to wait cursor
-            For intCount = 0 To rdrMol.Rows.Count - 1        'for each record in the reader
-                Dim strID As String = CStr(rdrMol.Rows(intCount)("MolID"))
+            For intCount = 0 To dtMol.Rows.Count - 1        'for each record in the table
+                Dim strID As String = CStr(dtMol.Rows(intCount)("MolID"))
                 ' MolID is text, so it is quoted in the WHERE clause. Customer IDs are not quoted.
-                Dim cDB2 = New cDatabase, rdrWT As DataTable = cDB2.sqlSelect("SELECT WorkTicketID FROM WorkTickets WHERE MolId = '" & strID & "'")
-                If rdrWT Is Nothing Then     'if there is not a WorkTicket record for this Moulding
+                Dim cDB2 = New cDatabase, dtWT As DataTable = cDB2.sqlSelect("SELECT WorkTicketID FROM WorkTickets WHERE MolId = '" & strID & "'")
+                If dtWT Is Nothing Then     'if there is not a WorkTicket record for this Moulding
                     Dim strListLine As String = ""
-                    With rdrMol
+                    With dtMol
                         ' A "|" ends the MolID, because MolID is text and cannot be read back with
                         ' Val the way the customer IDs are.
                         strListLine = strID & "| "
@@ -245,7 +245,7 @@ Public Class frmArchive
                     ReDim Preserve strMolList(intPtr)
                     InfoFile(strListLine, "OrphanMol")             'write info to file
                 Else
-                    rdrWT.Dispose()     'close the reader
+                    dtWT.Dispose()     'dispose of the table
                 End If
                 If pgb1.Value < intValCount - 1 Then pgb1.Value += 1     'increment the progress bar but not to the end
                 Application.DoEvents()
@@ -270,16 +270,16 @@ Public Class frmArchive
                         pgb1.Maximum = intPtr
                         Me.lblProgress.Text = "Deleting orphan Moulding records."
                         System.Windows.Forms.Cursor.Current = Cursors.WaitCursor         'change to wait cursor
-                        Dim strMsg As String, intLen As Integer, strMolID As String
+                        Dim strWhere As String, intPipe As Integer, strMolID As String
 
                         For intCount = 0 To intPtr - 1      'for each record in the reader
-                            intLen = InStr(strMolList(intCount), "|")        'point to '|'
+                            intPipe = InStr(strMolList(intCount), "|")        'point to '|'
                             ' Takes the text before the "|". For example, in "M100| Supplier 55",
                             ' InStr returns 5 and Mid returns "M100".
-                            strMolID = Mid(strMolList(intCount), 1, intLen - 1)
+                            strMolID = Mid(strMolList(intCount), 1, intPipe - 1)
                             cDB = New cDatabase
-                            strMsg = "WHERE MolID ='" & strMolID & "'"
-                            cDB.sqlDelete("Mouldings", strMsg)         'DELETE
+                            strWhere = "WHERE MolID ='" & strMolID & "'"
+                            cDB.sqlDelete("Mouldings", strWhere)         'DELETE
                             If pgb1.Value < intPtr - 1 Then pgb1.Value += 1     'increment the progress bar
                             Application.DoEvents()
                         Next
@@ -326,16 +326,16 @@ Public Class frmArchive
         End If
 
         Dim intOK As Integer = 0, strSQL As String = "", strAction As String = ""
-        Dim dteTrial As Date = Me.DateTimePicker2.Value
+        Dim datMarkBefore As Date = Me.DateTimePicker2.Value
         If Me.radMarkComplete.Checked = True Then
             ' Every ticket received before the date is marked, whatever its current state. The
             ' comparison is strict, so the chosen day itself is left unchanged.
             strSQL = "UPDATE WorkTickets SET Completed = " & True _
-                    & " WHERE DateReceived <  # " & Format(dteTrial, "yyyy,MM,dd") & "#"
+                    & " WHERE DateReceived <  # " & Format(datMarkBefore, "yyyy,MM,dd") & "#"
             strAction = "Completed"
         Else
             strSQL = "UPDATE WorkTickets SET Collected = " & True _
-                    & " WHERE DateReceived < # " & Format(dteTrial, "yyyy,MM,dd") & "#"
+                    & " WHERE DateReceived < # " & Format(datMarkBefore, "yyyy,MM,dd") & "#"
             strAction = "Collected"
         End If
         intOK = MsgBox("WorkTickets received before " & Me.DateTimePicker2.Text _
