@@ -161,14 +161,14 @@ Public Class Update
         Dim strSupplier As String
         Dim strSQL As String
         Dim strOKStatement As String
-        Dim drV4 As DataTable
-        Dim drV3 As DataRow
+        Dim dtSheet As DataTable
+        Dim drSheet As DataRow
         Dim wsettings As xmlReg
 
         Dim drNewRow As DataRow
-        Dim Width As Integer
+        Dim intWidth As Integer
         Dim ex As Exception
-        Dim Notes As String
+        Dim strNotes As String
         Dim iDisc As Integer
 
         OpenFileDialog1 = New System.Windows.Forms.OpenFileDialog()
@@ -189,7 +189,7 @@ Public Class Update
             Exit Sub
         Else
             'Check correct file selected (with supplier name)    
-            strOKStatement = OpenFileDialog1.FileName.ToString
+            strOKStatement = OpenFileDialog1.FileName
             If IsFileInUse(strOKStatement) Then
                 MsgBox("Update file is already open." & vbNewLine & _
                        "Please close the file and try again.", MsgBoxStyle.Information, "Oops!")
@@ -240,10 +240,10 @@ Public Class Update
                         Cursor.Current = Cursors.Default
                         Exit Sub
                     End Try
-                    drV4 = New DataTable("gen")
+                    dtSheet = New DataTable("gen")
                     ' Tables("gen") is Nothing when the workbook has no sheet with that name.
-                    drV4 = dstExcel.Tables("gen")       'ALL records from excel file
-                    If IsNothing(drV4) Then
+                    dtSheet = dstExcel.Tables("gen")       'ALL records from excel file
+                    If IsNothing(dtSheet) Then
                         MsgBox("Check the WorkSheet is titled 'gen'", MsgBoxStyle.Information, "Oops!")
                         Enable()
                         Cursor.Current = Cursors.Default
@@ -252,7 +252,7 @@ Public Class Update
                     ' Stopping here matters. With no sheet rows, every database moulding for this
                     ' supplier would fall through as unmatched below and be deleted or marked
                     ' discontinued.
-                    If drV4.Rows.Count = 0 Then
+                    If dtSheet.Rows.Count = 0 Then
                         MsgBox("No " & StrConv(strWord, VbStrConv.ProperCase) & " mouldings in the update file.", _
                                 MsgBoxStyle.Information)
                         Enable()
@@ -267,11 +267,11 @@ Public Class Update
                     ' the bar ends at 200 of 201.
                     pb1.Maximum = m + 1
                     pb1.Value = 0
-                    Dim bln As Boolean = False
+                    Dim blnMatched As Boolean = False
                     Dim strID As String
                     For currentRow = 0 To dt.Rows.Count - 1
                         'Now have a row from the database Mouldings
-                        bln = False
+                        blnMatched = False
                         strSuppNo = dt.Rows(currentRow)("Supplier No").ToString
                         strID = strSuppNo
                         ' The same two RemoveCharacter calls are applied to the sheet Reference
@@ -280,34 +280,34 @@ Public Class Update
                         RemoveCharacter(strID, "-")
                         ' Every database row scans the whole sheet, so the work grows with
                         ' database rows times sheet rows.
-                        For Each drV3 In drV4.Rows
+                        For Each drSheet In dtSheet.Rows
                             'if match, then update current row
-                            strNoSpace = drV3("Reference")
+                            strNoSpace = drSheet("Reference")
                             RemoveCharacter(strNoSpace, " ")
                             RemoveCharacter(strNoSpace, "-")
                             If strID = strNoSpace Then
                                 'matched - update db record using info in xls file
-                                bln = True
+                                blnMatched = True
                                 Try
-                                Width = drV3("Width")
+                                intWidth = drSheet("Width")
                                 If chkAddVat.Checked Then
                                     ' sngVat is a percentage. With 20, a price of 4.00 becomes
                                     ' 4.00 × 120 / 100 = 4.80.
-                                    sngPrice = CSng(drV3("Price/mtr")) * ((sngVat + 100) / 100)
+                                    sngPrice = CSng(drSheet("Price/mtr")) * ((sngVat + 100) / 100)
                                 Else
-                                    sngPrice = drV3("Price/mtr")
+                                    sngPrice = drSheet("Price/mtr")
                                 End If
                                 ' Notes come from the database row, not the sheet. Quotes are
                                 ' stripped before writing.
-                                Notes = dt.Rows(currentRow)("Notes").ToString
-                                RemoveCharacter(Notes, "'")
-                                RemoveCharacter(Notes, Chr(34))
+                                strNotes = dt.Rows(currentRow)("Notes").ToString
+                                RemoveCharacter(strNotes, "'")
+                                RemoveCharacter(strNotes, Chr(34))
                                     strSQLUpdate = "UPDATE Mouldings " & _
                                         "SET Width = ?, Price = ?, Notes = ? WHERE [Supplier No] = ? AND Supplier = ?"
                                     comUpdate = New OleDbCommand(strSQLUpdate, cnnV3)
-                                    comUpdate.Parameters.AddWithValue("@Width", Width)
+                                    comUpdate.Parameters.AddWithValue("@Width", intWidth)
                                     comUpdate.Parameters.AddWithValue("@Price", sngPrice)
-                                    comUpdate.Parameters.AddWithValue("@Notes", Notes)
+                                    comUpdate.Parameters.AddWithValue("@Notes", strNotes)
                                     comUpdate.Parameters.AddWithValue("@SupplierNo", strSuppNo)
                                     comUpdate.Parameters.AddWithValue("@Supplier", strWord)
                                     dadTransfer = New OleDbDataAdapter(strSQLUpdate, cnnV3)
@@ -332,8 +332,8 @@ Public Class Update
                                 Exit For    'out of foreach, moving to next row in mouldings
                             End If
                             Application.DoEvents()
-                        Next drV3
-                        If bln = False Then
+                        Next drSheet
+                        If blnMatched = False Then
                             'Supplier No is NOT in the update file
                             'So, keep if used in Worktickets - add DISCONTINUED to Notes
                             'delete if not
@@ -405,7 +405,7 @@ Public Class Update
 
                     Next currentRow
                     dt = Nothing
-                    'Finished updating table "Mouldings" from drV4 and deleting those not needed
+                    'Finished updating table "Mouldings" from dtSheet and deleting those not needed
                     If rdoAll.Checked Then
                         'if Addnew checked - add new records from the update file
                         pb1.Value = 0
@@ -413,12 +413,12 @@ Public Class Update
                         lblAdded.Enabled = True
                         Try
                             ' One step per sheet row, so the bar reaches exactly its maximum.
-                            pb1.Maximum = drV4.Rows.Count
-                            For Each drV3 In drV4.Rows
+                            pb1.Maximum = dtSheet.Rows.Count
+                            For Each drSheet In dtSheet.Rows
                                 ' The lookup matches the reference as it appears in the sheet or
                                 ' with spaces and hyphens removed. The stored Supplier No and MolID below use it with spaces
                                 ' and hyphens removed.
-                                strSuppNo = drV3("Reference")
+                                strSuppNo = drSheet("Reference")
                                 strNoSpace = strSuppNo
                                 RemoveCharacter(strNoSpace, " ")
                                 RemoveCharacter(strNoSpace, "-")
@@ -441,31 +441,31 @@ Public Class Update
                                 ' row is new.
                                 If m3 = 0 Then
                                     'no match, add this record
-                                    If IsDBNull(drV3("Width")) Then
+                                    If IsDBNull(drSheet("Width")) Then
                                         ' A blank width in the sheet is stored as 0.
-                                        Width = 0
+                                        intWidth = 0
                                     Else
-                                        Width = drV3("Width")
+                                        intWidth = drSheet("Width")
                                     End If
                                     If chkAddVat.Checked Then
-                                        sngPrice = CSng(drV3("Price/mtr")) * ((sngVat + 100) / 100)
+                                        sngPrice = CSng(drSheet("Price/mtr")) * ((sngVat + 100) / 100)
                                     Else
-                                        sngPrice = drV3("Price/mtr")
+                                        sngPrice = drSheet("Price/mtr")
                                     End If
                                     ' New rows take their notes from the sheet Description, while
                                     ' updated rows keep their database notes.
-                                    Notes = drV3("Description")
-                                    RemoveCharacter(Notes, "'")
-                                    RemoveCharacter(Notes, Chr(34))
+                                    strNotes = drSheet("Description")
+                                    RemoveCharacter(strNotes, "'")
+                                    RemoveCharacter(strNotes, Chr(34))
                                     With dstTransfer.Tables("Mouldings")
                                         drNewRow = .NewRow
                                         drNewRow("MolID") = strMolID
                                         ' Stored in upper case, while strWord is lowercase.
                                         drNewRow("Supplier") = UCase(strWord)
                                         drNewRow("Supplier No") = strSuppNo
-                                        drNewRow("Width") = Width
+                                        drNewRow("Width") = intWidth
                                         drNewRow("Price") = sngPrice
-                                        drNewRow("Notes") = Notes
+                                        drNewRow("Notes") = strNotes
                                         .Rows.Add(drNewRow)
                                         ' Counted before the insert is sent, so a row that fails
                                         ' at Update is included in both intAdded and intFailed.
