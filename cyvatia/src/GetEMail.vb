@@ -59,14 +59,14 @@ Public Class GetEMail
     End Sub
 
     Private Sub cboCustomer_SelectedIndexChanged(sender As Object, e As EventArgs) Handles cboCustomer.SelectedIndexChanged
-        Dim lngWTNumber As Integer, pos As Integer
+        Dim intCustID As Integer, pos As Integer
         Dim sql As String
         ' The text after "| Id-" is parsed as the customer ID, so this depends on the item format
         ' built in FillList. For "SMITH JOHN. 0123 | Id- 42", the marker is 5 characters plus a
         ' space, so adding 6 lands on the "4". Changing either side breaks the lookup.
         pos = InStr(cboCustomer.SelectedItem.ToString, "| Id-", CompareMethod.Binary) + 6
-        lngWTNumber = CInt(Mid(cboCustomer.SelectedItem.ToString, pos))
-        sql = "SELECT EMail FROM Customers WHERE CustID = " & lngWTNumber & ""
+        intCustID = CInt(Mid(cboCustomer.SelectedItem.ToString, pos))
+        sql = "SELECT EMail FROM Customers WHERE CustID = " & intCustID & ""
         Dim d As New cDatabase
         Dim dt As DataTable = d.sqlSelect(sql)
         If dt Is Nothing Then Exit Sub
