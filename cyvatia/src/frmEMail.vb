@@ -1,13 +1,12 @@
 Public Class frmEMail
 
     Private blnExit As Boolean
-    Private strEMail As String = ""
     Private tblEMail As DataTable
 
     Private Sub GetCustData(ByVal query As String)
-        Dim sql As New cDatabase
+        Dim cDB As New cDatabase
         tblEMail = New DataTable
-        tblEMail = sql.sqlSelect(query)
+        tblEMail = cDB.sqlSelect(query)
     End Sub
 
     Public Sub FillList()
@@ -49,8 +48,7 @@ Public Class frmEMail
         Dim EMail As String = Trim(txtEAddress.Text)
         If EMail = "" Then
             ans = MsgBox("No E-Mail address given." & ControlChars.CrLf & "Return to Main Form?", MsgBoxStyle.OkCancel + MsgBoxStyle.DefaultButton2)
-            ' OK returns 1; Cancel keeps the dialog open.
-            If ans = 1 Then
+            If ans = MsgBoxResult.Ok Then
                 strEMailAddress = ""
             Else
                 ' Reset so the close caused by the button's Cancel DialogResult is refused and the
@@ -62,7 +60,7 @@ Public Class frmEMail
         Else
             If EmailAddressCheck(txtEAddress.Text) = False Then
                 ans = MsgBox("Is Email address correct?" & ControlChars.CrLf & "Return to Main Form?", MsgBoxStyle.OkCancel + MsgBoxStyle.DefaultButton2, "Check Email address.")
-                If ans = 1 Then
+                If ans = MsgBoxResult.Ok Then
                     strEMailAddress = ""
                     Me.Close()
                     Exit Sub
@@ -89,8 +87,7 @@ Public Class frmEMail
         ' John. 555 1234" gives 42.
         Dim query As String = "SELECT EMail FROM Customers WHERE CustID = " & Val(item) & ""
         GetCustData(query)
-        strEMail = tblEMail.Rows(0).Item("EMail").ToString()
-        txtEAddress.Text = strEMail
+        txtEAddress.Text = tblEMail.Rows(0).Item("EMail").ToString()
     End Sub
 
 End Class
