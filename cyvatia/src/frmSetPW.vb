@@ -1,16 +1,16 @@
 Public Class frmSetPW
 
     Private Sub gbtOk_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles gbtOk.Click
-        Dim ws As Integer
+        Dim intPWLength As Integer
         If txtConfirm.Text <> txtPW.Text Then
             MsgBox("Passwords do not match.", MsgBoxStyle.Exclamation)
         Else
-            ws = Len(txtPW.Text)
-            If ws > 4 Then
+            intPWLength = Len(txtPW.Text)
+            If intPWLength > 4 Then
                 xSetting.SaveSetting("V4", "Prog", "PW", txtPW.Text)
                 DialogResult = Windows.Forms.DialogResult.OK
                 Me.Close()
-            ElseIf ws = 0 Then
+            ElseIf intPWLength = 0 Then
                 xSetting.SaveSetting("V4", "Prog", "PW", " ")
                 DialogResult = Windows.Forms.DialogResult.OK
                 Me.Close()
@@ -30,9 +30,7 @@ Public Class frmSetPW
     End Sub
 
     Private Sub frmSetPW_Load(sender As Object, e As System.EventArgs) Handles MyBase.Load
-        Dim c As Integer
-        c = &HF8E4D8
-        Me.BackColor = ColorTranslator.FromOle(c) ' RGB(216, 228, 248)
+        Me.BackColor = ColorTranslator.FromOle(&HF8E4D8) ' RGB(216, 228, 248)
         Label1.Text = "Enter password (5 - 12 characters)." & vbCrLf & _
             "Confirm in lower box."
     End Sub
