@@ -20,7 +20,7 @@ Public Class frmMolLengths
 		Dim dtblMyTable As DataTable
 
         Dim sngPrice As Single, sngMarkup As Single, sngTotal As Single, sngExcVatVal As Single
-		Dim strMolLength As String = Trim(txtMolLength.Text)
+		Dim strMolID As String = Trim(txtMolLength.Text)
 
         Dim regKey As New xmlReg(True)
 		' An unset markup defaults to 0, so every price shows as zero until a markup is stored.
@@ -36,7 +36,7 @@ Public Class frmMolLengths
 
 		' Apostrophes are doubled so that a code containing one stays inside the quoted SQL
 		' string.
-		dtblMyTable = dbMyBase.sqlSelect("SELECT MolID, Price FROM Mouldings WHERE MolID = '" & strMolLength.Replace("'", "''") & "'")
+		dtblMyTable = dbMyBase.sqlSelect("SELECT MolID, Price FROM Mouldings WHERE MolID = '" & strMolID.Replace("'", "''") & "'")
 
 		If Not dtblMyTable Is Nothing Then
 			sngPrice = CSng(dtblMyTable.Rows(0).Item("Price"))
