@@ -21,15 +21,13 @@ Public Class frmFooters
     Private Sub Footers_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Me.Load
         Dim sFooter As String
         Dim sDateData As String
-        Dim backcolor As Color
 
         ' A missing setting falls back to "Default", so date only starts selected.
         sDateData = Common.xSetting.GetSetting("User", "Options", "Collection", "Default")
         sFooter = Common.xSetting.GetSetting("User", "Options", "Footer", "")
 
         ' FromOle reads the lowest byte as red; this colour replaces the designer's PowderBlue.
-        backcolor = System.Drawing.ColorTranslator.FromOle(CInt(&HF8E4D8))
-        Me.BackColor = backcolor
+        Me.BackColor = System.Drawing.ColorTranslator.FromOle(&HF8E4D8)
 
         Select Case sDateData
             Case ""
