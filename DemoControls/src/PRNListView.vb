@@ -423,7 +423,7 @@ Public Class PRNListView
                 ' The item's font and colour are used for all of its subitems.
                 cellFont = Me.Items(RowNo).Font
 
-                SBrush = New SolidBrush(CType(Me.Items(RowNo).ForeColor, Color))
+                SBrush = New SolidBrush(Me.Items(RowNo).ForeColor)
 
                 ' Text is measured in a box one cell wide and at most 100 units high.
                 Dim BRect As SizeF = New SizeF(cellWidth - _ColumnPadding, 100)  ' definition of text extent area
@@ -464,8 +464,8 @@ Public Class PRNListView
                 '---------------------------------------------------------------
                 '         DEFINE RECTANGLE FOR TEXT
                 '  we subtract the vertical spacing here again
-                Dim PR As RectangleF = New RectangleF(CType(X + _ColumnPadding, Single), _
-                                                      CType(Y, Single), cellWidth - _ColumnPadding, _
+                Dim PR As RectangleF = New RectangleF(X + _ColumnPadding, _
+                                                      Y, cellWidth - _ColumnPadding, _
                                                       s.Height - VSpacing)
 
 
