@@ -1334,7 +1334,6 @@ Module Common
         Try
             sqlCom3M2.ExecuteNonQuery()
             sqlCom3M2.Dispose()
-            connectM2.Close()
         Catch ex As Exception
             MsgBox("DataBase upgrade failed (MolMarkup column)." & vbCrLf & ex.Message, _
             MsgBoxStyle.Information, "Oops!")
@@ -1365,8 +1364,6 @@ Module Common
         Try
             sqlCom3M2b.ExecuteNonQuery()
             sqlCom3M2b.Dispose()
-            connectM2b.Close()
-
         Catch ex As Exception
             MsgBox("DataBase upgrade failed (MolBase column)." & vbCrLf & ex.Message, _
                 MsgBoxStyle.Information, "Oops!")
@@ -1393,7 +1390,6 @@ Module Common
         Try
             sqlCom3M2.ExecuteNonQuery()
             sqlCom3M2.Dispose()
-            connectM2.Close()
         Catch ex As Exception
             MsgBox("DataBase upgrade failed (Location column)." & vbCrLf & ex.Message, _
             MsgBoxStyle.Information, "Oops!")
@@ -1420,7 +1416,6 @@ Module Common
             Try
                 sqlCom3M2b.ExecuteNonQuery()
                 sqlCom3M2b.Dispose()
-                connectM2b.Close()
             Catch ex As Exception
                 MsgBox("DataBase upgrade failed (Staff column)." & vbCrLf & ex.Message, MsgBoxStyle.Information, "Oops!")
                 Exit Sub
@@ -1446,7 +1441,6 @@ Module Common
         Try
             sqlCom3M2C.ExecuteNonQuery()
             sqlCom3M2C.Dispose()
-            connectM2c.Close()
         Catch ex As Exception
             MsgBox("DataBase upgrade failed (Deposit column)." & vbCrLf & ex.Message, _
             MsgBoxStyle.Information, "Oops!")
@@ -1473,7 +1467,6 @@ Module Common
         Try
             sqlCom3M2.ExecuteNonQuery()
             sqlCom3M2.Dispose()
-            connectM2.Close()
         Catch ex As Exception
             MsgBox("DataBase upgrade failed (Contactcolumn)." & vbCrLf & ex.Message, _
             MsgBoxStyle.Information, "Oops!")
@@ -1498,7 +1491,6 @@ Module Common
         Try
             sqlCom3M2.ExecuteNonQuery()
             sqlCom3M2.Dispose()
-            connectM2.Close()
         Catch ex As Exception
             MsgBox("DataBase upgrade failed (remove Conservation column)." & vbCrLf & ex.Message, _
             MsgBoxStyle.Information, "Oops!")
@@ -1523,7 +1515,6 @@ Module Common
         Try
             sqlCom3M2.ExecuteNonQuery()
             sqlCom3M2.Dispose()
-            connectM2.Close()
         Catch ex As Exception
             MsgBox("DataBase upgrade failed (remove Buying column)." & vbCrLf & ex.Message, _
             MsgBoxStyle.Information, "Oops!")
@@ -1555,7 +1546,6 @@ Module Common
         Try
             sqlCom3M2.ExecuteNonQuery()
             sqlCom3M2.Dispose()
-            connectM2.Close()
         Catch ex As Exception
             MsgBox("DataBase upgrade failed (increase WorkTickets Notes column size)." & vbCrLf & ex.Message, _
             MsgBoxStyle.Information, "Oops!")
@@ -1586,7 +1576,6 @@ Module Common
         Try
             sqlCom3M2.ExecuteNonQuery()
             sqlCom3M2.Dispose()
-            connectM2.Close()
         Catch ex As Exception
             MsgBox("DataBase upgrade failed (increase WorkTickets Sundries column size)." & vbCrLf & ex.Message, _
             MsgBoxStyle.Information, "Oops!")
@@ -1616,7 +1605,6 @@ Module Common
         Try 'add column
             firstNameCommand2.ExecuteNonQuery()
             firstNameCommand2.Dispose()
-            connectM5.Close()
         Catch ex As Exception
             MsgBox("DataBase upgrade failed (FirstName column)." & vbCrLf & ex.Message, _
                 MsgBoxStyle.Information, "Oops!")
@@ -1636,7 +1624,6 @@ Module Common
         Try 'copy initial to firstname
             firstNameCommand.ExecuteNonQuery()
             firstNameCommand.Dispose()
-            connectM5.Close()
         Catch ex As Exception
             MsgBox("DataBase copy failed (FirstName column)." & vbCrLf & ex.Message, _
                 MsgBoxStyle.Information, "Oops!")
