@@ -133,7 +133,6 @@ Module Globals
                     (New Point(0, 0), New Point(0, y), BrushColour1, BrushColour2)
                 myBrush.GammaCorrection = True
                 gr.FillRectangle(myBrush, 0, 0, x, y)
-                gr.Dispose()
                 myBrush.Dispose()
             Case Is = "Premier"
 
@@ -144,7 +143,6 @@ Module Globals
                         (New Point(0, 0), New Point(0, y), BrushColour1, BrushColour2)
                     myBrush.GammaCorrection = True
                     gr.FillRectangle(myBrush, 0, 0, x, y)
-                    gr.Dispose()
                     myBrush.Dispose()
                 End If
 
