@@ -416,8 +416,8 @@ Public Class Update
                             pb1.Maximum = dtSheet.Rows.Count
                             For Each drSheet In dtSheet.Rows
                                 ' The lookup matches the reference as it appears in the sheet or
-                                ' with spaces and hyphens removed. The stored Supplier No and MolID below use it with spaces
-                                ' and hyphens removed.
+                                ' with spaces and hyphens removed, the form in which the stored
+                                ' Supplier No and MolID below are written.
                                 strSuppNo = drSheet("Reference")
                                 strNoSpace = strSuppNo
                                 RemoveCharacter(strNoSpace, " ")
@@ -431,8 +431,7 @@ Public Class Update
                                 'Check Supplier No exists -if not - add this record
                                 m3 = dstTransfer.Tables("Mouldings").Rows.Count
 
-                                RemoveCharacter(strSuppNo, " ")
-                                RemoveCharacter(strSuppNo, "-")
+                                strSuppNo = strNoSpace
                                 ' MolID is the normalised reference, e.g. "AB 12-3" gives "AB123".
                                 ' The MolID insert parameter allows 10 characters.
                                 strMolID = Trim(strSuppNo)
