@@ -68,11 +68,7 @@ Module modExcel
 
         Catch ex As Exception
             MsgBox("Problem loading data into Excel sheet." & vbCrLf & ex.Message, MsgBoxStyle.Exclamation)
-            ReleaseObject(xlWorksheet)
-            xlWorkbook.Close(False, Type.Missing, Type.Missing)
-            ReleaseObject(xlWorkbook)
-            xlApp.Quit()
-            ReleaseObject(xlApp)
+            QuitExcel(xlApp, xlWorkbook, xlWorksheet)
             Return False
         Finally
             ' The Finally block restores the cursor on both paths, including the early Return
@@ -96,20 +92,25 @@ Module modExcel
                                Type.Missing, Type.Missing, Type.Missing, Type.Missing, Excel.XlSaveAsAccessMode.xlExclusive, _
                                Type.Missing, Type.Missing, _
                                Type.Missing, Type.Missing, Type.Missing)
-        ' Worksheet, workbook and application are released in that order, each after it is closed
-        ' or quit. This stops leftover COM references from keeping an Excel process running.
-        ReleaseObject(xlWorksheet)
-        xlWorkbook.Close(False, Type.Missing, Type.Missing)
-        ReleaseObject(xlWorkbook)
-        xlApp.Quit()
-
-        ReleaseObject(xlApp)
+        QuitExcel(xlApp, xlWorkbook, xlWorksheet)
 
         GC.Collect()
 
         Return True
 
     End Function
+
+    ''' <summary>
+    ''' Worksheet, workbook and application are released in that order, each after it is closed
+    ''' or quit. This stops leftover COM references from keeping an Excel process running.
+    ''' </summary>
+    Private Sub QuitExcel(ByVal xlApp As Excel.Application, ByVal xlWorkbook As Excel.Workbook, ByVal xlWorksheet As Excel.Worksheet)
+        ReleaseObject(xlWorksheet)
+        xlWorkbook.Close(False, Type.Missing, Type.Missing)
+        ReleaseObject(xlWorkbook)
+        xlApp.Quit()
+        ReleaseObject(xlApp)
+    End Sub
     Private Sub ReleaseObject(ByVal obj As Object)
         Try
             Marshal.ReleaseComObject(obj)
