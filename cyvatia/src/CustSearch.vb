@@ -66,7 +66,7 @@ Public Class CustSearch
         Else
             intRows = dtb.Rows.Count - 1
             For i = 0 To intRows
-                sPhone = dtb.Rows(i)("PhoneNumber")
+                sPhone = dtb.Rows(i)("PhoneNumber").ToString
                 ' Autocomplete matches from the start of the entry, so spaces are removed to avoid
                 ' having to type them.
                 sPhone = sPhone.Replace(" ", "")

@@ -158,6 +158,14 @@ Public Class ListsTests
             Assert.Equal({"New Record (Patel) added.", "Record has been updated."}, modal.Texts)
         End Using
         Assert.Equal("York City", db.sqlSelect("SELECT City FROM Customers WHERE Name = 'Patel'").Rows(0)(0))
+
+        ' Found by phone while another customer has no phone number at all.
+        db.SaveToDatabase("UPDATE Customers SET PhoneNumber = NULL WHERE Name = 'Okafor'")
+        Using search As New cyvatia.CustSearch
+            search.Show()
+            search.radPhone.Checked = True
+            Assert.Single(search.cboSearch.Items.Cast(Of String)(), Function(i) i.Contains("Patel"))
+        End Using
     End Sub
 
     <Fact>
