@@ -721,6 +721,7 @@ Public Class frmOptions
         Dim intInvNum As Integer = 0
         InvNumCheck(intInvNum)
         xSetting.SaveSetting("User", "Options", "InvNum", intInvNum.ToString)
+        intCurrentInvNum = intInvNum : txtInvNum.Text = intInvNum.ToString
         Cursor = Cursors.Default
 
     End Sub
@@ -871,6 +872,7 @@ Public Class frmOptions
         Dim intInvNum As Integer = 0
         InvNumCheck(intInvNum)
         xSetting.SaveSetting("User", "Options", "InvNum", intInvNum.ToString)
+        intCurrentInvNum = intInvNum : txtInvNum.Text = intInvNum.ToString
     End Sub
 
     Private Sub frmOptions_Shown(ByVal sender As Object, ByVal e As System.EventArgs) Handles Me.Shown

@@ -101,6 +101,22 @@ Public Class SetupTests
     End Sub
 
     <Fact>
+    Public Sub NewDatabaseThenSaveKeepsItsInvoiceNumber()
+        xReg.SaveSetting("User", "Options", "InvNum", "8")
+        Dim frm As New cyvatia.frmPricing
+        frm.Show()
+        Using modal As New Modal()
+            modal.OnForm(Of cyvatia.frmOptions)(Sub(f)
+                                                    f.tabOptions.SelectedTab = f.TabPage2
+                                                    f.gbtNewDB.PerformClick()
+                                                    f.gbtSave.PerformClick()
+                                                End Sub)
+            frm.mtsOptions.PerformClick()
+        End Using
+        Assert.Equal("1", xReg.GetSetting("User", "Options", "InvNum", ""))
+    End Sub
+
+    <Fact>
     Public Sub OptionsCancelAnsweredNoStaysOpen()
         Using modal As New Modal(DialogResult.No, DialogResult.Yes)
             Assert.Equal(2, OptionsClosedBy(modal, Function(f) f.gbtCancel, Function(f) f.gbtCancel))
