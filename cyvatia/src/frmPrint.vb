@@ -575,7 +575,7 @@ ErrPrint:
             '*******************************************
             If strMol <> "No Moulding" Then
                 'check for guest moulding
-                If Trim(Mid(strMol, 10)) = "GUEST" Then
+                If strMol = "GUEST" Then
                     sngwMolQuan = 0
                 Else
                     Common.GetMolDetails(Mid(strMol, 10), strGMol, strTolMol, strMolNotes, intMolWidth, intMolWaste)

@@ -94,6 +94,9 @@ Public Class InvoiceTests
         Dim marker As String = "PV" & Now.Ticks Mod 1000000
         db.SaveToDatabase("INSERT INTO WorkTickets (InvNum, CustID, Cost, MolID, Mount, Glass, Rebate, Description, DateCollected, DateReceived, Collected, Completed, Quantity, Mol2ID, Deposit) " &
                           "VALUES (7, 2, 40, 'A102', 'None, ', 'None', '300 X 200Mm', '" & marker & "', #2026,12,24#, #2026,12,17#, False, False, 1, '', 0)")
+        ' A guest moulding's ticket orders none of it.
+        db.SaveToDatabase("INSERT INTO WorkTickets (InvNum, CustID, Cost, MolID, Mount, Glass, Rebate, Description, DateCollected, DateReceived, Collected, Completed, Quantity, Mol2ID, Deposit) " &
+                          "VALUES (7, 2, 40, 'GUEST', 'None, ', 'None', '300 X 200Mm', 'G" & marker & "', #2026,12,24#, #2026,12,17#, False, False, 1, '', 0)")
         cyvatia.intInvPrint = 7
         Dim f As New cyvatia.frmPrint
         ' The preview is closed once it has drawn the ticket.
@@ -110,6 +113,7 @@ Public Class InvoiceTests
             Assert.Empty(modal.Texts)
         End Using
         Assert.Contains(marker, PrintedText(marker))
+        Assert.Contains("0 + metres needed.", PrintedText("G" & marker))
     End Sub
 
 End Class
