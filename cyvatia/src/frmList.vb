@@ -365,6 +365,8 @@ Public Class frmList
         ' With no rows, the routine leaves before any columns are added, so the list stays empty.
         If dstWT.Tables("WTvalueList").Rows.Count = 0 Then
             MsgBox("No records to show.", vbInformation)
+            CloseConnection(cnnV3)
+            Cursor = Cursors.Default
             Exit Sub
         Else
             CurrencySymbol(strCur)     'get form db

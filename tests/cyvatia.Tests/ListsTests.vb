@@ -36,6 +36,14 @@ Public Class ListsTests
             lst.LocationToolStripMenuItem.PerformClick()
         End Using
         Assert.Equal({"", "2", "3", "", "Total"}, Column(lst, 0))
+
+        ' Customers by value with no tickets at all: the list is ready for input again.
+        db.SaveToDatabase("DELETE FROM WorkTickets")
+        Using modal As New Modal()
+            lst.mtsCustVal.PerformClick()
+            Assert.Equal({"No records to show."}, modal.Texts)
+        End Using
+        Assert.Equal(Cursors.Default, lst.Cursor)
     End Sub
 
     <Fact>
