@@ -501,6 +501,7 @@ Public Class frmCustomers
 
         WhiteBoxes()
         UnLockButtons()
+        FillBoxes()
         txtEMail.Visible = False
         lnkEMail.Visible = True
 

@@ -154,6 +154,13 @@ Public Class ListsTests
     Public Sub AddedCustomerCanBeEditedAtOnce()
         Dim cust As New cyvatia.frmCustomers
         cust.Show()
+        ' A cancelled edit shows the record as stored again.
+        Using modal As New Modal(DialogResult.Yes)
+            cust.gbtEdit.PerformClick()
+            cust.txtTown.Text = "Leeds"
+            cust.gbtCancel.PerformClick()
+        End Using
+        Assert.Equal("Whitby", cust.txtTown.Text)
         cust.gbtAdd.PerformClick()
         cust.txtName.Text = "Patel"
         cust.txtStreet.Text = "5 High Street"
